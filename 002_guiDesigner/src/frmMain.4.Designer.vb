@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents timerAutoSave As System.Windows.Forms.Timer
+    Friend WithEvents mnuImportThemes As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuClearThemes As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNewTheme As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNewThemeBackground As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNewThemeButton As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNewThemeGauge As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNewThemeInputField As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuNewThemeText As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuUploadService As System.Windows.Forms.MenuItem
+    Friend WithEvents btnListTool As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSoundManager As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAssignOverlayImage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCommandManager As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuDisplayCommands As System.Windows.Forms.MenuItem
+    Friend WithEvents dockMan As Syncfusion.Windows.Forms.Tools.DockingManager
+    Friend WithEvents panelRight As System.Windows.Forms.Panel
+    Friend WithEvents treeThemes As System.Windows.Forms.TreeView
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents toolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnNewTheme As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCopy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnPaste As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnImportThemes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnClearThemes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents treeProjects As Syncfusion.Windows.Forms.Tools.TreeViewAdv
+    Friend WithEvents mnuWindow As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLayoutReset As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuLayoutRemember As System.Windows.Forms.MenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnPageAlignMiddleH As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnPageAlignMiddleV As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuCheckUpdate As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuUpdateLaunch As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
+    Friend WithEvents OnlineUpdater As System.ComponentModel.BackgroundWorker
+    Friend WithEvents mnuHideContents As System.Windows.Forms.MenuItem
+    Friend WithEvents btnSaveProject As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSaveProjectAs As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnDistributeV As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnDistributeH As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuExport As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuExportScreenshots As System.Windows.Forms.MenuItem
+    Friend WithEvents dlgExport As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents mnuClearCommands As System.Windows.Forms.MenuItem
+End Class

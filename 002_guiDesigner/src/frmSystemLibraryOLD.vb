@@ -1,0 +1,6 @@
+''' <summary>
+''' All controls and layout are set up in InitializeComponent.
+''' </summary>
+Friend Class frmSystemLibraryOLD
+
+End Class
