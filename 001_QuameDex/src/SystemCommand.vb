@@ -64,6 +64,14 @@
     ''' </summary>
     ''' <remarks></remarks>
     Private m_FolderName As String
+    ''' <summary>
+    ''' The SystemLibrary object that represents the system the Command belongs to.
+    ''' </summary>
+    Private m_SystemLib As SystemLibrary
+    ''' <summary>
+    ''' The data elements whose values are put into the Command's value.
+    ''' </summary>
+    Private m_Elements As New List(Of SystemCommandElement)
 
     ''' <summary>
     ''' Handlers get the object and its previous name. The new name is read from the object itself.
@@ -318,6 +326,30 @@
             m_System = value
         End Set
     End Property
+    ''' <summary>
+    ''' The SystemLibrary object that represents the system the Command belongs to.
+    ''' </summary>
+    <System.ComponentModel.Category("Command"), System.ComponentModel.Browsable(False), System.ComponentModel.Description("The system the command is assigned to.")> _
+    Public Property SystemLibrary() As SystemLibrary
+        Get
+            Return m_SystemLib
+        End Get
+        Set(ByVal value As SystemLibrary)
+            m_SystemLib = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' The data elements whose values are put into the Command's value.
+    ''' </summary>
+    <System.ComponentModel.Category("Command"), System.ComponentModel.Browsable(False), System.ComponentModel.Description("The data elements that make up the command.")> _
+    Public Property DataElements() As List(Of SystemCommandElement)
+        Get
+            Return m_Elements
+        End Get
+        Set(ByVal value As List(Of SystemCommandElement))
+            m_Elements = value
+        End Set
+    End Property
 
     ''' <summary>
     ''' Returns -1 if this Command is less than the passed Command.
@@ -358,6 +390,9 @@
         Me.System = Nothing
         Dim currentFolder As String = Me.FolderName
         Me.FolderName = Nothing
+        ' The library is kept out of the copy as well, and both objects share it afterwards.
+        Dim currentSystemLibrary As SystemLibrary = Me.SystemLibrary
+        Me.SystemLibrary = Nothing
         CmdFormat.Serialize(MemStream, Me)
         ' Rewind so Deserialize reads from the start of what was just written.
         MemStream.Position = 0
@@ -368,6 +403,8 @@
         Me.System = currentSystem
         newCommand.FolderName = currentFolder
         Me.FolderName = currentFolder
+        newCommand.SystemLibrary = currentSystemLibrary
+        Me.SystemLibrary = currentSystemLibrary
         Return newCommand
     End Function
 

@@ -51,6 +51,13 @@
     Private m_FolderName As String
 
     ''' <summary>
+    ''' List holds a list join number; Disabled (0) means the feedback fills no list.
+    ''' </summary>
+    Public Enum ListType
+        Disabled = 0
+    End Enum
+
+    ''' <summary>
     ''' Handlers get the feedback and its previous name. The new name is read from the object
     ''' itself.
     ''' </summary>

@@ -31,8 +31,13 @@ Public Class SystemFeedbackElement
         ''' value only.
         ''' </summary>
         Value = 0
+        ' AssignToToken and AssignFromToken are the names the token manager reads for the two
+        ' types that set a token. Hidden from property grids; declared in this order so that
+        ' ToString still gives Token and Both.
+        <Browsable(False)> AssignToToken = 1
         Token = 1
         Both = 2
+        <Browsable(False)> AssignFromToken = 2
     End Enum
 
     ''' <summary>Which hex mode is being used.</summary>
