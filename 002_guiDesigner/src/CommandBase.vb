@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Commands keep no page reference; Undo and Redo act on whichever page they are given.
 ''' </summary>
-Friend MustInherit Class CommandBase
+Public MustInherit Class CommandBase
 	Public UndoName As String
 
 	Public MustOverride Sub Undo(ByVal page As Page)

@@ -30,6 +30,7 @@ Friend Class CommandDelete
 			' appending at the end.
 			If index >= 0 AndAlso index <= page.Order.Count Then
 				page.Order.Insert(index, go)
+				If TypeOf go Is GUISubpage Then page.SubpageReferenceChanged(go, True)
 				'here we fix the problem when an image is resized on undo or redo
 				go.UpdateAdornerLayerManually()
 				go.ObjSelected = True
@@ -58,6 +59,7 @@ Friend Class CommandDelete
 
 			If InList Then
 				page.Order.RemoveAt(n)
+				If TypeOf go Is GUISubpage Then page.SubpageReferenceChanged(go, False)
 			End If
 		Next
 	End Sub

@@ -139,7 +139,7 @@ Module CommonCode
         Dim ptArr As Point() = New Point(2) {New Point(x, y), New Point((x + w), y), New Point(x, y + h)}
         Return ptArr
     End Function
-    Function GetPatternedFiles(ByVal path As String, ByVal patterns() As String) As List(Of String)
+    Function GetPatternedFiles(ByVal path As String, ByVal ParamArray patterns() As String) As List(Of String)
         Dim list As New List(Of String)()
         Dim filesFound() As String
         ' Each pattern is searched separately in the top folder only. A file matching two patterns

@@ -320,6 +320,7 @@ Partial Public Class PageForm
                         Dim o = go.Clone
                         o.OwnerPage = OwnerPage
                         CType(OwnerPage, Page).Order.Add(o)
+                        CType(OwnerPage, Page).JoinObject(o)
                         ' Each added object gets the highest z-index, so the group stacks above
                         ' existing objects in its own order.
                         System.Windows.Controls.Panel.SetZIndex(o, CType(OwnerPage, Page).Order.Count - 1)

@@ -54,7 +54,7 @@ Partial Class PageForm
         MyBase.DefWndProc(m)
     End Sub
 
-    Private Sub PageForm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PageForm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
         'generates LostFocus() event
         frmMain.ActiveControl = Nothing
 
@@ -86,7 +86,7 @@ Partial Class PageForm
         End Try
     End Sub
 
-    Public Sub PageForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub PageForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.SuspendLayout()
         ' Centre within the client area, e.g. client width 1000 and control width 800 gives Left
         ' 100. AutoScrollPosition is zero or negative, so adding it moves the control with the
@@ -264,14 +264,14 @@ Partial Class PageForm
         Return MyBase.ProcessKeyEventArgs(m)
     End Function
 
-    Private Sub PageForm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub PageForm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Space Then
             spaceDown = True
             ElementHost1.Cursor = PanCursor
         End If
     End Sub
 
-    Private Sub PageForm_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub PageForm_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.Space Then
             spaceDown = False
         ElseIf e.KeyCode = Keys.OemPlus Then 'Plus key handler

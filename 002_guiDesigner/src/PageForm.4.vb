@@ -370,7 +370,7 @@ processDK:
 
     End Sub
 
-    Private Sub PageForm_Closing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub PageForm_Closing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ClearSelection()
         AssigningText = False
         AssigningCustomJoin = False

@@ -189,7 +189,7 @@ Partial Class PageForm
                     ElseIf frmMain.CurrentTool = "list" Then
                         ' GUIList takes integer points, and CInt rounds halves to even: 10.5
                         ' becomes 10 and 11.5 becomes 12.
-                        Dim newList As New GUIList(New Drawing.Point(CInt(m_SelectionStart.X), CInt(m_SelectionStart.Y)), New Drawing.Point(CInt(m_SelectionEnd.X), CInt(m_SelectionEnd.Y)), 0, OwnerPage.GetProject)
+                        Dim newList As New GUIList(New System.Drawing.Point(CInt(m_SelectionStart.X), CInt(m_SelectionStart.Y)), New System.Drawing.Point(CInt(m_SelectionEnd.X), CInt(m_SelectionEnd.Y)), 0, OwnerPage.GetProject)
                         OwnerPage.AddList(newList, False)
                         newList.ObjSelected = True
                         ObjectLastClicked = newList
@@ -265,13 +265,13 @@ Partial Class PageForm
         ElseIf e.ChangedButton = MouseButton.Right And Not m_MouseDown Then
             ' The hit test uses loc in page coordinates, and the menu is shown at loc3 in form
             ' client coordinates.
-            Dim loc As New Drawing.Point(CInt(e.GetPosition(OwnerPage.WPF).X), CInt(e.GetPosition(OwnerPage.WPF).Y))
-            Dim loc3 As Drawing.Point = PointToClient(System.Windows.Forms.Control.MousePosition)
+            Dim loc As New System.Drawing.Point(CInt(e.GetPosition(OwnerPage.WPF).X), CInt(e.GetPosition(OwnerPage.WPF).Y))
+            Dim loc3 As System.Drawing.Point = PointToClient(System.Windows.Forms.Control.MousePosition)
 
             ' When the window-relative X is exactly 0, the hit point becomes ObjectLastClicked's
             ' position, so this path relies on ObjectLastClicked being set.
             If e.GetPosition(Nothing).X = 0 Then
-                loc = New Drawing.Point(CInt(ObjectLastClicked.X), CInt(ObjectLastClicked.Y))
+                loc = New System.Drawing.Point(CInt(ObjectLastClicked.X), CInt(ObjectLastClicked.Y))
             End If
 
             ' HitTestFound fills this list, so results from the previous right click must be

@@ -12,10 +12,8 @@ Partial Public Class PageForm
 
     Private m_SelectionRect As System.Windows.Shapes.Rectangle
 
-    Public Property OwnerPage As Object
-    Public Property ObjectLastClicked As Object
 
-    Public Sub PageForm_DoubleClick(sender As Object, e As EventArgs)
+    Public Sub PageForm_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
         ' Double-click opens properties only with the arrow tool; m_MouseDown is cleared so the
         ' click does not leave a drag-selection in progress.
         If frmMain.CurrentTool = "arrow" Then

@@ -209,10 +209,10 @@ Partial Public Class Project
                 Saved = deserializedProject.Saved
 
                 m_Themes = deserializedProject.ThemeList
-                For Each theme In ThemeList
+                For Each aTheme In ThemeList
                     ' Restored themes have Project set back to Me so they refer to this instance
                     ' and not the deserialized copy.
-                    theme.Project = Me
+                    aTheme.Project = Me
                 Next
 
                 Me("portrait") = deserializedProject("portrait")

@@ -57,6 +57,8 @@ Partial Public Class SliderProperties
     Private m_Slider As GUISlider
     Private m_PreviewSlider As GUISlider
     Private m_Initialized As Boolean = False
+    ' The indicator state shown in the preview: False = Inactive tab, True = Active tab.
+    Private m_SliderState As Boolean = False
 
     ''' <summary>
     ''' Every control field stays Nothing until InitializeComponent has run, so any code reading the

@@ -30,7 +30,7 @@ Public Class frmCommandWizard
         Return Nothing
     End Function
 
-    Public aSystem As QuameDex.SystemClass
+    Public aSystem As QuameDex.JSONSystem
     Public aCommand As SystemCommand
     Public SelectedCommand As SystemCommand
     ''' <summary>
@@ -107,7 +107,7 @@ Public Class frmCommandWizard
         ElseIf tabPages.SelectedTab Is page4 Then
             ' The user may edit the substituted value on page 4, so the box text is final.
             aCommand.Value = txtValue.Text
-            aCommand.System = aSystem
+            aCommand.System = aSystem.Name
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
@@ -260,7 +260,7 @@ Public Class frmCommandWizard
         cboSystems.Items.Clear()
         ' Systems are listed and matched by ToString. cboSystems_SelectedIndexChanged resolves
         ' them back through the same string.
-        For Each sys As SystemClass In currentProject.SystemList
+        For Each sys As JSONSystem In currentProject.SystemList
             cboSystems.Items.Add(sys.ToString)
         Next
         If aSystem IsNot Nothing Then

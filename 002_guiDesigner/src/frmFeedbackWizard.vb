@@ -6,7 +6,7 @@ Imports QuameDex
 ''' </summary>
 Public Class frmFeedbackWizard
     Dim theSystems As New List(Of SystemLibrary)
-    Public aSystem As SystemClass
+    Public aSystem As JSONSystem
     Public aFeedback As SystemFeedback
     Public SelectedFeedback As SystemFeedback
     Dim elementNum As Integer = 0
@@ -113,7 +113,7 @@ Public Class frmFeedbackWizard
 
 
             ' The target system is taken only at finish, from the last combo selection.
-            aFeedback.System = aSystem
+            aFeedback.System = aSystem.Name
             Me.DialogResult = DialogResult.OK
             Me.Close()
         End If
@@ -269,7 +269,7 @@ Public Class frmFeedbackWizard
         End If
 
         cboSystems.Items.Clear()
-        For Each system As SystemClass In currentProject.SystemList
+        For Each system As JSONSystem In currentProject.SystemList
             cboSystems.Items.Add(system.ToString)
         Next
 

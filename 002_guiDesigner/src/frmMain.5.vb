@@ -297,7 +297,7 @@ Partial Public Class frmMain
         My.Settings.DisplayJoins = mnuDisplayJoins.Checked
 
         ' The setting applies to all projects, so visible pages of every open project are redrawn.
-        For Each OpenProject In projectArray
+        For Each OpenProject As Project In projectArray
             OpenProject.RedrawVisiblePages()
         Next
     End Sub

@@ -379,7 +379,7 @@ Partial Public Class frmMain
         FormTags.RefreshTags()
     End Sub
 
-    Private Sub btnTokenManager_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnTokenManager_Click(sender As System.Object, e As System.EventArgs) Handles mnuGlobalToken.Click
         dockMan.SetDockVisibility(FormTokenManager, Not dockMan.GetDockVisibility(FormTokenManager))
         FormTokenManager.RefreshTokenList()
     End Sub

@@ -197,7 +197,7 @@ Partial Public Class frmMain
         'SOUNDS
         For Each s As Sound In CommonCode.currentProject.SoundList
             If s.FileName <> "" Then
-                filesToObfuscate.Add("sound|" & s.Path(CommonCode.currentProject.ImagePath.FullName))
+                filesToObfuscate.Add("sound|" & s(CommonCode.currentProject.ImagePath.FullName & "\"))
             End If
         Next s
 

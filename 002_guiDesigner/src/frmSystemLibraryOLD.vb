@@ -1,6 +1,6 @@
 ''' <summary>
 ''' All controls and layout are set up in InitializeComponent.
 ''' </summary>
-Friend Class frmSystemLibraryOLD
+Friend Class frmSystemLibrary
 
 End Class
