@@ -224,6 +224,8 @@ Partial Public Class GUIObject
     Public Sub New()
         InitializeComponent()
         TagIndicator = CType(Resources("TagIndicator"), Image)
+        ' New objects follow the view setting; the box shows once the object is on a page.
+        m_DrawBoundingBox = My.Settings.DisplayBoundingBox
     End Sub
 
     ''' <summary>

@@ -190,6 +190,7 @@ Public Class GUIText
 
         cloned.Theme = cloneTheme
         Theme = cloneTheme
+        cloned.RedrawText()
 
         OwnerPage = ownerCloned
         cloned.OwnerPage = ownerCloned

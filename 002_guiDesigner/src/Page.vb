@@ -585,18 +585,20 @@ Public Class Page
         Dim projNode As TreeNodeAdv = frmMain.FindNodeByName(m_Project.FullName, Nothing)
         If added Then
             If Not m_SubpageList.Contains(sgo) Then m_SubpageList.Add(sgo)
-            Dim tNode As TreeNodeAdv = frmMain.FindNode(m_Orientation, frmMain.FindNode(m_Name, projNode))
+            Dim pgNode As TreeNodeAdv = frmMain.FindNode(m_Name, projNode)
+            If pgNode Is Nothing Then Exit Sub
+            Dim tNode As TreeNodeAdv = frmMain.FindNode(m_Orientation, pgNode)
             If tNode Is Nothing Then Exit Sub
             Dim newNode As New TreeNodeAdv(sgo.Subpage.Name & " (join:" & sgo.Join & ", left:" & sgo.X & ", top:" & sgo.Y & ")")
             newNode.Tag = sgo.Subpage.Name
-            newNode.OpenImgIndex = 5
-            newNode.ClosedImgIndex = 5
-            newNode.NoChildrenImgIndex = 5
+            newNode.OpenImgIndex = If(sgo.Visible, 5, 6)
+            newNode.ClosedImgIndex = newNode.OpenImgIndex
+            newNode.NoChildrenImgIndex = newNode.OpenImgIndex
             tNode.Nodes.Add(newNode)
         Else
             m_SubpageList.Remove(sgo)
             For Each fNode As TreeNodeAdv In frmMain.FindNodesByName(sgo.Subpage.Name, projNode)
-                If fNode.Level = 4 AndAlso fNode.Parent.Text = m_Orientation AndAlso fNode.Parent.Parent.Text = m_Name Then
+                If fNode.Parent.Text = m_Orientation AndAlso fNode.Parent.Parent.Text = m_Name Then
                     fNode.Remove()
                 End If
             Next
@@ -727,7 +729,13 @@ Public Class Page
                     obj.Y += top
                     obj.Height = h
                 End If
-                ContainObject(obj)
+                ' Inside the page, an edge stops at the page's edge.
+                If Not My.Settings.AllowOutsideBounds Then
+                    If obj.X < 0 Then obj.Width = Math.Max(0, obj.Width + obj.X) : obj.X = 0
+                    If obj.Y < 0 Then obj.Height = Math.Max(0, obj.Height + obj.Y) : obj.Y = 0
+                    If obj.X + obj.Width > m_Width Then obj.Width = Math.Max(0, m_Width - obj.X)
+                    If obj.Y + obj.Height > m_Height Then obj.Height = Math.Max(0, m_Height - obj.Y)
+                End If
                 obj.UpdateUI()
                 m_ObjectChanged = True
             End If

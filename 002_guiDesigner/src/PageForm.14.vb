@@ -71,7 +71,8 @@ Partial Public Class PageForm
                 MsgBox("A page or subpage with the same name already exists in this project.")
                 Exit Sub
             End If
-            frmMain.FindNode(oldName, Nothing).Text = sp.Name
+            ' The subpage's node and the nodes of its references carry the name.
+            frmMain.UpdateProjectTree()
         End If
         sp.Width = edited.Width
         sp.Height = edited.Height
@@ -180,6 +181,9 @@ Partial Public Class PageForm
         sgo.Visible = Not sgo.Visible
         mnuSubpageVisible.Checked = sgo.Visible
         sgo.UpdateUI()
+        ' The reference's tree node shows whether it is visible.
+        CType(OwnerPage, Page).SubpageReferenceChanged(sgo, False)
+        CType(OwnerPage, Page).SubpageReferenceChanged(sgo, True)
         cmd.NewState(sgo)
         CType(OwnerPage, Page).AddCommandToHistory(cmd, If(sgo.Visible, "Show Subpage", "Hide Subpage"))
         UpdateAll()
