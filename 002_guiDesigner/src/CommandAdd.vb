@@ -38,9 +38,9 @@ Friend Class CommandAdd
 
 				'remove the corresponding node from the project tree
 				For Each fNode In frmMain.FindNodesByName(sgo.Subpage.Name, frmMain.FindNodeByName(currentProject.FullName, Nothing))
-					' Only a level-4 node under this page's orientation and name is removed, so a
+					' Only a reference node (level 4, deeper in a folder) under this page's orientation and name is removed, so a
 					' same-named subpage on another page keeps its tree node.
-					If fNode.Level = 4 And fNode.Parent.Text = page.Orientation And fNode.Parent.Parent.Text = page.Name Then
+					If fNode.Level >= 4 And fNode.Parent.Text = page.Orientation And fNode.Parent.Parent.Text = page.Name Then
 						fNode.Remove()
 						frmMain.treeProjects.Refresh()
 					End If

@@ -83,7 +83,7 @@ Public Class GUISlider
         End Set
     End Property
     ''' <summary>
-    ''' How the indicator text shows the value: "decimal", or "hex" / "hexstring" in hexadecimal.
+    ''' How the indicator text shows the value: "decimal", or "hex" / "hexs" in hexadecimal.
     ''' </summary>
     Public Property Units As String
         Get

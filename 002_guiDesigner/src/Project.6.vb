@@ -103,6 +103,18 @@ Partial Public Class Project
         End Set
     End Property
 
+    ''' <summary>
+    ''' How the viewer places the pages on its screen: 0 scales to fit, 1-7 anchor as autoPosition.
+    ''' </summary>
+    Public Property ScreenPositioning As Integer
+        Get
+            Return m_ScreenPositioning
+        End Get
+        Set(value As Integer)
+            m_ScreenPositioning = value
+        End Set
+    End Property
+
     Public Property ImagePath As DirectoryInfo
         Get
             Return m_ImagePath

@@ -136,6 +136,7 @@ Partial Public Class frmMain
                 mnuDisplayJoins.Checked = My.Settings.DisplayJoins
                 mnuDisplayCommands.Checked = My.Settings.DisplayCommands
                 mnuWebImages.Checked = My.Settings.WebImages
+                mnuDisplayBoundingBox.Checked = My.Settings.DisplayBoundingBox
                 ' A saved Minimized state is ignored so the designer never starts hidden in the
                 ' taskbar.
                 If My.Settings.WindowState <> FormWindowState.Minimized Then Me.WindowState = My.Settings.WindowState

@@ -363,7 +363,7 @@ Partial Public Class frmMain
 
     Private Sub ClearAllSerialJoins(ByVal aObj As Object)
         If TypeOf aObj Is GUIButton Then
-            aObj.SerialJoin = 0
+            aObj.SerialJoin(False) = 0 : aObj.SerialJoin(True) = 0
         ElseIf TypeOf aObj Is GUIText Then
             aObj.Join = 0
         End If

@@ -204,6 +204,7 @@ Partial Public Class frmMain
             dlg.txtImageDir.Text = "same location as project file."
         End If
         dlg.chkDebugMode.Checked = (proj.DebugMode <> 0)
+        dlg.cboPositioning.SelectedIndex = proj.ScreenPositioning
         If dlg.ShowDialog(Me) <> DialogResult.OK Then Return False
 
         If dlg.txtName.Text.Trim <> proj.Name AndAlso Not proj.Rename(dlg.txtName.Text) Then
@@ -220,6 +221,7 @@ Partial Public Class frmMain
             If pg.IsOpen Then pg.UpdateUI()
         Next
         proj.DebugMode = dlg.chkDebugMode.Checked
+        proj.ScreenPositioning = dlg.cboPositioning.SelectedIndex
         proj.SaveSnapshot("Project Properties")
         Dim node As TreeNodeAdv = FindNodeByName(proj.FullName, Nothing)
         If node IsNot Nothing Then node.Text = proj.Name
