@@ -139,7 +139,6 @@ Partial Class frmPrefs
         Me.txtUndoLimit.Name = "txtUndoLimit"
         Me.txtUndoLimit.Size = New System.Drawing.Size(47, 20)
         Me.txtUndoLimit.TabIndex = 11
-        Me.txtUndoLimit.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'chkAllowOutsideBounds
         '

@@ -117,10 +117,6 @@ Public Class frmSystemManager
         If e.Node.Tag IsNot Nothing Then EditItem(e.Node.Tag)
     End Sub
 
-    Private Sub treeSystems_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles treeSystems.NodeMouseClick
-        treeSystems.SelectedNode = e.Node
-    End Sub
-
     Private Sub treeSystems_KeyDown(sender As Object, e As KeyEventArgs) Handles treeSystems.KeyDown
         If e.KeyCode = Keys.Delete Then btnDelete.PerformClick()
         If e.KeyCode = Keys.Enter Then btnEdit.PerformClick()
