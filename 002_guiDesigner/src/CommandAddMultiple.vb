@@ -31,6 +31,7 @@ Friend Class CommandAddMultiple
 			If index >= 0 AndAlso index <= page.Order.Count Then
 				page.Order.Insert(index, go)
 				Panel.SetZIndex(go, index)
+				If TypeOf go Is GUISubpage Then page.SubpageReferenceChanged(go, True)
 				'here we fix the problem when an image is resized on undo or redo
 				go.UpdateAdornerLayerManually()
 				go.ObjSelected = True
@@ -59,6 +60,7 @@ Friend Class CommandAddMultiple
 
 			If InList Then
 				page.Order.RemoveAt(n)
+				If TypeOf go Is GUISubpage Then page.SubpageReferenceChanged(go, False)
 			End If
 		Next
 	End Sub

@@ -28,7 +28,7 @@ Public Class GUIList
     Private m_PreviewData As String = ""
     Private m_PreviewValue As Integer
     Private m_TestMode As Boolean
-    ' Subpages are found again by name when the list is copied, so only the names are written.
+    ' Clone hands the copy the same subpages, so only their names are written.
     Private m_HeaderSubpage, m_TitleSubpage, m_ContentSubpage, m_FooterSubpage As Subpage
     Private m_HeaderSubpageName As String = ""
     Private m_TitleSubpageName As String = ""

@@ -387,7 +387,8 @@ Public Class Page
     Private Sub JoinElement(ByVal element As System.Windows.UIElement, ByVal join As Boolean)
         If join Then
             AddHandler element.MouseDown, AddressOf m_Form.GUIObject_MouseDown
-            AddHandler element.MouseMove, AddressOf m_Form.GUIObject_MouseMove
+            ' Moves over an object bubble up to the canvas, so only the canvas takes them, once.
+            If element Is m_WPF Then AddHandler element.MouseMove, AddressOf m_Form.GUIObject_MouseMove
             AddHandler element.MouseUp, AddressOf m_Form.GUIObject_MouseUp
             AddHandler element.DragEnter, AddressOf m_Form.PageForm_DragEnter
             AddHandler element.DragOver, AddressOf m_Form.PageForm_DragOver
@@ -423,6 +424,7 @@ Public Class Page
         Next
         ApplyZoom()
         RedrawPageBackground()
+        m_PageNeedsRedrawing = False
         m_WPF.InvalidateArrange()
         If refreshForm AndAlso m_Form IsNot Nothing Then m_Form.Refresh()
     End Sub
@@ -657,6 +659,8 @@ Public Class Page
         Dim pasted As Boolean = False
         For Each copied As GUIObject In frmMain.CopiedObjects
             Dim obj As GUIObject = copied.Clone
+            ' The undo commands find objects by ID, so each pasted object gets its own.
+            obj.ID = Guid.NewGuid.ToString
             If TypeOf obj Is GUISubpage Then
                 If Not m_PageType OrElse GetSubpage(CType(obj, GUISubpage).Subpage.Name) IsNot Nothing Then Continue For
             End If
@@ -850,7 +854,8 @@ Public Class Page
     ''' </summary>
     Public Sub AddCommandToHistory(ByVal command As CommandBase, ByVal undoName As String)
         m_Project.Saved = False
-        If My.Settings.DisableUndo Then Exit Sub
+        ' With undo disabled the history is dropped, as the Disable Undo menu warns.
+        If My.Settings.DisableUndo Then ClearUndo() : Exit Sub
         command.UndoName = undoName
         m_UndoList.RemoveRange(m_UndoPosition, m_UndoList.Count - m_UndoPosition)
         m_UndoNames.RemoveRange(m_UndoPosition, m_UndoNames.Count - m_UndoPosition)
@@ -879,6 +884,8 @@ Public Class Page
     End Sub
 
     Private Sub AfterUndoRedo()
+        ' Undo and redo put clones in the objects' places, so the subpage list is read again.
+        m_SubpageList = m_WPF.GraphicsList.OfType(Of GUISubpage)().ToList()
         JoinAllObjects()
         m_WPF.InvalidateArrange()
         m_Project.Saved = False
@@ -924,8 +931,8 @@ Public Class Page
 
 #Region "Copies"
     ''' <summary>
-    ''' A copy sharing the objects, project and window, with its own gesture, timer and subpage
-    ''' lists, so edits to those lists on either do not reach the other.
+    ''' A copy sharing the objects, project and window, with its own copies of the gestures, so
+    ''' the gesture manager can keep the gestures as they were before an edit.
     ''' </summary>
     Public Function Clone() As Page
         Dim p As Page = ShallowClone()
@@ -933,8 +940,6 @@ Public Class Page
         For Each g As QuameDex.Gesture In m_Gestures
             p.m_Gestures.Add(g.Clone)
         Next
-        p.m_Timers = New List(Of PageTimer)(m_Timers)
-        p.m_SubpageList = New List(Of GUISubpage)(m_SubpageList)
         Return p
     End Function
 

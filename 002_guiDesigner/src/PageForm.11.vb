@@ -402,7 +402,8 @@ Partial Public Class PageForm
             Dim node As Tools.TreeNodeAdv = CType(e.Data.GetData(GetType(Tools.TreeNodeAdv)), Tools.TreeNodeAdv)
             ' A subpage node is accepted only when PageType is set, the subpage exists in the
             ' current project and this page does not already hold it.
-            If node.Tag = "subpage" Then
+            ' Equals, as a theme library category node carries its Project in Tag.
+            If Equals(node.Tag, "subpage") Then
                 If Not OwnerPage.PageType Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
                 Dim parentPage As Page = CType(OwnerPage, Page)
                 Dim vdPage As Subpage = CommonCode.currentProject.GetSubpage(node.Text)
@@ -410,7 +411,7 @@ Partial Public Class PageForm
                 If Not parentPage.GetSubpage(vdPage.Name) Is Nothing Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
                 If Not parentPage.GetProject() Is CommonCode.currentProject Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
                 e.Effects = System.Windows.DragDropEffects.Link
-            ElseIf node.Tag = "treeLocalThemes" Or TypeOf node.Tag Is Project Then
+            ElseIf Equals(node.Tag, "treeLocalThemes") Or TypeOf node.Tag Is Project Then
                 e.Effects = System.Windows.DragDropEffects.Link
             Else
                 e.Effects = System.Windows.DragDropEffects.None

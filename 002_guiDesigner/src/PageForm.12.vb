@@ -6,7 +6,7 @@ Partial Public Class PageForm
             'Moving a subpage from within a project onto a page
             Dim tn As Syncfusion.Windows.Forms.Tools.TreeNodeAdv = CType(e.Data.GetData(GetType(Syncfusion.Windows.Forms.Tools.TreeNodeAdv)), Syncfusion.Windows.Forms.Tools.TreeNodeAdv) 'Get the dragged object
             ' Only nodes tagged "subpage" can be placed. Other project tree nodes are ignored.
-            If tn.Tag <> "subpage" Then Exit Sub
+            If Not Equals(tn.Tag, "subpage") Then Exit Sub
             ' Clears the selection so only the new subpage ends up selected.
             CType(OwnerPage, Page).SelectAll(False)
 
@@ -318,6 +318,9 @@ Partial Public Class PageForm
                         ' Adds a clone, so the library group's own objects stay in the library
                         ' project.
                         Dim o = go.Clone
+                        ' The undo commands find objects by ID, so a group dropped twice must not
+                        ' share them.
+                        o.ID = Guid.NewGuid.ToString
                         o.OwnerPage = OwnerPage
                         CType(OwnerPage, Page).Order.Add(o)
                         CType(OwnerPage, Page).JoinObject(o)

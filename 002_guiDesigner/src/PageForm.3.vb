@@ -246,6 +246,8 @@ Partial Class PageForm
 
     ' The hosting WPF control will call this function when it receives an unhandled keyboard message.
     Function HwndSourceHook(ByVal hwnd As IntPtr, ByVal msg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr, ByRef handled As Boolean) As IntPtr
+        ' The hook sees every message of the canvas's window; only WM_KEYFIRST to WM_KEYLAST are keys.
+        If msg < &H100 OrElse msg > &H109 Then Return IntPtr.Zero
 
         Dim m As New System.Windows.Forms.Message()
         m.LParam = lParam

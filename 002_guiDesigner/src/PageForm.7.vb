@@ -107,7 +107,20 @@ Partial Public Class PageForm
                     End If
 
                 ElseIf frmMain.CurrentTool = "arrow" Then
-
+                    ' Dragging a selected object further than a click moves the whole selection in
+                    ' whole pixels; as with the arrow keys, the moves become one undo step.
+                    m_SelectionEnd = e.GetPosition(OwnerPage.WPF)
+                    Dim dx As Integer = CInt(m_SelectionEnd.X - m_SelectionStart.X)
+                    Dim dy As Integer = CInt(m_SelectionEnd.Y - m_SelectionStart.Y)
+                    If ObjectLastClicked IsNot Nothing AndAlso ObjectLastClicked.ObjSelected AndAlso Not ObjectLastClicked.Locked AndAlso e.LeftButton = Input.MouseButtonState.Pressed AndAlso (m_SaveAfterMove Or Math.Abs(dx) >= m_StartMoveAmount Or Math.Abs(dy) >= m_StartMoveAmount) Then
+                        ResetTimer()
+                        If Not m_SaveAfterMove Then
+                            m_Command = New CommandChangeState(CType(OwnerPage, Page))
+                            m_SaveAfterMove = True
+                        End If
+                        OwnerPage.MoveAllSelected(dx, dy)
+                        m_SelectionStart = New System.Windows.Point(m_SelectionStart.X + dx, m_SelectionStart.Y + dy)
+                    End If
                 End If
             End If
 

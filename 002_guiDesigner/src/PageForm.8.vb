@@ -72,6 +72,8 @@ Partial Public Class PageForm
                     End If
                 Next
             ElseIf frmMain.CurrentTool = "arrow" Then
+                ' A mouse drag of the selection is recorded when the button is released.
+                If m_SaveAfterMove Then savestateTimer_Tick(savestateTimer, EventArgs.Empty)
             ElseIf (frmMain.CurrentTool = "assigndigital" Or frmMain.CurrentTool = "assignanalog" Or frmMain.CurrentTool = "assignserial" Or frmMain.CurrentTool = "assigntext" Or frmMain.CurrentTool = "assigntheme" Or frmMain.CurrentTool = "assignoverlayimage") And Not ObjectLastClicked Is Nothing Then
                 ' The snapshot is taken before any assignment so undo restores the old values. If
                 ' the clicked type matches no branch below, the entry still records an unchanged

@@ -776,6 +776,18 @@ Partial Public Class Project
             Next
         End If
 
+        ' add folders, so that empty ones are kept too
+        If FolderList.Count Then
+            If xmlProj.SelectSingleNode("//folders") Is Nothing Then
+                xmlProj.SelectSingleNode("/gui").AppendChild(xmlProj.CreateElement("folders"))
+            End If
+            For Each folderItem As Folder In FolderList
+                Dim folderNode As XmlElement = xmlProj.CreateElement("folder")
+                folderNode.InnerText = folderItem.Name
+                xmlProj.SelectSingleNode("//folders").AppendChild(folderNode)
+            Next
+        End If
+
         ' add each page
         For Each pageObject As Page In PageList
             Dim pageNode As XmlElement = Nothing
@@ -856,6 +868,7 @@ Partial Public Class Project
             subpageNode.SetAttribute("w", subpageObject.Width)
             subpageNode.SetAttribute("h", subpageObject.Height)
             subpageNode.SetAttribute("clip", CommonCode.BooleanToInt(subpageObject.Clip))
+            subpageNode.SetAttribute("tags", subpageObject.Tags)
             If Not subpageObject.Theme Is Nothing Then subpageNode.SetAttribute("t", subpageObject.Theme.Name)
             xmlProj.SelectSingleNode("//gui").AppendChild(subpageNode)
 

@@ -493,7 +493,9 @@ Partial Public Class Project
                     pt.SetAttribute("offsetY", s.OffsetY(False))
                     node.AppendChild(pt)
                 End If
-                If s.Zoom Then
+                ' The loader reads a zoom only with both indicators shown.
+                Dim zoomed As Boolean = s.Zoom And Not s.Hide(False) And Not s.Hide(True)
+                If zoomed Then
                     Dim ptActive As XmlElement = xmlDoc.CreateElement("indicator")
                     ptActive.SetAttribute("state", "1")
                     ptActive.SetAttribute("zoom", s.ZoomAmount.ToString(CultureInfo.InvariantCulture))
@@ -507,7 +509,7 @@ Partial Public Class Project
                     node.AppendChild(ptActive)
                 End If
                 If Not s.Hide(False) Then AddLocalFile(imageFiles, s.IndicatorImagePath(False))
-                If Not s.Hide(True) And Not s.Zoom Then AddLocalFile(imageFiles, s.IndicatorImagePath(True))
+                If Not s.Hide(True) And Not zoomed Then AddLocalFile(imageFiles, s.IndicatorImagePath(True))
 
             ElseIf TypeOf obj Is GUIGauge Then
                 Dim g As GUIGauge = CType(obj, GUIGauge)
@@ -530,6 +532,18 @@ Partial Public Class Project
                 If l.EndCommand IsNot Nothing Then node.SetAttribute("listEndCmd", l.EndCommand.Name)
                 If l.EndMacro IsNot Nothing Then node.SetAttribute("listEndMacro", l.EndMacro.Name)
                 node.SetAttribute("listEndOffset", l.EndOffset)
+                If l.BGColor <> Nothing Then
+                    ' The loader takes a list's background from the "list" theme its t names.
+                    Dim listTheme As String = "list" & Hex(l.BGColor.ToArgb())
+                    node.SetAttribute("t", listTheme)
+                    If xmlDoc.SelectSingleNode("//themes/theme[@name='." & listTheme & "']") Is Nothing Then
+                        Dim themeNode As XmlElement = xmlDoc.CreateElement("theme")
+                        themeNode.SetAttribute("type", "list")
+                        themeNode.SetAttribute("name", "." & listTheme)
+                        themeNode.AppendChild(xmlDoc.CreateCDataSection("background-color: " & ColorTranslator.ToHtml(Color.FromArgb(l.BGColor.ToArgb())) & ";"))
+                        xmlDoc.SelectSingleNode("//themes").AppendChild(themeNode)
+                    End If
+                End If
                 If l.Scrollbar IsNot Nothing Then
                     Dim sb As XmlElement = xmlDoc.CreateElement("scrollbar")
                     sb.SetAttribute("x", l.Scrollbar.X)

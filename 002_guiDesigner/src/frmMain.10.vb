@@ -63,6 +63,29 @@ Partial Public Class frmMain
         SetTool("assignoverlayimage", btnAssignOverlayImage)
     End Sub
 
+    ''' <summary>
+    ''' Lists the project's themes for the tool beside the drop-down (sliders take gauge themes).
+    ''' The theme checked there is the one the page editor gives a new object of that kind.
+    ''' </summary>
+    Private Sub ToolThemes_DropDownOpening(sender As Object, e As EventArgs) Handles btnButtonToolThemes.DropDownOpening, btnGaugeToolThemes.DropDownOpening, btnSliderToolThemes.DropDownOpening, btnTextToolThemes.DropDownOpening, btnInputToolThemes.DropDownOpening
+        Dim themesButton As ToolStripSplitButton = CType(sender, ToolStripSplitButton)
+        Dim themeType As String = themesButton.Name.Substring(3).Replace("ToolThemes", "").ToLower().Replace("slider", "gauge")
+        Dim checkedName As String = Nothing
+        For Each item As ToolStripMenuItem In themesButton.DropDownItems
+            If item.Checked Then checkedName = item.Text
+        Next
+        themesButton.DropDownItems.Clear()
+        For Each t As Theme In currentProject.ThemeList
+            If t.Type = themeType Then CType(themesButton.DropDownItems.Add(t.Name), ToolStripMenuItem).Checked = (t.Name = checkedName)
+        Next
+    End Sub
+
+    Private Sub ToolThemes_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles btnButtonToolThemes.DropDownItemClicked, btnGaugeToolThemes.DropDownItemClicked, btnSliderToolThemes.DropDownItemClicked, btnTextToolThemes.DropDownItemClicked, btnInputToolThemes.DropDownItemClicked
+        For Each item As ToolStripMenuItem In CType(sender, ToolStripSplitButton).DropDownItems
+            item.Checked = item Is e.ClickedItem
+        Next
+    End Sub
+
 #End Region
 
 #Region "Theme Tree"
@@ -247,7 +270,11 @@ Partial Public Class frmMain
         If dlgOpenProject.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
         Dim xml As New Xml.XmlDocument
-        xml.Load(dlgOpenProject.FileName)
+        If dlgOpenProject.FileName.ToLower.EndsWith(".enc") Then
+            xml.LoadXml(decryptStringAES(File.ReadAllBytes(dlgOpenProject.FileName), AESKey, AESIV).TrimEnd(ChrW(0)))
+        Else
+            xml.Load(dlgOpenProject.FileName)
+        End If
         ' Loaded as a theme library: no progress window, and currentProject stays as it is.
         Dim importProject As New Project(xml, New FileInfo(dlgOpenProject.FileName), True)
         For Each theTheme As Theme In importProject.ThemeList

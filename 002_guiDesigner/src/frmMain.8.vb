@@ -245,18 +245,19 @@ Partial Public Class frmMain
         ' Pages and subpages are matched to the folder by the node's display text.
         Dim folder = treeProjects.SelectedNode.Text
         If MsgBox("Are you sure you want to delete the folder named '" & folder & "' and all it's contents?", MsgBoxStyle.YesNo, "Delete Folder & Contents?") = MsgBoxResult.Yes Then
-            For Each pg In currentProject.PageList
+            For Each pg In currentProject.PageList.FindAll(Function(p) p.Orientation = "portrait")
                 If pg.Folder = folder Then
                     currentProject.DeletePage(pg.Name)
                 End If
             Next
-            For Each ss In currentProject.SubpageList
+            For Each ss In currentProject.SubpageList.ToList
                 If ss.Folder = folder Then
                     currentProject.DeleteSubpage(ss.Name)
                 End If
             Next
             ' The tree node is removed only after the project's pages and subpages in that folder
             ' have been deleted.
+            currentProject.FolderList.Remove(currentProject.GetFolder(folder))
             treeProjects.SelectedNode.Remove()
         End If
     End Sub

@@ -60,9 +60,6 @@ Partial Public Class frmMain
         treeProjects.SelectedNode = node
         My.Settings.RecentProjects.Remove(proj.FullName)
         My.Settings.RecentProjects.Insert(0, proj.FullName)
-        While My.Settings.RecentProjects.Count > 10
-            My.Settings.RecentProjects.RemoveAt(10)
-        End While
         UpdateRecentList()
         ProjectSelected(True)
         timerNodeSort.Start()
@@ -274,7 +271,8 @@ Partial Public Class frmMain
         Next
         Text = If(bSelected, currentProject.GetAppTitle(), AppName)
         UpdateThemeTree()
-        If bSelected Then FormSystemManager.UpdateCommandTree()
+        FormSystemManager.UpdateCommandTree()
+        FormSoundManager.UpdateList()
         For Each plg In PluginList
             plg.ProjectSelected(bSelected)
         Next
@@ -699,8 +697,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Puts new pages or a subpage into the selected folder, shows them in the tree and starts
-    ''' renaming the new node.
+    ''' Puts new pages or a subpage into the selected folder and shows them in the tree.
     ''' </summary>
     Private Sub AddToSelectedFolder(ByVal ParamArray pages() As Page)
         Dim sel As TreeNodeAdv = treeProjects.SelectedNode

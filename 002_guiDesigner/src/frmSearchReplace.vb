@@ -32,6 +32,12 @@ Public Class frmSearchReplace
         Me.cboFind_TextChanged(Nothing, Nothing)
     End Sub
 
+    Private Sub chkSelectAll_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkSelectAll.CheckedChanged
+        For Each chk As CheckBox In New CheckBox() {chkSystemName, chkFolders, chkCommandName, chkCommandValue, chkFeedbackName, chkFeedbackRegex, chkMacroName}
+            chk.Checked = chkSelectAll.Checked
+        Next
+    End Sub
+
     Private Sub frmSearchReplace_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         ' Fires chkRegex_CheckedChanged only when the saved value differs from the unchecked
         ' default.

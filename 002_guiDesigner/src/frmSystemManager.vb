@@ -569,9 +569,6 @@ Public Class frmSystemManager
     Private Sub AddRecent(list As Specialized.StringCollection, text As String)
         list.Remove(text)
         list.Insert(0, text)
-        While list.Count > 10
-            list.RemoveAt(list.Count - 1)
-        End While
     End Sub
 #End Region
 

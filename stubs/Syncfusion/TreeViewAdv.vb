@@ -48,6 +48,7 @@ Namespace Syncfusion.Windows.Forms.Tools
         End Sub
     End Class
 
+    <Serializable()>
     Public Class TreeNodeAdv
         Inherits TreeNode
 
@@ -71,6 +72,11 @@ Namespace Syncfusion.Windows.Forms.Tools
 
         Friend Sub New(tree As TreeViewAdv)
             m_Tree = tree
+        End Sub
+
+        ' A node dragged from the tree onto a page's WPF canvas crosses as serialized data.
+        Protected Sub New(info As Runtime.Serialization.SerializationInfo, context As Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
         End Sub
 
         ''' <summary>The tree the node is in (for the Root, its own tree), or Nothing.</summary>
