@@ -112,6 +112,29 @@ Partial Public Class PageForm
         UpdateAll()
     End Sub
 
+    ''' <summary>
+    ''' Set Theme Style: the theme picked becomes the page's background theme, or the clicked
+    ''' object's theme (buttons take button themes, gauges and sliders gauge themes).
+    ''' </summary>
+    Private Sub mnuThemeStyle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPageTheme.Click, mnuButtonThemeStyle.Click, mnuGaugeThemeStyle.Click, mnuSliderThemeStyle.Click
+        Dim t As Theme = frmMain.PickTheme()
+        If t Is Nothing Then Exit Sub
+        If sender Is mnuPageTheme Then
+            If t.Type <> "background" Then Exit Sub
+            Dim cPageTheme As New CommandChangePageTheme(CType(OwnerPage, Page))
+            OwnerPage.Theme = t
+            OwnerPage.UpdateUI()
+            cPageTheme.NewState(CType(OwnerPage, Page))
+            OwnerPage.AddCommandToHistory(cPageTheme, "Change page theme")
+        ElseIf TypeOf ObjectLastClicked Is GUIButton And t.Type = "button" Or TypeOf ObjectLastClicked Is GUIGauge And t.Type = "gauge" Then
+            Dim cTheme As New CommandApplyTheme(ObjectLastClicked)
+            ObjectLastClicked.Theme = t
+            ObjectLastClicked.UpdateUI()
+            cTheme.NewState(CType(ObjectLastClicked, GUIObject))
+            OwnerPage.AddCommandToHistory(cTheme, "Apply theme")
+        End If
+    End Sub
+
     Private Sub mnuButtonProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuButtonProperties.Click
         If Not TypeOf ObjectLastClicked Is GUIButton Then Exit Sub
         Dim dlg As New ButtonProperties

@@ -41,17 +41,26 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnAssignTheme_Click(sender As Object, e As EventArgs) Handles btnAssignTheme.Click
-        ' The picker lists the project's themes under the same categories as the theme tree.
+        Dim picked As Theme = PickTheme()
+        If picked Is Nothing Then Exit Sub
+        ClickAssignTheme = picked
+        SetTool("assigntheme", btnAssignTheme)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the theme picker over the project's themes, under the same categories as the theme
+    ''' tree. Nothing when cancelled or when no theme was picked.
+    ''' </summary>
+    Public Function PickTheme() As Theme
         Dim picker As New ThemePicker
         For i As Integer = 0 To treeThemes.Nodes.Count - 1
             For Each node As TreeNode In treeThemes.Nodes(i).Nodes
                 picker.treeThemes.Nodes(i).Nodes.Add(node.Text)
             Next
         Next
-        If picker.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-        ClickAssignTheme = currentProject.GetTheme(picker.SelectedTheme)
-        SetTool("assigntheme", btnAssignTheme)
-    End Sub
+        If picker.ShowDialog(Me) <> DialogResult.OK OrElse picker.SelectedTheme Is Nothing Then Return Nothing
+        Return currentProject.GetTheme(picker.SelectedTheme)
+    End Function
 
     Private Sub btnAssignOverlayImage_Click(sender As Object, e As EventArgs) Handles btnAssignOverlayImage.Click
         ' The first button clicked with the tool becomes the template for the following ones.
