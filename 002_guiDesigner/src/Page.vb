@@ -591,11 +591,8 @@ Public Class Page
             If pgNode Is Nothing Then Exit Sub
             Dim tNode As TreeNodeAdv = frmMain.FindNode(m_Orientation, pgNode)
             If tNode Is Nothing Then Exit Sub
-            Dim newNode As New TreeNodeAdv(sgo.Subpage.Name & " (join:" & sgo.Join & ", left:" & sgo.X & ", top:" & sgo.Y & ")")
-            newNode.Tag = sgo.Subpage.Name
-            newNode.OpenImgIndex = If(sgo.Visible, 5, 6)
-            newNode.ClosedImgIndex = newNode.OpenImgIndex
-            newNode.NoChildrenImgIndex = newNode.OpenImgIndex
+            Dim newNode As New TreeNodeAdv
+            frmMain.ShowReference(newNode, sgo)
             tNode.Nodes.Add(newNode)
         Else
             m_SubpageList.Remove(sgo)

@@ -190,14 +190,8 @@ Imports System.Runtime.Serialization.Formatters.Binary
                 m_ButtonActive = New ThemeButton(themeData)
             Case "gauge", "slider"
                 If themeState Then m_Gauge = New ThemeGauge("", themeData) Else m_Gauge = New ThemeGauge(themeData)
-            Case "text"
-                m_Text = New ThemeText(themeData)
-            Case "input"
-                m_Input = New ThemeInput(themeData)
-            Case "background"
-                m_Background = New ThemeBackground(themeData)
-            Case "list"
-                m_List = New ThemeList(themeData)
+            Case Else
+                SetPart(themeData)
         End Select
         SizeFromImage()
     End Sub
@@ -212,6 +206,17 @@ Imports System.Runtime.Serialization.Formatters.Binary
                 If sharedStyle Then m_ButtonActive = New ThemeButton(themeData) Else m_ButtonInactive = New ThemeButton(themeData)
             Case "gauge", "slider"
                 If sharedStyle Then m_Gauge.UpdateActive(themeData) Else m_Gauge.UpdateInactive(themeData)
+            Case Else
+                SetPart(themeData)
+        End Select
+        SizeFromImage()
+    End Sub
+
+    ''' <summary>
+    ''' The part of a text, input, background or list theme, built from its whole style string.
+    ''' </summary>
+    Private Sub SetPart(ByVal themeData As String)
+        Select Case m_Type
             Case "text"
                 m_Text = New ThemeText(themeData)
             Case "input"
@@ -221,7 +226,6 @@ Imports System.Runtime.Serialization.Formatters.Binary
             Case "list"
                 m_List = New ThemeList(themeData)
         End Select
-        SizeFromImage()
     End Sub
 
     ''' <summary>

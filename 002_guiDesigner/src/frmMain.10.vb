@@ -278,14 +278,8 @@ Partial Public Class frmMain
     Private Sub btnImportThemes_Click(sender As Object, e As EventArgs) Handles btnImportThemes.Click, mnuImportThemes.Click
         If dlgOpenProject.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
-        Dim xml As New Xml.XmlDocument
-        If dlgOpenProject.FileName.ToLower.EndsWith(".enc") Then
-            xml.LoadXml(decryptStringAES(File.ReadAllBytes(dlgOpenProject.FileName), AESKey, AESIV).TrimEnd(ChrW(0)))
-        Else
-            xml.Load(dlgOpenProject.FileName)
-        End If
         ' Loaded as a theme library: no progress window, and currentProject stays as it is.
-        Dim importProject As New Project(xml, New FileInfo(dlgOpenProject.FileName), True)
+        Dim importProject As New Project(LoadProjectXml(dlgOpenProject.FileName), New FileInfo(dlgOpenProject.FileName), True)
         For Each theTheme As Theme In importProject.ThemeList
             currentProject.PasteTheme(theTheme, True, False).LibraryProject = Nothing
         Next

@@ -12,6 +12,20 @@ Partial Public Class frmMain
     ''' Opens a .gui file, or an .enc file written by an encrypted save. A project already open is
     ''' only selected. With ShowErrors False a failure is thrown to the caller instead of shown.
     ''' </summary>
+    ''' <summary>
+    ''' The document of a project file; an .enc file is decrypted first.
+    ''' </summary>
+    Private Function LoadProjectXml(ByVal fileName As String) As XmlDocument
+        Dim xml As New XmlDocument
+        If fileName.ToLower.EndsWith(".enc") Then
+            ' The zero padding of the cipher comes back as trailing NULs.
+            xml.LoadXml(decryptStringAES(File.ReadAllBytes(fileName), AESKey, AESIV).TrimEnd(ChrW(0)))
+        Else
+            xml.Load(fileName)
+        End If
+        Return xml
+    End Function
+
     Public Sub OpenProject(ByVal fileName As String, Optional ByVal ShowErrors As Boolean = True)
         Dim fi As New FileInfo(fileName)
         For Each proj As Project In projectArray
@@ -25,14 +39,7 @@ Partial Public Class frmMain
 
         Dim previousProject As Project = currentProject
         Try
-            Dim xml As New XmlDocument
-            If fi.Extension.ToLower = ".enc" Then
-                ' The zero padding of the cipher comes back as trailing NULs.
-                xml.LoadXml(decryptStringAES(File.ReadAllBytes(fi.FullName), AESKey, AESIV).TrimEnd(ChrW(0)))
-            Else
-                xml.Load(fi.FullName)
-            End If
-            Dim newProj As New Project(xml, fi)
+            Dim newProj As New Project(LoadProjectXml(fi.FullName), fi)
             ' The loader has shown its own message when it stopped part way.
             If Not newProj.Opened Then
                 currentProject = previousProject
@@ -449,7 +456,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' A subpage reference node shows its place and join; a hidden one has its own icon.
     ''' </summary>
-    Private Sub ShowReference(ByVal node As TreeNodeAdv, ByVal sgo As GUISubpage)
+    Friend Sub ShowReference(ByVal node As TreeNodeAdv, ByVal sgo As GUISubpage)
         node.Text = sgo.Subpage.Name & " (join:" & sgo.Join & ", left:" & sgo.X & ", top:" & sgo.Y & ")"
         node.Tag = sgo.Subpage.Name
         node.OpenImgIndex = If(sgo.Visible, 5, 6)
