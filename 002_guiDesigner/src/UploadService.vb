@@ -50,7 +50,9 @@ Public Class UploadService
 
         Dim requested As String = ""
         Dim isProject As Boolean = False
+        Dim device As String
         Try
+            device = context.Request.RemoteEndPoint.Address.ToString
             requested = Uri.UnescapeDataString(context.Request.Url.AbsolutePath).TrimStart("/"c)
             isProject = (requested = "" OrElse requested = m_ProjectFile.Name)
             Dim filePath As String = ""
@@ -78,7 +80,7 @@ Public Class UploadService
         End Try
 
         If IsHandleCreated AndAlso Not IsDisposed Then
-            BeginInvoke(New Action(Of String, String, Boolean)(AddressOf FileSent), requested, context.Request.RemoteEndPoint.Address.ToString, isProject)
+            BeginInvoke(New Action(Of String, String, Boolean)(AddressOf FileSent), requested, device, isProject)
         End If
     End Sub
 

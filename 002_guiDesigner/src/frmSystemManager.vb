@@ -359,6 +359,12 @@ Public Class frmSystemManager
         Else
             currentProject.SystemList.Add(newSystem)
         End If
+        For Each cmd As SystemCommand In newSystem.Commands
+            cmd.System = newSystem.Name
+        Next
+        For Each fb As SystemFeedback In newSystem.Feedback
+            fb.System = newSystem.Name
+        Next
         Changed("Add New System")
     End Sub
 
@@ -368,17 +374,17 @@ Public Class frmSystemManager
     ''' </summary>
     Public Sub AppendSystem(newSystem As JSONSystem)
         If currentProject.GetSystem(newSystem.Name) Is Nothing Then
-            currentProject.SystemList.Add(newSystem)
-        Else
-            For Each cmd As SystemCommand In newSystem.Commands
-                cmd.System = newSystem.Name
-                PutCommand(cmd, True)
-            Next
-            For Each fb As SystemFeedback In newSystem.Feedback
-                fb.System = newSystem.Name
-                PutFeedback(fb, True)
-            Next
+            AddSystem(newSystem)
+            Return
         End If
+        For Each cmd As SystemCommand In newSystem.Commands
+            cmd.System = newSystem.Name
+            PutCommand(cmd, True)
+        Next
+        For Each fb As SystemFeedback In newSystem.Feedback
+            fb.System = newSystem.Name
+            PutFeedback(fb, True)
+        Next
         Changed("Add New System")
     End Sub
 

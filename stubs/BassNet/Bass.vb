@@ -2,9 +2,10 @@
 ' alone: SoundManager.vb and frmMain.3.vb.
 ' There is no sound device here: no sound is produced. A stream opens its file and plays silently,
 ' its position in bytes advancing with the time it plays until it reaches the length.
-' The length of a WAV file is the size of its "data" chunk, played at the byte rate of its "fmt "
-' chunk. For any other format the length is the file size (from the offset) and it plays at
-' 16000 bytes a second (128 kbit/s, a common compressed rate), so its play time is an estimate.
+' A WAV file's length is the size of its "data" chunk, played at the byte rate of its "fmt " chunk.
+' An MP3 file's length runs from its first frame (after an ID3v2 tag) to the end of the file, played
+' at the bit rate of that first frame's header. Any other file is refused, as a file the library
+' can't decode.
 Imports System.IO
 
 Namespace Un4seen.Bass
@@ -41,7 +42,7 @@ Namespace Un4seen.Bass
 
         Private Class Channel
             Public Length As Long
-            Public BytesPerSecond As Long = 16000
+            Public BytesPerSecond As Long
             Public Played As New Stopwatch
         End Class
 
@@ -68,7 +69,10 @@ Namespace Un4seen.Bass
                 Using reader As New BinaryReader(IO.File.OpenRead(file))
                     reader.BaseStream.Position = offset
                     theChannel.Length = Math.Max(0, reader.BaseStream.Length - offset)
-                    ReadWave(reader, theChannel)
+                    If Not ReadWave(reader, theChannel) Then
+                        reader.BaseStream.Position = offset
+                        ReadMp3(reader, theChannel)
+                    End If
                 End Using
             Catch ex As Exception
                 Return 0
@@ -83,12 +87,12 @@ Namespace Un4seen.Bass
         End Function
 
         ' A RIFF WAVE file gives its byte rate in the "fmt " chunk and its sound in the "data" chunk.
-        Private Shared Sub ReadWave(reader As BinaryReader, theChannel As Channel)
+        Private Shared Function ReadWave(reader As BinaryReader, theChannel As Channel) As Boolean
             Dim theStream As Stream = reader.BaseStream
-            If theStream.Length - theStream.Position < 12 Then Exit Sub
-            If ReadId(reader) <> "RIFF" Then Exit Sub
+            If theStream.Length - theStream.Position < 12 Then Return False
+            If ReadId(reader) <> "RIFF" Then Return False
             reader.ReadInt32()
-            If ReadId(reader) <> "WAVE" Then Exit Sub
+            If ReadId(reader) <> "WAVE" Then Return False
             While theStream.Length - theStream.Position >= 8
                 Dim id As String = ReadId(reader)
                 Dim size As Long = reader.ReadUInt32()
@@ -99,10 +103,45 @@ Namespace Un4seen.Bass
                     theChannel.BytesPerSecond = reader.ReadInt32()
                 ElseIf id = "data" Then
                     theChannel.Length = Math.Min(size, theStream.Length - start)
-                    Exit Sub
+                    Return True
                 End If
                 theStream.Position = start + size + (size And 1)
             End While
+            Return True
+        End Function
+
+        ' MPEG audio bit rates in kbit/s by bit rate index: MPEG-1 layers I, II, III, then
+        ' MPEG-2/2.5 layer I, then MPEG-2/2.5 layers II and III.
+        Private Shared ReadOnly m_BitRates()() As Integer = {
+            New Integer() {0, 32, 64, 96, 128, 160, 192, 224, 256, 288, 320, 352, 384, 416, 448},
+            New Integer() {0, 32, 48, 56, 64, 80, 96, 112, 128, 160, 192, 224, 256, 320, 384},
+            New Integer() {0, 32, 40, 48, 56, 64, 80, 96, 112, 128, 160, 192, 224, 256, 320},
+            New Integer() {0, 32, 48, 56, 64, 80, 96, 112, 128, 144, 160, 176, 192, 224, 256},
+            New Integer() {0, 8, 16, 24, 32, 40, 48, 56, 64, 80, 96, 112, 128, 144, 160}}
+
+        ' An MP3 file may start with an ID3v2 tag (its size in four 7-bit bytes, plus a 10-byte
+        ' footer when flagged); the first frame header then gives the bit rate. Sample rate index 3,
+        ' bit rate index 15 and free-format bit rates are no playable frame.
+        Private Shared Sub ReadMp3(reader As BinaryReader, theChannel As Channel)
+            Dim theStream As Stream = reader.BaseStream
+            If theStream.Length - theStream.Position < 10 Then Exit Sub
+            Dim tag() As Byte = reader.ReadBytes(10)
+            If tag(0) = AscW("I"c) AndAlso tag(1) = AscW("D"c) AndAlso tag(2) = AscW("3"c) Then
+                Dim size As Long = (CLng(tag(6)) << 21) Or (CLng(tag(7)) << 14) Or (CLng(tag(8)) << 7) Or tag(9)
+                theStream.Position += size + If((tag(5) And &H10) <> 0, 10, 0)
+            Else
+                theStream.Position -= 10
+            End If
+            If theStream.Length - theStream.Position < 4 Then Exit Sub
+            Dim header() As Byte = reader.ReadBytes(4)
+            If header(0) <> &HFF OrElse (header(1) And &HE0) <> &HE0 Then Exit Sub
+            Dim version As Integer = (header(1) >> 3) And 3 ' 3: MPEG-1, 2: MPEG-2, 0: MPEG-2.5
+            Dim layer As Integer = (header(1) >> 1) And 3 ' 3: layer I, 2: layer II, 1: layer III
+            Dim bitRateIndex As Integer = header(2) >> 4
+                        If version = 1 OrElse layer = 0 OrElse bitRateIndex = 0 OrElse bitRateIndex = 15 OrElse (header(2) And &HC) = &HC Then Exit Sub
+            Dim table As Integer = If(version = 3, 3 - layer, If(layer = 3, 3, 4))
+            theChannel.BytesPerSecond = m_BitRates(table)(bitRateIndex) * 1000 \ 8
+            theChannel.Length = theStream.Length - (theStream.Position - 4)
         End Sub
 
         Private Shared Function ReadId(reader As BinaryReader) As String
