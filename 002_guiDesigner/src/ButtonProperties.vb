@@ -279,14 +279,13 @@ Public Class ButtonProperties
         m_PreviewButton.Y = (PreviewHost.Height / 2) - (Button.Height / 2)
         m_PreviewButton.Join = 0
 
-        ' IIf evaluates both branches, so Button.Theme must not be Nothing here even when an
-        ' override is set. When there is no override, the inactive state's theme values are shown
-        ' as the default.
-        picTextColor.BackColor = IIf(Button.OverrideFontColor.HasValue, Button.OverrideFontColor, Button.Theme.ButtonInactive.FontColor)
+        ' When there is no override, the inactive state's theme values are shown as the default;
+        ' a button with no theme shows the black, centred text it is drawn with.
+        picTextColor.BackColor = If(Button.OverrideFontColor, If(Button.Theme?.ButtonInactive.FontColor, Color.Black))
         txtOverrideFontSize.Text = Button.OverrideFontSize
 
-        alignTool.SelectedAlignmentH = IIf(Button.OverrideFontAlignmentH.HasValue, Button.OverrideFontAlignmentH, Button.Theme.ButtonInactive.TextAlignH)
-        alignTool.SelectedAlignmentV = IIf(Button.OverrideFontAlignmentV.HasValue, Button.OverrideFontAlignmentV, Button.Theme.ButtonInactive.TextAlignV)
+        alignTool.SelectedAlignmentH = If(Button.OverrideFontAlignmentH, If(Button.Theme?.ButtonInactive.TextAlignH, System.Windows.HorizontalAlignment.Center))
+        alignTool.SelectedAlignmentV = If(Button.OverrideFontAlignmentV, If(Button.Theme?.ButtonInactive.TextAlignV, System.Windows.VerticalAlignment.Center))
 
         If m_ButtonState = False Then
             m_PreviewButton.State = False

@@ -279,10 +279,34 @@ Partial Public Class GUIObject
     End Sub
 
     ''' <summary>
-    ''' Copies the object through the binary formatter. The copy gets the same OwnerPage.
+    ''' Stands in the formatter for the project's commands and macros, so that a copy refers to the
+    ''' project's own objects (as SystemMacro.Clone keeps its commands) and not to copies of them.
+    ''' </summary>
+    Private Class KeepProjectItems
+        Implements ISerializationSurrogate
+        Private m_Kept As New List(Of Object)
+
+        Public Sub GetObjectData(obj As Object, info As SerializationInfo, context As StreamingContext) Implements ISerializationSurrogate.GetObjectData
+            info.AddValue("Index", m_Kept.Count)
+            m_Kept.Add(obj)
+        End Sub
+
+        Public Function SetObjectData(obj As Object, info As SerializationInfo, context As StreamingContext, selector As ISurrogateSelector) As Object Implements ISerializationSurrogate.SetObjectData
+            Return m_Kept(info.GetInt32("Index"))
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Copies the object through the binary formatter. The copy gets the same OwnerPage and keeps
+    ''' the project's commands and macros, its own and its gestures'.
     ''' </summary>
     Public Overridable Function Clone() As Object Implements ICloneable.Clone
         Dim bf As New BinaryFormatter
+        Dim keep As New KeepProjectItems
+        Dim selector As New SurrogateSelector
+        selector.AddSurrogate(GetType(QuameDex.SystemCommand), bf.Context, keep)
+        selector.AddSurrogate(GetType(QuameDex.SystemMacro), bf.Context, keep)
+        bf.SurrogateSelector = selector
         Dim ms As New MemoryStream()
         bf.Serialize(ms, Me)
         ms.Position = 0

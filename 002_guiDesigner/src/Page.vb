@@ -9,6 +9,7 @@ Imports Syncfusion.Windows.Forms.Tools
 ''' </summary>
 <Serializable()> _
 Public Class Page
+    Implements IComparable
 
     Public Enum autoPosition
         TopLeft = 1
@@ -948,5 +949,15 @@ Public Class Page
         Return CType(Me.MemberwiseClone(), Page)
     End Function
 #End Region
+
+    ''' <summary>
+    ''' Pages sort by name.
+    ''' </summary>
+    Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
+        If Not TypeOf obj Is Page Then
+            Throw New Exception("Object is not Page")
+        End If
+        Return String.Compare(Me.Name, DirectCast(obj, Page).Name)
+    End Function
 
 End Class

@@ -382,6 +382,10 @@ Partial Public Class PageForm
         ElseIf e.Data.GetDataPresent(GetType(Subpage)) AndAlso TypeOf sender Is DrawingCanvas Then
             e.Effects = System.Windows.DragDropEffects.Copy
             e.Handled = True
+        ElseIf e.Data.GetDataPresent(System.Windows.DataFormats.FileDrop) AndAlso TypeOf sender Is DrawingCanvas Then
+            ' Image files dropped on the canvas become image objects.
+            e.Effects = System.Windows.DragDropEffects.Copy
+            e.Handled = True
         Else
             e.Effects = System.Windows.DragDropEffects.None
         End If
@@ -510,6 +514,9 @@ Partial Public Class PageForm
                 CommonCode.WriteToLog("ERROR: Dragging object over page - " & ex.ToString, True)
             End Try
         ElseIf e.Data.GetDataPresent(GetType(Subpage)) Then
+            e.Effects = System.Windows.DragDropEffects.Copy
+            e.Handled = True
+        ElseIf e.Data.GetDataPresent(System.Windows.DataFormats.FileDrop) AndAlso TypeOf sender Is DrawingCanvas Then
             e.Effects = System.Windows.DragDropEffects.Copy
             e.Handled = True
         Else

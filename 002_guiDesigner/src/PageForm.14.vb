@@ -107,6 +107,9 @@ Partial Public Class PageForm
         CType(OwnerPage, Page).JoinObject(editedObject)
         editedObject.UpdateUI()
         ObjectLastClicked = editedObject
+        ' The tag editor and the gesture manager go on with the object now on the page.
+        If CommonCode.FormTags.theObject Is oldObject Then CommonCode.FormTags.ChangeObject(editedObject, Nothing)
+        If CommonCode.FormGestureManager.theObject Is oldObject Then CommonCode.FormGestureManager.ChangeObject(editedObject, Nothing)
         cmd.NewState(editedObject)
         CType(OwnerPage, Page).AddCommandToHistory(cmd, undoName)
         UpdateAll()

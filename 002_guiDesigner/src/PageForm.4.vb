@@ -48,6 +48,10 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Right
+                If hasSelected = 0 Then
+                    GoTo processDK
+                End If
+
                 ResetTimer()
 
                 If Not m_SaveAfterMove Then

@@ -317,7 +317,8 @@ Partial Public Class Project
                 obj.UpdateUI()
             Next
             sub_page.PageNeedsRedrawing = True
-            sub_page.Form.UpdateAll()
+            ' A subpage whose editor was never opened has no form yet; it is drawn when made.
+            If sub_page.Form IsNot Nothing Then sub_page.Form.UpdateAll()
         Next
         For Each p In PageList
             For Each obj In p.Order

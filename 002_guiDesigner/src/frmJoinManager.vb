@@ -609,8 +609,8 @@ Public Class frmJoinManager
             For Each tObj As GUIObject In obj.Subpage.Order
                 ClearObjectJoins(tObj, join, joinType)
 
-                'Refresh all parents of subpage
-                obj.Subpage.Form.Refresh()
+                'Refresh all parents of subpage; an unopened subpage has no form to refresh.
+                If obj.Subpage.Form IsNot Nothing Then obj.Subpage.Form.Refresh()
                 ' Every page form showing this subpage by name is redrawn, not only the subpage
                 ' form itself.
                 currentProject.RedrawPageForms(obj.Subpage.Name)

@@ -299,6 +299,9 @@ Partial Public Class frmMain
         If Not bSelected Then
             ObjectSelected(False)
             MultipleObjectsSelected(False)
+            ' Undo and redo step the active page's history; with no page there is none.
+            mnuEditUndo.Enabled = False
+            mnuEditRedo.Enabled = False
         End If
     End Sub
 
@@ -621,7 +624,7 @@ Partial Public Class frmMain
         ' The item is the array of the nodes dragged.
         Dim node As TreeNodeAdv = CType(e.Item, TreeNodeAdv())(0)
         If NodeKind(node) = "page" Or NodeKind(node) = "subpage" Then
-            treeProjects.DoDragDrop(node, DragDropEffects.Copy Or DragDropEffects.Move)
+            treeProjects.DoDragDrop(node, DragDropEffects.Copy Or DragDropEffects.Move Or DragDropEffects.Link)
         End If
     End Sub
 
