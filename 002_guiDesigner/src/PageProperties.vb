@@ -21,6 +21,8 @@ Public Class PageProperties
 
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' Page names are made as AddPage and the loader make them; a pasted name may hold more.
+        txtPageName.Text = MakeAlphaNumeric(txtPageName.Text)
         DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -237,8 +237,27 @@ Partial Public Class Project
         End Get
     End Property
 
+    ''' <summary>
+    ''' The tags used on the project's pages, subpages and objects, each once and sorted: the tag
+    ''' editor suggests them. A tags text is comma-separated.
+    ''' </summary>
     Public ReadOnly Property Tags As List(Of String)
         Get
+            Dim texts As New List(Of String)
+            For Each p As Page In PageList.Concat(SubpageList)
+                texts.Add(p.Tags)
+                For Each obj As GUIObject In p.Order
+                    texts.Add(obj.Tags)
+                Next
+            Next
+            m_Tags.Clear()
+            For Each tagText As String In texts
+                For Each part As String In If(tagText, "").Split(","c)
+                    Dim theTag As String = part.Trim
+                    If theTag <> "" AndAlso Not m_Tags.Contains(theTag) Then m_Tags.Add(theTag)
+                Next
+            Next
+            m_Tags.Sort()
             Return m_Tags
         End Get
     End Property

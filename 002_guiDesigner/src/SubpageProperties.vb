@@ -91,7 +91,7 @@ Public Class SubpageProperties
                         OK_Button.Enabled = True
                     End If
 
-                    SubpageObject.Name = txtSubpageName.Text
+                    SubpageObject.Name = MakeAlphaNumeric(txtSubpageName.Text)
                     ' A name clashes with any subpage or portrait page except the original name.
                     If currentProj.GetSubpage(txtSubpageName.Text) IsNot Nothing Or currentProj.GetPage(txtSubpageName.Text, "portrait") IsNot Nothing Then
                         'There is a matching page/subpage name. Check if it's the same one we started with

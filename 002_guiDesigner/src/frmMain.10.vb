@@ -158,8 +158,15 @@ Partial Public Class frmMain
         If node.Level = 1 Then node = node.Parent
         Dim themeType As String = {"background", "button", "gauge", "input", "text"}(node.Index)
 
+        ' Theme names are alphanumeric (the loader strips anything else) and unique in the project.
+        Dim themeName As String = "newtheme"
+        Dim addOnInt As Integer = 1
+        While currentProject.GetTheme(themeName) IsNot Nothing
+            themeName = "newtheme" & addOnInt
+            addOnInt += 1
+        End While
         Dim editor As Object = GetThemeEditor(themeType)
-        editor.Theme = New Theme(currentProject, "new theme", themeType)
+        editor.Theme = New Theme(currentProject, themeName, themeType)
         If editor.ShowDialog(Me) = DialogResult.OK Then
             Dim newTheme As Theme = editor.Theme
             If currentProject.AddTheme(newTheme) Then

@@ -71,6 +71,8 @@ Partial Public Class frmMain
 
             ProjectSelected(False)
             PageSelected(False)
+            ' Every open project is saved to its .asv file on each tick.
+            timerAutoSave.Start()
 
             'Associate project files with designer
             Try

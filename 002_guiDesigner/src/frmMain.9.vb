@@ -46,6 +46,8 @@ Partial Public Class frmMain
                 Exit Sub
             End If
             newProj.Encrypted = (fi.Extension.ToLower = ".enc")
+            ' Loading takes the first undo snapshot, which marks the project changed; it isn't.
+            newProj.Saved = True
             AddProject(newProj)
         Catch ex As Exception
             currentProject = previousProject
@@ -866,7 +868,8 @@ Partial Public Class frmMain
         Dim proj As Project = NodeProject(node)
         Dim oldName As String = node.Text
         Dim done As Boolean = False
-        newName = newName.Trim
+        ' Page, subpage and folder names are made as AddPage and the loader make them.
+        newName = If(NodeKind(node) = "project", newName.Trim, MakeAlphaNumeric(newName))
         Select Case NodeKind(node)
             Case "project"
                 done = proj.Rename(newName)
