@@ -215,20 +215,39 @@ Partial Public Class PageForm
         UpdateAll()
     End Sub
 
-    ''' <summary>
-    ''' Images, text, input fields and webpages have no properties dialog: their properties item
-    ''' shows the docked tag editor on the object, and for an image the gesture manager as well.
-    ''' </summary>
-    Private Sub mnuObjectProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuImageProperties.Click, mnuTextProperties.Click, mnuInputProperties.Click, mnuWebpageProperties.Click
-        If Not TypeOf ObjectLastClicked Is GUIObject Then Exit Sub
-        Dim obj As GUIObject = ObjectLastClicked
-        CommonCode.FormTags.ChangeObject(obj, Nothing)
-        frmMain.dockMan.SetDockVisibility(CommonCode.FormTags, True)
-        CommonCode.FormTags.RefreshTags()
-        If TypeOf obj Is GUIImage Then
-            CommonCode.FormGestureManager.ChangeObject(obj, Nothing)
-            frmMain.dockMan.SetDockVisibility(CommonCode.FormGestureManager, True)
-            CommonCode.FormGestureManager.RefreshList()
+    Private Sub mnuImageProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuImageProperties.Click
+        If Not TypeOf ObjectLastClicked Is GUIImage Then Exit Sub
+        Dim dlg As New ImageProperties
+        dlg.Image = ObjectLastClicked
+        If dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            ApplyEditedObject(ObjectLastClicked, dlg.Image, "Edit Image Properties")
+        End If
+    End Sub
+
+    Private Sub mnuTextProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTextProperties.Click
+        If Not TypeOf ObjectLastClicked Is GUIText Then Exit Sub
+        Dim dlg As New TextProperties
+        dlg.TextObject = ObjectLastClicked
+        If dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            ApplyEditedObject(ObjectLastClicked, dlg.TextObject, "Edit Text Properties")
+        End If
+    End Sub
+
+    Private Sub mnuInputProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInputProperties.Click
+        If Not TypeOf ObjectLastClicked Is GUIInput Then Exit Sub
+        Dim dlg As New InputProperties
+        dlg.Input = ObjectLastClicked
+        If dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            ApplyEditedObject(ObjectLastClicked, dlg.Input, "Edit Input Properties")
+        End If
+    End Sub
+
+    Private Sub mnuWebpageProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWebpageProperties.Click
+        If Not TypeOf ObjectLastClicked Is GUIWebpage Then Exit Sub
+        Dim dlg As New WebpageProperties
+        dlg.Webpage = ObjectLastClicked
+        If dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            ApplyEditedObject(ObjectLastClicked, dlg.Webpage, "Edit Webpage Properties")
         End If
     End Sub
 #End Region
