@@ -87,17 +87,20 @@ Namespace CFPipeMessaging
                     ' the UI thread.
                     RaiseEvent MessageReceived(theMessage)
                 Catch ex As Exception
-                    ' Any other error shows its text and ends the receive loop for good.
+                    ' Any other error shows its text and the loop goes on to the next datagram.
                     MsgBox(ex.ToString)
                     ' Error trying to receive
-                    Return
+                    Continue While
                 End Try
             End While
         End Sub
 
         Public Sub Write(ByVal theMsg As PipeMessage)
             ' Queued only. The writer thread polls every 10 ms and sends queued items in order.
-            writeQueue.Add(MessageSerializers.SerializeMessage(theMsg))
+            Dim theMsgBytes As Byte() = MessageSerializers.SerializeMessage(theMsg)
+            SyncLock writeQueue
+                writeQueue.Add(theMsgBytes)
+            End SyncLock
         End Sub
 
         Public Sub Write(ByVal msg As String, Optional ByVal Instantly As Boolean = False)
@@ -123,20 +126,23 @@ Namespace CFPipeMessaging
 
         Public Sub Writing()
             While True
+                Dim head As Byte() = Nothing
+                SyncLock writeQueue
+                    If writeQueue.Count > 0 Then head = writeQueue(0)
+                End SyncLock
+                If head Is Nothing Then
+                    Thread.Sleep(10)
+                    Continue While
+                End If
+                ' The head is removed after Send returns or fails. A message whose send
+                ' fails is dropped and the writer goes on with the next one.
                 Try
-                    If writeQueue.Count < 1 Then
-                        Thread.Sleep(10)
-                        Continue While
-                    End If
-                    If (writeQueue.Count > 0) Then
-                        ' The head is removed only after Send returns. A send error ends the
-                        ' writer thread with that message still queued.
-                        m_UDPServer.Send(writeQueue(0), writeQueue(0).Length, endPoint)
-                        writeQueue.RemoveAt(0)
-                    End If
+                    m_UDPServer.Send(head, head.Length, endPoint)
                 Catch ex As Exception
-                    Exit While
                 End Try
+                SyncLock writeQueue
+                    writeQueue.RemoveAt(0)
+                End SyncLock
             End While
         End Sub
 
