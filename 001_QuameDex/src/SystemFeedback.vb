@@ -266,12 +266,17 @@
         Dim FbFormat As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
         ' The library is detached during Serialize so it is not serialized along with the
         ' feedback. Afterwards both objects get back the same library reference. If Serialize
-        ' throws, this instance keeps Nothing in SystemLibrary and FolderName.
+        ' throws, this instance still gets its SystemLibrary and FolderName back.
         Dim currentSystemLibrary As SystemLibrary = Me.SystemLibrary
         Me.SystemLibrary = Nothing
         Dim currentFolder As String = Me.FolderName
         Me.FolderName = Nothing
-        FbFormat.Serialize(MemStream, Me)
+        Try
+            FbFormat.Serialize(MemStream, Me)
+        Finally
+            Me.SystemLibrary = currentSystemLibrary
+            Me.FolderName = currentFolder
+        End Try
         ' Rewind so Deserialize reads from the start of what was just written.
         MemStream.Position = 0
         newFeedback = DirectCast(FbFormat.Deserialize(MemStream), SystemFeedback)
