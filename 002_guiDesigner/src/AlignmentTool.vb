@@ -442,13 +442,13 @@ Public Class AlignmentTool
             If SelectedAlignment = ContentAlignment.BottomRight Then SelectedAlignment = ContentAlignment.MiddleRight
         End If
         If e.KeyCode = Keys.Down Then
-            If SelectedAlignment = ContentAlignment.TopLeft Then SelectedAlignment = ContentAlignment.MiddleLeft
-            If SelectedAlignment = ContentAlignment.TopCenter Then SelectedAlignment = ContentAlignment.MiddleCenter
-            If SelectedAlignment = ContentAlignment.TopRight Then SelectedAlignment = ContentAlignment.MiddleRight
-
             If SelectedAlignment = ContentAlignment.MiddleLeft Then SelectedAlignment = ContentAlignment.BottomLeft
             If SelectedAlignment = ContentAlignment.MiddleCenter Then SelectedAlignment = ContentAlignment.BottomCenter
             If SelectedAlignment = ContentAlignment.MiddleRight Then SelectedAlignment = ContentAlignment.BottomRight
+
+            If SelectedAlignment = ContentAlignment.TopLeft Then SelectedAlignment = ContentAlignment.MiddleLeft
+            If SelectedAlignment = ContentAlignment.TopCenter Then SelectedAlignment = ContentAlignment.MiddleCenter
+            If SelectedAlignment = ContentAlignment.TopRight Then SelectedAlignment = ContentAlignment.MiddleRight
         End If
     End Sub
 #End Region
