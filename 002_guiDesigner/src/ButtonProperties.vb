@@ -165,7 +165,7 @@ Public Class ButtonProperties
         End If
 
         ' Load combo with macros
-        Dim sortedMacros As List(Of QuameDex.SystemMacro) = CommonCode.currentProject.MacroList
+        Dim sortedMacros As List(Of QuameDex.SystemMacro) = CommonCode.currentProject.MacroList.GetRange(0, CommonCode.currentProject.MacroList.Count)
         sortedMacros.Sort()
         For Each macro As QuameDex.SystemMacro In sortedMacros
             cboMacroPress.Items.Add(macro.Name)
