@@ -98,7 +98,7 @@ Module CommonCode
         If My.Settings.CustomColors <> "" Then
             Dim theColors() As Integer
             Dim Stringcolors() As String = My.Settings.CustomColors.Split(",")
-            ReDim theColors(Stringcolors.Length)
+            ReDim theColors(Stringcolors.Length - 1)
             For i = 0 To Stringcolors.Length - 1
                 theColors(i) = CInt(Stringcolors(i))
             Next
@@ -249,7 +249,7 @@ Module CommonCode
                     ipList &= Environment.NewLine & " or " & Environment.NewLine
                 End If
             Next
-            ipList = ipList.Substring(0, ipList.Length - 7)
+            ipList = ipList.Substring(0, ipList.Length - (Environment.NewLine & " or " & Environment.NewLine).Length)
             Return ipList
         Catch ex As Exception
             ' This also covers the case where no address passed the filter, because Substring on
@@ -390,6 +390,7 @@ Module CommonCode
                     Dim fs As New FileStream(fileName, FileMode.Open)
                     Dim byt(fs.Length - 1) As Byte
                     fs.Read(byt, 0, fs.Length)
+                    fs.Close()
                     ' BinaryWriter writes a byte array raw, with no length prefix. The ciphertext
                     ' holds only the file bytes plus zero padding.
                     swEncrypt.Write(byt)
@@ -797,9 +798,16 @@ Module CommonCode
             WriteToLog("Font List Not Found: " & My.Application.Info.DirectoryPath & System.IO.Path.DirectorySeparatorChar & filePath)
         End If
     End Sub
+    ''' <summary>
+    ''' True when folderName is folder or lies under it; a sibling whose name only begins with
+    ''' folder's name is not.
+    ''' </summary>
+    Public Function IsInFolder(ByVal folderName As String, ByVal folder As String) As Boolean
+        Return (folderName & "\").StartsWith(folder.TrimEnd("\"c) & "\", StringComparison.OrdinalIgnoreCase)
+    End Function
     Public Function MakePathLocal(ByVal path As String) As String
         Dim theImage As New FileInfo(path)
-        If Not theImage.DirectoryName.Contains(currentProject.ImagePath.FullName) Then 'File is not already in currentProject.ImagePath
+        If Not IsInFolder(theImage.DirectoryName, currentProject.ImagePath.FullName) Then 'File is not already in currentProject.ImagePath
             If Not Directory.Exists(currentProject.ImagePath.FullName) Then
                 Directory.CreateDirectory(currentProject.ImagePath.FullName)
             End If
