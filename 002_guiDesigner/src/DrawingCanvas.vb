@@ -62,7 +62,7 @@ Public Class DrawingCanvas
             obj.Measure(New Size(obj.Width, obj.Height))
         Next
 
-        Return constraint
+        Return New Size(If(Double.IsInfinity(constraint.Width), 0, constraint.Width), If(Double.IsInfinity(constraint.Height), 0, constraint.Height))
     End Function
 
     'Arrangement of the items within the layer
