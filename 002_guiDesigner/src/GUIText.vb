@@ -235,6 +235,7 @@ Public Class GUIText
         TextLabel.FontStyle = FontStyles.Normal
         TextLabel.FontWeight = FontWeights.Normal
         TextLabel.TextDecorations = Nothing
+        TextLabel.Effect = Nothing
         TextLabel.Foreground = New SolidColorBrush(Colors.Black)
 
         If Theme IsNot Nothing Then
@@ -340,6 +341,7 @@ Public Class GUIText
 
             If OverrideFontSize <> 0 Then TextLabel.FontSize = OverrideFontSize
             TextLabel.Text = Me.Text
+            TextLabel.TextWrapping = If(Wrap, TextWrapping.Wrap, TextWrapping.NoWrap)
 
         End If
 
