@@ -67,6 +67,10 @@ Public Class ImageViewer
     End Sub
 
     Public Sub Clear()
+        For Each pic As PictureBox In m_picBoxes
+            If pic.Image IsNot Nothing Then pic.Image.Dispose()
+            pic.Dispose()
+        Next
         m_picBoxes.Clear()
         m_Files.Clear()
         Me.Controls.Clear()
@@ -107,8 +111,9 @@ Public Class ImageViewer
             'Now load the images and lay them out in rows.
             For fi_indx As Integer = 0 To m_Files.Count - 1
                 Dim fi As System.IO.FileInfo = m_Files(fi_indx)
-                Dim image As Image = Image.FromFile(fi.FullName)
                 Dim picBox As PictureBox = m_picBoxes(fi_indx)
+                Dim image As Image = picBox.Image
+                If image Is Nothing Then image = Image.FromFile(fi.FullName)
 
                 If image.Height > max_y Then max_y = image.Height
 
