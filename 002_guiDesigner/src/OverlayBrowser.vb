@@ -36,7 +36,9 @@ Public Class OverlayBrowser
             Next
             ' Setting the index raises SelectedIndexChanged, which loads that set. The saved value
             ' is a list position, not a folder name, so it must still be below the entry count.
-            cboOverlaySet.SelectedIndex = My.Settings.OverlaySet
+            If My.Settings.OverlaySet < cboOverlaySet.Items.Count Then
+                cboOverlaySet.SelectedIndex = My.Settings.OverlaySet
+            End If
         End If
     End Sub
 
