@@ -228,7 +228,7 @@ Partial Public Class PageForm
             For Each Path As String In imageList
                 If System.IO.File.Exists(Path) Then
                     Dim fInfo As New System.IO.FileInfo(Path)
-                    If Array.IndexOf(imageTypes, fInfo.Extension.ToLowerInvariant()) < 0 Then Exit Sub
+                    If Array.IndexOf(imageTypes, fInfo.Extension.ToLowerInvariant()) < 0 Then Continue For
 
                     Dim imgFile As System.IO.FileInfo = New System.IO.FileInfo(Path)
                     Dim tmpImageBitmap As New System.Windows.Media.Imaging.BitmapImage()
@@ -307,7 +307,7 @@ Partial Public Class PageForm
                         Try
                             'Try to insert the theme used by the object
                             If CommonCode.currentProject.GetTheme(go.Theme.Name) Is Nothing Then
-                                CommonCode.currentProject.PasteTheme(go.Theme, False, False)
+                                go.Theme = CommonCode.currentProject.PasteTheme(go.Theme, False, False)
                             Else
                                 go.Theme = cp.GetTheme(go.Theme.Name)
                             End If
