@@ -13,18 +13,14 @@ Partial Public Class PageForm
 
 				'Check to make sure the directory exists, if not, create it
 				If Not (Directory.Exists(imgDir)) Then
-					Try
-						Directory.CreateDirectory(imgDir)
-					Catch ex As Exception
-
-					End Try
+					Directory.CreateDirectory(imgDir)
 				End If
 				'Copy the image to the new folder
 				Try
 					' Without the overwrite flag, File.Copy throws when the target exists, so an
 					' existing image is kept.
 					File.Copy(img.FullName, CommonCode.currentProject.ImagePath.FullName & img.FullName.Replace(fromProject.ImagePath.FullName, ""))
-				Catch ex As Exception
+				Catch ex As IOException When File.Exists(CommonCode.currentProject.ImagePath.FullName & img.FullName.Replace(fromProject.ImagePath.FullName, ""))
 
 				End Try
 
