@@ -72,16 +72,24 @@ Partial Class PageForm
             ' Four nested rings stack their alpha: the outer 1px ring gets 10, the next 20, then
             ' 40, and everything inside the fourth rectangle gets 60, giving a shadow that darkens
             ' inwards.
-            g.FillRectangle(New SolidBrush(System.Drawing.Color.FromArgb(10, System.Drawing.Color.Black)),
-                            New Rectangle(0, 0, b.Width, b.Height))
-            g.FillRectangle(New SolidBrush(System.Drawing.Color.FromArgb(10, System.Drawing.Color.Black)),
-                New Rectangle(1, 1, b.Width - 2, b.Height - 2))
-            g.FillRectangle(New SolidBrush(System.Drawing.Color.FromArgb(20, System.Drawing.Color.Black)),
-                New Rectangle(2, 2, b.Width - 4, b.Height - 4))
-            g.FillRectangle(New SolidBrush(System.Drawing.Color.FromArgb(20, System.Drawing.Color.Black)),
-                New Rectangle(3, 3, b.Width - 6, b.Height - 6))
-            g.Dispose()
+            Using brush10 As New SolidBrush(System.Drawing.Color.FromArgb(10, System.Drawing.Color.Black)),
+                  brush20 As New SolidBrush(System.Drawing.Color.FromArgb(20, System.Drawing.Color.Black))
+                Try
+                    g.FillRectangle(brush10,
+                                    New Rectangle(0, 0, b.Width, b.Height))
+                    g.FillRectangle(brush10,
+                        New Rectangle(1, 1, b.Width - 2, b.Height - 2))
+                    g.FillRectangle(brush20,
+                        New Rectangle(2, 2, b.Width - 4, b.Height - 4))
+                    g.FillRectangle(brush20,
+                        New Rectangle(3, 3, b.Width - 6, b.Height - 6))
+                Finally
+                    g.Dispose()
+                End Try
+            End Using
+            Dim oldImage As System.Drawing.Image = picShadow.Image
             picShadow.Image = b
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -215,6 +223,8 @@ Partial Class PageForm
             ' leaving the mode always has a box to remove.
             AssigningCustomJoin = True
             m_clsMouseHook.HookMouse()
+        Else
+            Me.ResumeLayout(False)
         End If
     End Sub
 
