@@ -410,7 +410,7 @@ Partial Class PageForm
                 ElseIf TypeOf (ObjectLastClicked) Is GUIWebpage Then
                     m_SelectionEnd = e.GetPosition(sender)
 
-                    mnuListLock.Checked = ObjectLastClicked.Locked
+                    mnuWebpageLock.Checked = ObjectLastClicked.Locked
 
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuWebpage.MenuItems.Add(hitmenu)
@@ -420,7 +420,7 @@ Partial Class PageForm
                 ElseIf TypeOf (ObjectLastClicked) Is GUIVideoWindow Then
                     m_SelectionEnd = e.GetPosition(sender)
 
-                    mnuListLock.Checked = ObjectLastClicked.Locked
+                    mnuVideoLock.Checked = ObjectLastClicked.Locked
 
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuVideoWindow.MenuItems.Add(hitmenu)
