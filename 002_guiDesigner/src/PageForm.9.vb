@@ -71,6 +71,8 @@ Partial Public Class PageForm
                 mnuListLock.Checked = ObjectLastClicked.Locked
             ElseIf TypeOf ObjectLastClicked Is GUIWebpage Then
                 mnuWebpageLock.Checked = ObjectLastClicked.Locked
+            ElseIf TypeOf ObjectLastClicked Is GUIVideoWindow Then
+                mnuVideoLock.Checked = ObjectLastClicked.Locked
             ElseIf TypeOf ObjectLastClicked Is GUISubpage Then
                 mnuSubpageLock.Checked = ObjectLastClicked.Locked
             End If
