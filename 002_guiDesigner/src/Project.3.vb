@@ -955,8 +955,8 @@ Partial Public Class Project
                             If File.Exists(FileInfo.DirectoryName & "\" & imageFile) Then
                                 Dim fi As New FileInfo(fileName)
                                 Dim imageOutput As String = fi.DirectoryName & "\" & imageFile
-                                ' No subfolders are created and no @2x files are copied in this
-                                ' branch, so each asset's destination folder must already exist.
+                                ' No @2x files are copied in this branch.
+                                If Not Directory.Exists(Path.GetDirectoryName(imageOutput)) Then Directory.CreateDirectory(Path.GetDirectoryName(imageOutput))
                                 File.Copy(FileInfo.DirectoryName & "\" & imageFile, imageOutput, True)
                             Else
                                 WriteToLog("Not Found: " & FileInfo.DirectoryName & "\" & imageFile, True)
