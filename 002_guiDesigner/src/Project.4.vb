@@ -113,6 +113,7 @@ Partial Public Class Project
 
     Public Function AddPage(ByVal pageName As String, Optional ByVal startPage As Boolean = False, Optional doSave As Boolean = True) As Page()
         Dim i As Integer = 1
+        pageName = CommonCode.MakeAlphaNumeric(pageName)
         ' Pages always exist as a portrait and landscape pair, so checking portrait covers both. A
         ' clash gives "Main_copy", then "Main_copy1", "Main_copy2" and so on.
         While GetPage(pageName, "portrait") IsNot Nothing
@@ -137,7 +138,6 @@ Partial Public Class Project
         ' Index 0 is the portrait page and index 1 the landscape page; both get the same StartUp
         ' flag.
         Dim thePages(1) As Page
-        pageName = CommonCode.MakeAlphaNumeric(pageName)
 
         thePages(0) = New Page(pageName, "portrait", Me)
         thePages(0).StartUp = startPage
