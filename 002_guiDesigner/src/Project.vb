@@ -1257,6 +1257,9 @@ Partial Public Class Project
                                 Catch ex As Exception
                                     MsgBox("The GUI file could not be loaded. A 'txt' object is incorrectly formatted on the '" & p(i).Name & "' page.")
                                     WriteToLog(ex.ToString, True)
+                                    If Not ThemeLibrary Then
+                                        FormOpenProject.Close()
+                                    End If
                                     Exit Sub
                                 End Try
                             End If
@@ -1487,6 +1490,8 @@ Partial Public Class Project
                 FormOpenProject.Close()
             End If
             Exit Sub
+        Finally
+            If ThemeLibrary Then currentProject = previousProject
         End Try
 
         ' Opened is set and undo is set up again only after a full load. The source XML is then
