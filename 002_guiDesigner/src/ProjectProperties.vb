@@ -11,7 +11,7 @@ Public Class ProjectProperties
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Each box's text is converted to a number for the comparison, so the dialog stays open
         ' until all four sizes reach 50.
-        If txtLandscapeW.Text < 50 Or txtLandscapeH.Text < 50 Or txtPortraitW.Text < 50 Or txtPortraitH.Text < 50 Then
+        If Val(txtLandscapeW.Text) < 50 Or Val(txtLandscapeH.Text) < 50 Or Val(txtPortraitW.Text) < 50 Or Val(txtPortraitH.Text) < 50 Then
             MsgBox("All page sizes must be bigger than 50 pixels in width and height.")
         Else
             Me.DialogResult = Windows.Forms.DialogResult.OK
