@@ -45,12 +45,14 @@ Public Class Publish
 
     Private Sub cboProjects_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboProjects.SelectedIndexChanged
         Dim currProject As Project
+        Dim idx As Integer = 0
         For Each currProject In frmMain.projectArray
-            ' Projects are matched by name, so if two share a name the last one wins.
-            If currProject.Name = cboProjects.SelectedItem Then
+            ' Projects are matched by position, since the combo box lists them in the same order.
+            If idx = cboProjects.SelectedIndex Then
                 ' For a project file in C:\Site, this gives C:\Site\index.html.
                 txtOutput.Text = currProject.FileInfo.Directory.FullName + "\index.html"
             End If
+            idx += 1
         Next
     End Sub
 
