@@ -275,6 +275,8 @@ Public Class ResizingAdorner
         thumbLeft.Arrange(New Rect(-adornerWidth / 2, myHeight / 2 - adornerHeight / 2, adornerWidth, adornerHeight))
         thumbRight.Arrange(New Rect(myWidth - adornerWidth / 2, myHeight / 2 - adornerHeight / 2, adornerWidth, adornerHeight))
 
+        theRect.Width = myWidth
+        theRect.Height = myHeight
         theRect.Arrange(New Rect(0, 0, myWidth, myHeight))
 
         wText.Text = Me.DesiredSize.Width
