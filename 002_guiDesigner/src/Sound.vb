@@ -44,6 +44,7 @@ Imports System.IO
     ''' </summary>
     Default Public ReadOnly Property FileNameRelative(projectPath As String) As String
         Get
+            If FileName Is Nothing Then Return Nothing
             If FileName.StartsWith(projectPath) Then
                 Return m_FileInfo.FullName.Substring(projectPath.Length)
             End If
