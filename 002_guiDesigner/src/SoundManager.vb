@@ -145,7 +145,7 @@ Public Class SoundManager
 
         If dlgFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim selectedFile As FileInfo = New FileInfo(dlgFile.FileName)
-            If Not selectedFile.DirectoryName.Contains(currentProject.ImagePath.FullName) Then
+            If Not IsInFolder(selectedFile.DirectoryName, currentProject.ImagePath.FullName) Then
                 If Not Directory.Exists(currentProject.ImagePath.FullName) Then
                     Directory.CreateDirectory(currentProject.ImagePath.FullName)
                 End If
@@ -166,7 +166,7 @@ Public Class SoundManager
             Dim RelativeName As String = ""
 
             If Not currentProject.ImagePath.FullName = selectedFile.DirectoryName Then
-                RelativeName = selectedFile.DirectoryName.Remove(0, currentProject.ImagePath.FullName.Length - 1)
+                RelativeName = selectedFile.DirectoryName.Remove(0, currentProject.ImagePath.FullName.Length)
             End If
 
             ' Only the displayed text is relative. FileInfo keeps the full path.
