@@ -64,7 +64,7 @@ Public Class SubpageReferenceProperties
 
         cboTransitions.SelectedItem = Me.SubpageObject.Transition
         cboSubType.SelectedItem = Me.SubpageObject.TransitionSubtype
-        txtTime.Text = Me.SubpageObject.TransitionTime
+        txtTime.Text = Convert.ToString(Me.SubpageObject.TransitionTime, Globalization.CultureInfo.InvariantCulture)
         chkEaseIn.Checked = Me.SubpageObject.TransitionEaseIn
         chkEaseOut.Checked = Me.SubpageObject.TransitionEaseOut
 
@@ -75,7 +75,7 @@ Public Class SubpageReferenceProperties
 
         cboTransitionsOut.SelectedItem = Me.SubpageObject.TransitionOut
         cboSubTypeOut.SelectedItem = Me.SubpageObject.TransitionOutSubtype
-        txtTimeOut.Text = Me.SubpageObject.TransitionOutTime
+        txtTimeOut.Text = Convert.ToString(Me.SubpageObject.TransitionOutTime, Globalization.CultureInfo.InvariantCulture)
         chkEaseIn2.Checked = Me.SubpageObject.TransitionOutEaseIn
         chkEaseOut2.Checked = Me.SubpageObject.TransitionOutEaseOut
 
@@ -116,9 +116,9 @@ Public Class SubpageReferenceProperties
 
         Select Case sender.name
             Case "txtX"
-                SubpageObject.X = sender.Text
+                If IsNumeric(sender.Text) Then SubpageObject.X = sender.Text
             Case "txtY"
-                SubpageObject.Y = sender.Text
+                If IsNumeric(sender.Text) Then SubpageObject.Y = sender.Text
             Case "txtSubpageJoin"
                 SubpageObject.Join = sender.Text
             Case "txtTime"
