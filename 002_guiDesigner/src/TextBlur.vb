@@ -20,6 +20,8 @@ Public Class TextBlur
             .DrawString(strText, fnt, blurBrush, _
                         New Rectangle(0, 0, rectArea.Width, rectArea.Height), txtFormat)
         End With
+        grpTmp.Dispose()
+        blurBrush.Dispose()
 
         'create destination bitmap
         bmpResult = New Bitmap(rectArea.Width, rectArea.Height)
@@ -36,6 +38,8 @@ Public Class TextBlur
                 Next
             Next
         End With
+        grpResult.Dispose()
+        bmpTmp.Dispose()
         Return bmpResult
     End Function
 End Class
