@@ -34,8 +34,8 @@ Public Class ThemeBackgroundForm
         If dlgColor.ShowDialog = DialogResult.OK Then
             picBGColor.BackColor = Color.FromArgb(dlgColor.Color.R, dlgColor.Color.G, dlgColor.Color.B)
             ' Only RGB comes from the dialog; the theme's existing alpha is kept, so picking a
-            ' color never changes its transparency.
-            Theme.Background.BGColor = Color.FromArgb(Theme.Background.BGColor.A, picBGColor.BackColor.R, picBGColor.BackColor.G, picBGColor.BackColor.B)
+            ' color never changes its transparency. With no color yet, the new one is opaque.
+            Theme.Background.BGColor = Color.FromArgb(If(Theme.Background.BGColor = Nothing, 255, CInt(Theme.Background.BGColor.A)), picBGColor.BackColor.R, picBGColor.BackColor.G, picBGColor.BackColor.B)
             CommonCode.SaveCustomColors(dlgColor.CustomColors)
 
             LoadTheme()
@@ -57,7 +57,7 @@ Public Class ThemeBackgroundForm
         Dim dv As Windows.Media.DrawingVisual
 
         If Not (Theme Is Nothing) Then
-            m_OriginalName = Me.Theme.Name
+            If Loading Then m_OriginalName = Me.Theme.Name
             txtName.Text = Me.Theme.Name
 
             txtBGImage.Text = Theme.Background.Filename
@@ -167,7 +167,7 @@ Public Class ThemeBackgroundForm
             txtName.Text = CommonCode.MakeAlphaNumeric(txtName.Text)
         End If
         Me.Theme.Name = txtName.Text
-        ' A name already used by another theme disables OK; the name held when the theme was last
+        ' A name already used by another theme disables OK; the name held when the form was
         ' loaded is exempt so the theme can keep its own.
         If Not (currentProj.GetTheme(txtName.Text) Is Nothing) And Not (m_OriginalName = txtName.Text) Then
             OK_Button.Enabled = False
