@@ -228,7 +228,7 @@ Public Class ThemeButtonForm
             thisFile = New IO.FileInfo(dlgFile.FileName)
 
             ' if it isn't in our project directory, copy it there
-            If Not thisFile.DirectoryName.Contains(currentProj.ImagePath.FullName) Then
+            If Not IsInFolder(thisFile.DirectoryName, currentProj.ImagePath.FullName) Then
                 If Not IO.Directory.Exists(currentProj.ImagePath.FullName) Then IO.Directory.CreateDirectory(currentProj.ImagePath.FullName)
                 If Not IO.File.Exists(currentProj.ImagePath.FullName & "\" & thisFile.Name) Then
                     IO.File.Copy(thisFile.FullName, currentProj.ImagePath.FullName & "\" & thisFile.Name)
@@ -285,8 +285,10 @@ Public Class ThemeButtonForm
 
             If m_ButtonState Is Nothing Then Return ' we're loading, just get out of here
             ' A lone "-" is allowed while typing a negative margin or offset, but it cannot be
-            ' converted yet, so it is skipped.
-            If sender.Text <> "-" Then
+            ' converted yet, so it is skipped, as is any margin or offset text that is not yet a
+            ' whole number.
+            Dim parsedValue As Integer
+            If sender.Text <> "-" AndAlso Not ((sender.name.StartsWith("txtBorder") OrElse sender.name.StartsWith("txtOffset")) AndAlso Not Integer.TryParse(CStr(sender.Text), parsedValue)) Then
                 Select Case sender.name
 
                     Case "txtBorderLeft"
@@ -306,7 +308,7 @@ Public Class ThemeButtonForm
                     Case "txtOpacity"
                         ' txtOpacity holds the shadow alpha, which Color.FromArgb accepts only in
                         ' the range 0-255.
-                        picTextShadowColor.BackColor = Color.FromArgb(sender.Text, picTextShadowColor.BackColor.R, picTextShadowColor.BackColor.G, picTextShadowColor.BackColor.B)
+                        picTextShadowColor.BackColor = Color.FromArgb(Math.Min(CInt(sender.Text), 255), picTextShadowColor.BackColor.R, picTextShadowColor.BackColor.G, picTextShadowColor.BackColor.B)
                         m_ButtonState.TextShadowColor = Color.FromArgb(picTextShadowColor.BackColor.A, picTextShadowColor.BackColor.R, picTextShadowColor.BackColor.G, picTextShadowColor.BackColor.B)
                     Case "txtOffsetX"
                         m_ButtonState.TextShadowOffsetH = sender.text
@@ -453,7 +455,7 @@ Public Class ThemeButtonForm
 
                 Dim f As New FontFamily(m_ButtonState.FontFamily)
                 If Not f.IsStyleAvailable(FontStyle.Underline) Then
-                    m_ButtonState.FontStyle = m_ButtonState.FontStyle Xor FontStyle.Underline
+                    m_ButtonState.FontStyle = m_ButtonState.FontStyle And Not FontStyle.Underline
                 End If
 
                 m_ButtonState.FontStyleName = dlgFont.Font.Style.ToString.Replace(",", "")
