@@ -74,8 +74,8 @@ Public Class ThemeGaugeForm
                 Me.Theme.IsRetina = False
             End If
             If Me.Theme.IsRetina Then
-                txtWidth.Text = (bInactive.Width / 2)
-                txtHeight.Text = (bInactive.Height / 2)
+                txtWidth.Text = CInt(bInactive.Width / 2)
+                txtHeight.Text = CInt(bInactive.Height / 2)
                 Me.Theme.ThemeWidth = (bInactive.Width / 2)
                 Me.Theme.ThemeHeight = (bInactive.Height / 2)
             Else
@@ -116,7 +116,7 @@ Public Class ThemeGaugeForm
             Dim fp As IO.FileInfo = New IO.FileInfo(dlgFile.FileName)
             ' An image outside the asset folder is copied in. If a file with the same name is
             ' already there, nothing is overwritten and the choice is abandoned.
-            If Not fp.DirectoryName.Contains(currentProj.ImagePath.FullName) Then
+            If Not IsInFolder(fp.DirectoryName, currentProj.ImagePath.FullName) Then
                 If Not IO.Directory.Exists(currentProj.ImagePath.FullName) Then
                     IO.Directory.CreateDirectory(currentProj.ImagePath.FullName)
                 End If
