@@ -122,7 +122,7 @@ Public Class ThemeInputForm
             If (sender.name = "txtSize" OrElse sender.name = "txtBorderSize" OrElse sender.name = "txtWidth" OrElse sender.name = "txtHeight") Then
                 ' A blank or sub-1 value becomes "0". The "0" is selected so the next digit typed
                 ' replaces it.
-                If sender.Text = "" OrElse Integer.Parse(sender.Text) < 1 Then sender.Text = "0" : sender.SelectionStart = 0 : sender.SelectionLength = 1
+                If sender.Text = "" OrElse Val(sender.Text) < 1 Then sender.Text = "0" : sender.SelectionStart = 0 : sender.SelectionLength = 1
             End If
             ' Only the size fields go into the theme; width, height and preview text only reach
             ' the preview when LoadTheme reads the boxes.
@@ -238,7 +238,7 @@ Public Class ThemeInputForm
                 Dim fst = New FontFamily(Me.Theme.Input.FontFamily)
                 ' Underline is dropped when the family does not report it as available.
                 If Not fst.IsStyleAvailable(FontStyle.Underline) Then Me.Theme.Input.FontStyle = Me.Theme.Input.FontStyle And Not FontStyle.Underline
-                Me.Theme.Input.FontStyleName = dlgFont.Font.Style.ToString.Replace(",", "")
+                Me.Theme.Input.FontStyleName = Me.Theme.Input.FontStyle.ToString.Replace(",", "")
                 LoadTheme()
             End If
         Catch ex As Exception
