@@ -28,7 +28,7 @@ Option Explicit On
                 If propItem.StartsWith("background-color") Then
                     Try
                         'background-color:rgba(255,255,255,0.5)
-                        Dim textColor As String = propItem.Substring(18).Trim
+                        Dim textColor As String = propItem.Substring(17).Trim
                         Me.BGColor = ConvertGUIColor(textColor)
                     Catch ex As Exception
                         ' Falls back to White and shows the exception in a modal message box,
