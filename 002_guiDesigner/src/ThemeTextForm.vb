@@ -180,7 +180,7 @@ Public Class ThemeTextForm
             Select Case sender.name
                 ' Writing Text here raises TextChanged again. Selecting the inserted digit lets
                 ' the next keystroke replace it.
-                Case "txtOffsetX", "txtOffsetY", "txtBlur"
+                Case "txtOffsetX", "txtOffsetY", "txtBlur", "txtWidth", "txtHeight"
                     If sender.Text = "" Then
                         sender.Text = "0"
                         sender.SelectionStart = 0 : sender.SelectionLength = 1
@@ -192,7 +192,7 @@ Public Class ThemeTextForm
             Select Case sender.name
                 ' Opacity and size never go below 1, while offsets and blur may be 0.
                 Case "txtOpacity", "txtSize"
-                    If sender.Text = "" OrElse Integer.Parse(sender.Text) < 1 Then
+                    If sender.Text = "" OrElse Val(sender.Text) < 1 Then
                         sender.Text = "1"
                         sender.SelectionStart = 0 : sender.SelectionLength = 1
                     End If
@@ -200,7 +200,7 @@ Public Class ThemeTextForm
             End Select
 
             'deal with values over color range
-            If sender.name = "txtOpacity" AndAlso Integer.Parse(sender.Text) > 255 Then
+            If sender.name = "txtOpacity" AndAlso Val(sender.Text) > 255 Then
                 sender.Text = "255"
                 sender.SelectionStart = 0 : sender.SelectionLength = 3
             End If
@@ -265,7 +265,7 @@ Public Class ThemeTextForm
         If chkUnderline.Checked Then
             Me.Theme.Text.FontStyle = Me.Theme.Text.FontStyle Or FontStyle.Underline
         Else
-            Me.Theme.Text.FontStyle = Me.Theme.Text.FontStyle Xor FontStyle.Underline
+            Me.Theme.Text.FontStyle = Me.Theme.Text.FontStyle And Not FontStyle.Underline
         End If
 
         ' Enum text is flattened, e.g. Bold Or Italic gives "Bold, Italic" and then "Bold Italic".
@@ -367,11 +367,11 @@ Public Class ThemeTextForm
                 objFamily = New FontFamily(Me.Theme.Text.FontFamily)
 
                 If Not objFamily.IsStyleAvailable(FontStyle.Underline) Then
-                    Me.Theme.Text.FontStyle = Me.Theme.Text.FontStyle Xor FontStyle.Underline
+                    Me.Theme.Text.FontStyle = Me.Theme.Text.FontStyle And Not FontStyle.Underline
                 End If
 
 
-                Me.Theme.Text.FontStyleName = dlgFont.Font.Style.ToString.Replace(",", "")
+                Me.Theme.Text.FontStyleName = Me.Theme.Text.FontStyle.ToString.Replace(",", "")
 
                 LoadTheme()
             End If
