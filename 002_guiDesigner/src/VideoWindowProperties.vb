@@ -59,6 +59,8 @@ Public Class VideoWindowProperties
         Select Case VideoWindow.VideoFormat
             Case "mjpeg"
                 cboVideoFormat.SelectedItem = "MJPEG"
+                chkCache.Enabled = False
+                chkAirplay.Enabled = False
             Case "h264"
                 cboVideoFormat.SelectedItem = "h.264"
             Case "mpeg4"
@@ -157,6 +159,7 @@ Public Class VideoWindowProperties
             ' A minus is only accepted with the caret at the start, so it can only be a leading
             ' sign.
             If e.KeyChar = "-" And sender.SelectionStart <> 0 Then e.Handled = True
+            If e.KeyChar = "-" AndAlso sender.SelectionLength = 0 AndAlso sender.Text.StartsWith("-") Then e.Handled = True
         End If
     End Sub
 
