@@ -57,13 +57,14 @@ Public Class filter
         System.Runtime.InteropServices.Marshal.Copy(dst, destBuffer, 0, stride)
 
         tmp.UnlockBits(destData)
+        tmp.Dispose()
 
-        ' The radius equals s, so k(i + kernelRadius) indexes 0 to 2s.
-        Dim kernelRadius As Integer = s
+        ' The radius is half the kernel length, so k(i + kernelRadius) indexes the whole kernel.
+        Dim kernelRadius As Integer = k.Length \ 2
         Dim res As Integer() = New Integer() {0, 0, 0, 0}
 
-        ' The loop bounds leave a border s pixels wide as copied, so pos + i never leaves the
-        ' current row.
+        ' The loop bounds leave a border kernelRadius pixels wide as copied, so pos + i never
+        ' leaves the current row.
         For y As Integer = kernelRadius To bmp.Height - (kernelRadius + 1)
             For x As Integer = kernelRadius To bmp.Width - (kernelRadius + 1)
                 Dim pos As Integer = y * bmp.Width + x
@@ -124,14 +125,14 @@ Public Class filter
                     End If
                 Next
 
-                srcBuffer(pos) = (res(0) << 24) Or (res(1) << 16) Or (res(2) << 8) Or res(3)
+                destBuffer(pos) = (res(0) << 24) Or (res(1) << 16) Or (res(2) << 8) Or res(3)
                 Array.Clear(res, 0, res.Length)
 
             Next
         Next
 
         ' The result is written into bmp's locked memory before unlocking, and b1 stays unchanged.
-        System.Runtime.InteropServices.Marshal.Copy(srcBuffer, 0, src, stride)
+        System.Runtime.InteropServices.Marshal.Copy(destBuffer, 0, src, stride)
         ' unlock image
         bmp.UnlockBits(srcData)
 
