@@ -90,6 +90,11 @@ Public Class frmCommandProperties
                 Else
                     Try
                         cboStopMacro.SelectedItem = theCommand.StopMacroName
+                        If cboStopMacro.SelectedIndex < 0 Then
+                            theCommand.StopMacroName = ""
+                            theCommand.StopMacro = False
+                            chkStopMacro.Checked = False
+                        End If
                     Catch ex As Exception
                         theCommand.StopMacroName = ""
                         theCommand.StopMacro = False
