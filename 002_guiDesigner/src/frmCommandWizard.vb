@@ -93,6 +93,8 @@ Public Class frmCommandWizard
                 elementNum += 1
                 LoadDataElement()
             Else
+                ' Starts from the library text again, since Back and Next may repeat this step.
+                aCommand.Value = SelectedCommand.Value
                 For Each el As SystemCommandElement In aCommand.DataElements
                     ' Each "[Name]" is replaced with the element's value, for example "VOL
                     ' [level]" with level = 20 gives "VOL 20". Replace is case-sensitive and hits
@@ -118,7 +120,11 @@ Public Class frmCommandWizard
         btnBack.Enabled = True
         btnNext.Enabled = True
         Try
-            tabPages.SelectedIndex -= 1
+            If tabPages.SelectedTab Is page4 AndAlso aCommand.DataElements.Count = 0 Then
+                tabPages.SelectedIndex -= 2
+            Else
+                tabPages.SelectedIndex -= 1
+            End If
         Catch ex As Exception
             ' ignore descending past the first page
         End Try
@@ -130,7 +136,7 @@ Public Class frmCommandWizard
                 txtName_TextChanged(txtName, New EventArgs)
             End If
         ElseIf tabPages.SelectedTab Is page3 Then
-            btnNext.Enabled = False
+            btnNext.Enabled = True
         End If
     End Sub
 
