@@ -112,6 +112,10 @@ Public Class frmFeedbackProperties
             Dim theObject = treeFeedback.SelectedNode.Tag
             treeFeedback.Nodes.Remove(treeFeedback.SelectedNode)
             theFeedback.DataElements.Remove(theObject)
+            treeFeedback.SelectedNode = Nothing
+            propsFB.Item.Clear()
+            propsFB.Tag = Nothing
+            propsFB.Enabled = False
         End If
     End Sub
 
