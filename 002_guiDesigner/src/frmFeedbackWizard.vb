@@ -127,6 +127,10 @@ Public Class frmFeedbackWizard
         ' Below index 0 the setter throws, so the wizard stays on page 1.
         Try
             tabPages.SelectedIndex -= 1
+            ' Templates with no data elements skipped page 3 going forward, so skip it going back.
+            If tabPages.SelectedTab Is page3 AndAlso aFeedback IsNot Nothing AndAlso aFeedback.DataElements.Count = 0 Then
+                tabPages.SelectedIndex -= 1
+            End If
         Catch ex As Exception
         End Try
         If tabPages.SelectedTab Is page1 Then
@@ -329,7 +333,7 @@ Public Class frmFeedbackWizard
 
     Private Sub txtJoin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtJoin.TextChanged
         ' A join must be a number greater than zero, so "0" keeps Next disabled.
-        If txtJoin.Text <> "" AndAlso CDbl(txtJoin.Text) > 0 Then
+        If txtJoin.Text <> "" AndAlso IsNumeric(txtJoin.Text) AndAlso CDbl(txtJoin.Text) > 0 Then
             btnNext.Enabled = True
         Else
             btnNext.Enabled = False
