@@ -350,9 +350,9 @@ Public Class frmGestureProperties
                 Gestures.Remove(objForDeletion)
                 objForDeletion = Nothing
                 treeGestures.SelectedNode.Remove()
+                UpdateObject()
+                currentProject.SaveSnapshot("Deleted Gesture")
             End If
-            UpdateObject()
-            currentProject.SaveSnapshot("Deleted Gesture")
         Else
             ' Removing one action from within a gesture item
             If MsgBox("Are you sure you want to delete the selected Action?", MsgBoxStyle.YesNo, "Delete Action?") = MsgBoxResult.Yes Then
@@ -722,10 +722,12 @@ Public Class frmGestureProperties
 
     Private Sub btnUndo_Click(sender As Object, e As EventArgs) Handles btnUndo.Click
         If MsgBox("Are you sure you want to undo all gesture changes to the selected object?", MsgBoxStyle.YesNo, "Undo all gesture changes?") = MsgBoxResult.Yes Then
-            ' Clear and AddRange refill the list instance the page or object already holds,
-            ' instead of assigning a new list through the Gestures setter.
+            ' Clear and Add refill the list instance the page or object already holds with copies
+            ' of the baseline, instead of assigning a new list through the Gestures setter.
             Gestures.Clear()
-            Gestures.AddRange(oldGestures)
+            For Each oldGesture As Gesture In oldGestures
+                Gestures.Add(oldGesture.Clone())
+            Next
             RefreshList()
 
             ' Only the page case raises UpdatePageNode here.
