@@ -278,9 +278,10 @@ Public Class frmJoinManager
             'Calculate column count based on form width
             Dim iHighest As Integer = 100
             ' One column per 40 pixels of grid width: the default 229 wide grid gives Floor(5.725)
-            ' = 5 columns. A grid under 40 wide gives zero, and the Mod below then throws; the
-            ' Catch logs it.
+            ' = 5 columns. A grid under 40 wide gives zero, and the grid is left empty with its
+            ' columns kept.
             Dim columnCount As Integer = Math.Floor(gridJoins.Width / 40)
+            If columnCount < 1 Then Exit Sub
             ' Column 0 is cloned before the columns are cleared, so each new column keeps the 40
             ' pixel width and read-only setting.
             Dim newCol As DataGridViewColumn = gridJoins.Columns(0).Clone
@@ -483,8 +484,8 @@ Public Class frmJoinManager
         If MsgBox("Are you sure you want to clear " & joinType & " join " & join & " from all objects in the current project?", MsgBoxStyle.OkCancel, "Clear selected join") = MsgBoxResult.Ok Then
             'Remove all references to selected join in project
             For Each p As Page In currentProject.PageList
-                ' Only objects on pages are visited; subpages are reached only through GUISubpage
-                ' objects placed on those pages.
+                ' Objects on pages are visited first; subpages placed on those pages are reached
+                ' through their GUISubpage objects.
                 For Each obj As GUIObject In p.Order
                     ClearObjectJoins(obj, join, joinType)
                 Next
@@ -492,9 +493,16 @@ Public Class frmJoinManager
                 ' join.
                 p.UpdateUI()
             Next
+            'Then repeat for subpages
+            For Each sp As Subpage In currentProject.SubpageList
+                For Each obj As GUIObject In sp.Order
+                    ClearObjectJoins(obj, join, joinType)
+                Next
+                sp.UpdateUI()
+            Next
+            ' A snapshot is saved only when the clear was confirmed.
+            currentProject.SaveSnapshot("Clear Joins")
         End If
-        ' A snapshot is saved whether or not the clear was confirmed.
-        currentProject.SaveSnapshot("Clear Joins")
     End Sub
 
     ''' <summary>
