@@ -240,6 +240,7 @@ Public Class frmLaunchPad
                     End If
                 Catch ex As Exception
                     'Error adding file
+                    WriteToLog("Exporting file failed: " & currentProject.ImagePath.FullName & "\" & fileName & " - " & ex.Message, True)
                 End Try
             Next
 
