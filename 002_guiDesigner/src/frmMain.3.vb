@@ -76,11 +76,17 @@ Partial Public Class frmMain
 
             'Associate project files with designer
             Try
-                My.Computer.Registry.ClassesRoot.CreateSubKey(".gui").SetValue("", My.Application.Info.ProductName, Microsoft.Win32.RegistryValueKind.String)
-                My.Computer.Registry.ClassesRoot.CreateSubKey(".enc").SetValue("", My.Application.Info.ProductName, Microsoft.Win32.RegistryValueKind.String)
+                Using regKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey(".gui")
+                    regKey.SetValue("", My.Application.Info.ProductName, Microsoft.Win32.RegistryValueKind.String)
+                End Using
+                Using regKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey(".enc")
+                    regKey.SetValue("", My.Application.Info.ProductName, Microsoft.Win32.RegistryValueKind.String)
+                End Using
                 ' Writing under HKEY_CLASSES_ROOT usually needs administrator rights. Without them
                 ' this fails and is only logged, and startup continues.
-                My.Computer.Registry.ClassesRoot.CreateSubKey(My.Application.Info.ProductName.ToLower & "\shell\open\command").SetValue("", Application.ExecutablePath & " ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+                Using regKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey(My.Application.Info.ProductName.ToLower & "\shell\open\command")
+                    regKey.SetValue("", Application.ExecutablePath & " ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+                End Using
             Catch ex As Exception
                 WriteToLog("Error associating .gui files with " & My.Application.Info.ProductName & ".", True)
                 WriteToLog(ex.ToString, True)
@@ -88,12 +94,16 @@ Partial Public Class frmMain
 
             'Associate cf:// URLs to designer
             Try
-                My.Computer.Registry.ClassesRoot.CreateSubKey("cf").SetValue("", "URL:QuameDex Protocol", Microsoft.Win32.RegistryValueKind.String)
-                My.Computer.Registry.ClassesRoot.CreateSubKey("cf").SetValue("EditFlags", 2, Microsoft.Win32.RegistryValueKind.DWord)
-                My.Computer.Registry.ClassesRoot.CreateSubKey("cf").SetValue("URL Protocol", "", Microsoft.Win32.RegistryValueKind.String)
+                Using regKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey("cf")
+                    regKey.SetValue("", "URL:QuameDex Protocol", Microsoft.Win32.RegistryValueKind.String)
+                    regKey.SetValue("EditFlags", 2, Microsoft.Win32.RegistryValueKind.DWord)
+                    regKey.SetValue("URL Protocol", "", Microsoft.Win32.RegistryValueKind.String)
+                End Using
                 ' The whole "-url <address>" text is quoted as one argument. The command-line loop
                 ' below skips it, so a URL launch is never treated as a project path.
-                My.Computer.Registry.ClassesRoot.CreateSubKey("cf\Shell\Open\Command").SetValue("", Application.ExecutablePath & " ""-url %l"" ", Microsoft.Win32.RegistryValueKind.String)
+                Using regKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.CreateSubKey("cf\Shell\Open\Command")
+                    regKey.SetValue("", Application.ExecutablePath & " ""-url %l"" ", Microsoft.Win32.RegistryValueKind.String)
+                End Using
             Catch ex As Exception
                 WriteToLog("Error associating cf:// URLs with " & My.Application.Info.ProductName & ".", True)
                 WriteToLog(ex.ToString, True)
