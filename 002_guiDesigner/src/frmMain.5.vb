@@ -386,9 +386,10 @@ Partial Public Class frmMain
         Dim frmClearJoinsDlg As frmClearJoins = New frmClearJoins
         If frmClearJoinsDlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             If frmClearJoinsDlg.radPage.Checked Then
-                ' Assumes the active MDI child is a PageForm. With no child open, theFrm is
-                ' Nothing.
+                ' Assumes the active MDI child is a PageForm. With no child open, nothing is
+                ' cleared.
                 Dim theFrm As PageForm = ActiveMdiChild
+                If theFrm Is Nothing Then Exit Sub
                 For Each GUIObject In theFrm.OwnerPage.Order
                     ClearAllJoins(GUIObject)
                 Next
@@ -422,6 +423,7 @@ Partial Public Class frmMain
         If frmClearJoinsDlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             If frmClearJoinsDlg.radPage.Checked Then
                 Dim theFrm As PageForm = ActiveMdiChild
+                If theFrm Is Nothing Then Exit Sub
                 For Each GUIObject In theFrm.OwnerPage.Order
                     ClearAllDigitalJoins(GUIObject)
                 Next
