@@ -282,17 +282,22 @@ Partial Public Class frmMain
         Dim FileList As String()
 
         Try
-            ' An exception while reading the drop data or opening a file ends the whole loop, and
-            ' the files after it are not opened. Files without the ".gui" extension are skipped.
+            ' An exception while reading the drop data is reported to the user. A file that fails
+            ' to open is reported and the files after it are still opened. Files without the
+            ' ".gui" extension are skipped.
             FileList = e.Data.GetData(DataFormats.FileDrop)
             For Each fName In FileList
-                Dim f As New FileInfo(fName)
-                If f.Extension = ".gui" Then
-                    OpenProject(fName, False)
-                End If
+                Try
+                    Dim f As New FileInfo(fName)
+                    If f.Extension = ".gui" Then
+                        OpenProject(fName, False)
+                    End If
+                Catch ex As Exception
+                    MsgBox("Unable to open " & fName & ": " & ex.Message)
+                End Try
             Next
         Catch ex As Exception
-
+            MsgBox("Unable to read the dropped files: " & ex.Message)
         End Try
 
     End Sub
