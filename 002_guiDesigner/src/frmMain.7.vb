@@ -102,6 +102,7 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
+            m_NoUpdateFound = False
             MsgBox("Check for online update failed.")
             CommonCode.WriteToLog(ex.ToString, True)
         End Try
@@ -389,6 +390,7 @@ Partial Public Class frmMain
                         CommonCode.WriteToLog("Exporting file failed: " & CommonCode.currentProject.ImagePath.FullName & "\" & imageName, True)
                     End If
                 Catch ex As Exception
+                    CommonCode.WriteToLog("Exporting file failed: " & imageName & ": " & ex.ToString, True)
                 End Try
             Next imageName
 
@@ -412,6 +414,7 @@ Partial Public Class frmMain
             Catch ex As Exception
                 MsgBox("The zip file is currently in use. Please close it before attempting to overwrite.")
                 CommonCode.WriteToLog(ex.Message, True)
+                Exit Sub
             End Try
             zip.Dispose()
         End Using
@@ -455,10 +458,10 @@ Partial Public Class frmMain
 
             'Loop through each plugin in the plugins folder
             For Each pluginFile In Directory.GetFiles(pluginPath, "*.dll")
-                ' A file that cannot be loaded as an assembly throws here, outside the per-file
-                ' Try. The outer Catch then ends loading for all remaining files.
-                Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.LoadFrom(pluginFile)
                 Try
+                    ' A file that cannot be loaded as an assembly throws here, inside the per-file
+                    ' Try, so loading goes on with the remaining files.
+                    Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.LoadFrom(pluginFile)
                     ' GetTypes throws ReflectionTypeLoadException when a dependency is missing.
                     ' Its loader exceptions are logged below.
                     For Each plg_type In assembly.GetTypes
