@@ -26,14 +26,14 @@ Partial Public Class frmMain
     ''' with the project directory. URLs keep their forward slashes.
     ''' </summary>
     Private Sub PluginAddScript(sender As CFPlugin, ScriptPathRelativeToProject As String)
-        If Not ScriptPathRelativeToProject.StartsWith("http://") Then
+        If Not (ScriptPathRelativeToProject.StartsWith("http://") OrElse ScriptPathRelativeToProject.StartsWith("https://")) Then
             ScriptPathRelativeToProject = ScriptPathRelativeToProject.Replace("/", "\")
         End If
         If ScriptPathRelativeToProject.StartsWith("\") Then
             ScriptPathRelativeToProject = ScriptPathRelativeToProject.Substring(1)
         End If
         ' Only local paths are checked for existence. URLs are added without any check.
-        If Not ScriptPathRelativeToProject.StartsWith("http://") AndAlso File.Exists(currentProject.FileInfo.Directory.FullName & "\" & ScriptPathRelativeToProject) Then
+        If Not (ScriptPathRelativeToProject.StartsWith("http://") OrElse ScriptPathRelativeToProject.StartsWith("https://")) AndAlso File.Exists(currentProject.FileInfo.Directory.FullName & "\" & ScriptPathRelativeToProject) Then
             Dim fileName = ScriptPathRelativeToProject
             If fileName.Contains("\") Then
                 fileName = fileName.Substring(fileName.LastIndexOf("\"))
@@ -53,7 +53,7 @@ Partial Public Class frmMain
                 End If
             Next
             currentProject.Scripts.Add(ScriptPathRelativeToProject)
-        ElseIf ScriptPathRelativeToProject.StartsWith("http://") Then
+        ElseIf ScriptPathRelativeToProject.StartsWith("http://") OrElse ScriptPathRelativeToProject.StartsWith("https://") Then
             Dim fileName = ScriptPathRelativeToProject
             fileName = fileName.Substring(fileName.LastIndexOf("/"))
             For Each script In currentProject.Scripts
@@ -138,6 +138,7 @@ Partial Public Class frmMain
             .txtEmail.Text = My.Settings.UserEmail
             .txtToken.Text = My.Settings.UserToken
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
@@ -269,6 +270,7 @@ Partial Public Class frmMain
             .txtToken.Text = My.Settings.LaunchPadToken
             .txtPIN.Text = My.Settings.LaunchPadPincode
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
 
