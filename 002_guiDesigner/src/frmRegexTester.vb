@@ -41,7 +41,7 @@ Public Class frmRegexTester
         ' Clearing first means an invalid pattern or empty test data always leaves an empty grid.
         gridMatches.Rows.Clear()
 
-        If cboRegex.Text IsNot Nothing AndAlso Not (txtTestData.Text = "") Then
+        If Not (cboRegex.Text = "") AndAlso Not (txtTestData.Text = "") Then
             ' Test and see if regex is valid
             Try
                 ' An invalid pattern throws here, and the Catch below reports it.
@@ -57,11 +57,11 @@ Public Class frmRegexTester
                         End If
                         groupnum += 1
                     Next
-                    ' A pattern with no capture groups has only Groups(0), so it reports no match
-                    ' even when it matched.
+                    ' A pattern with no capture groups has only Groups(0), so the full match
+                    ' is shown instead.
                     If mymatch.Groups.Count <= 1 Then
-                        gridMatches.Rows.Add(0, "No matches for regex found in the test data.")
-                        lblStatus.Text = "No match found."
+                        gridMatches.Rows.Add(0, mymatch.Value)
+                        lblStatus.Text = "Match found."
                     Else
                         lblStatus.Text = CStr(mymatch.Groups.Count - 1) & " capture group(s) found."
                     End If
