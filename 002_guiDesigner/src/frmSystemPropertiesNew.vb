@@ -30,16 +30,18 @@ Public Class frmSystemPropertiesNew
         Dim selectedProtocol As JSONSystem = cboProtocol.SelectedItem
         ' Hidden settings are reset to the prototype's defaults, overwriting anything carried over
         ' from the previous protocol. Sub-settings are reset before their parent.
-        For Each theSetting As JSONSetting In selectedProtocol.Settings
-            If theSetting.Settings IsNot Nothing Then
-                For Each subSetting As JSONSetting In theSetting.Settings
-                    If subSetting.Hidden Then
-                        theSystem.GetSetting(subSetting.ID).Value = subSetting.DefaultValue
-                    End If
-                Next
-            End If
-            If theSetting.Hidden Then theSystem.GetSetting(theSetting.ID).Value = theSetting.DefaultValue
-        Next
+        If selectedProtocol IsNot Nothing Then
+            For Each theSetting As JSONSetting In selectedProtocol.Settings
+                If theSetting.Settings IsNot Nothing Then
+                    For Each subSetting As JSONSetting In theSetting.Settings
+                        If subSetting.Hidden Then
+                            theSystem.GetSetting(subSetting.ID).Value = subSetting.DefaultValue
+                        End If
+                    Next
+                End If
+                If theSetting.Hidden Then theSystem.GetSetting(theSetting.ID).Value = theSetting.DefaultValue
+            Next
+        End If
 
 
         DialogResult = DialogResult.OK
