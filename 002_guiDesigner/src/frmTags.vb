@@ -193,8 +193,9 @@ Public Class frmTags
         txtTags.ResetListBox()
 
         ' Only save a snapshot if we have modified the object's tags. 
-        If oldTags <> txtTags.Text Then
+        If (theObject IsNot Nothing OrElse thePage IsNot Nothing) AndAlso oldTags <> txtTags.Text Then
             currentProject.SaveSnapshot("Edited object tags")
+            oldTags = txtTags.Text
         End If
     End Sub
 End Class
