@@ -45,7 +45,9 @@ Public Class frmThemeLibrary
         ' This rebuilds the tree, the icon list and LocalLibraries from disk on every call. If the
         ' themes folder is missing, the tree is left empty.
         treeLocalThemes.Nodes.Clear()
+        Dim oldImageList As ImageList = treeLocalThemes.LeftImageList
         treeLocalThemes.LeftImageList = New ImageList
+        If oldImageList IsNot Nothing Then oldImageList.Dispose()
         LocalLibraries.Clear()
 
         If IO.Directory.Exists(My.Application.appDir & IO.Path.DirectorySeparatorChar & "themes") Then
@@ -71,7 +73,9 @@ Public Class frmThemeLibrary
                     aNode.Tag = aProject
                     If IO.File.Exists(System.IO.Path.GetDirectoryName(oFileName) + IO.Path.DirectorySeparatorChar + "icon.png") Then
                         Try
-                            treeLocalThemes.LeftImageList.Images.Add(aProject.Name, New Bitmap(System.IO.Path.GetDirectoryName(oFileName) + IO.Path.DirectorySeparatorChar + "icon.png"))
+                            Using iconBitmap As New Bitmap(System.IO.Path.GetDirectoryName(oFileName) + IO.Path.DirectorySeparatorChar + "icon.png")
+                                treeLocalThemes.LeftImageList.Images.Add(aProject.Name, New Bitmap(iconBitmap))
+                            End Using
                             ' The bitmap just added is last in the list, so its index is Count -
                             ' 1. If loading fails, the node simply has no icon.
                             aNode.LeftImageIndices = {treeLocalThemes.LeftImageList.Images.Count - 1}
@@ -327,7 +331,7 @@ Public Class frmThemeLibrary
 			End If
 			' A background preview is a VisualBrush sized to the old host, so it is drawn again at
 			' the new size. Any failure leaves the previous background in place.
-			If PreviewWPFLibrary.Background IsNot Windows.Media.Brushes.Transparent Then
+			If PreviewWPFLibrary.Background IsNot Nothing AndAlso PreviewWPFLibrary.Background IsNot Windows.Media.Brushes.Transparent Then
 				If treeLocalThemes.SelectedNode IsNot Nothing AndAlso treeLocalThemes.SelectedNode.Level = 3 Then
 					Try
 						Dim theProj As Project = CType(treeLocalThemes.SelectedNode.Parent.Parent.Tag, Project)
