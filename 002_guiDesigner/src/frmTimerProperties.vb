@@ -13,9 +13,9 @@ Public Class frmTimerProperties
             End Try
 
             ' AndAlso keeps the second Parse from running when the first one failed. A row is
-            ' stopped here only when its join is not a positive integer and its command is not
+            ' stopped here when its join is not a positive integer or its command is
             ' "None".
-            If Not (canParse AndAlso Integer.Parse(row.Cells(0).Value) > 0) And row.Cells(3).Value.ToString <> "None" Then
+            If Not (canParse AndAlso Integer.Parse(row.Cells(0).Value) > 0) OrElse row.Cells(3).Value.ToString = "None" Then
                 MsgBox("Not all timers have been defined completely. Each timer must have a join assigned above zero and a command or macro to fire.")
                 Exit Sub
             End If
@@ -59,8 +59,8 @@ Public Class frmTimerProperties
             Next
         Next
 
-        ' This list is not copied, so Sort reorders the project's own macro list.
-        Dim macroList = currentProject.MacroList
+        ' This list is copied, so Sort leaves the project's own macro list in its order.
+        Dim macroList = currentProject.MacroList.GetRange(0, currentProject.MacroList.Count)
         macroList.Sort()
         For Each mac In macroList
             cboCmdMacro.Items.Add("Macro: " & mac.Name)
