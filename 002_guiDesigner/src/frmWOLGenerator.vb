@@ -66,6 +66,7 @@ Public Class frmWOLGenerator
     End Sub
 
     Private Sub btnCopy_Click(sender As Object, e As EventArgs) Handles btnCopy.Click
+        If String.IsNullOrEmpty(txtMagicPacket.Text) Then Exit Sub
         My.Computer.Clipboard.SetText(txtMagicPacket.Text)
     End Sub
 
