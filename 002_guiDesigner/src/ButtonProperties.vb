@@ -426,7 +426,7 @@ Public Class ButtonProperties
         ' Files outside the project image folder are copied in. A name clash is refused unless
         ' Overwrite is set, in which case the file already in the folder is reused and nothing is
         ' copied over it.
-        If fi.DirectoryName.Contains(CommonCode.currentProject.ImagePath.FullName) = False Then
+        If CommonCode.IsInFolder(fi.DirectoryName, CommonCode.currentProject.ImagePath.FullName) = False Then
             ' If image is not in project path, copy file and refresh fileinfo object
             If Not Directory.Exists(CommonCode.currentProject.ImagePath.FullName) Then Directory.CreateDirectory(CommonCode.currentProject.ImagePath.FullName)
 

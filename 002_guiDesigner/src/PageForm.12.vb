@@ -240,7 +240,7 @@ Partial Public Class PageForm
                         .UriSource = New System.Uri(Path)
                         .EndInit()
                     End With
-                    If imgFile.DirectoryName.Contains(CommonCode.currentProject.ImagePath.FullName) = False Then
+                    If CommonCode.IsInFolder(imgFile.DirectoryName, CommonCode.currentProject.ImagePath.FullName) = False Then
                         'The image is not in the current project's asset/image path. Copy it in.
                         If Not System.IO.Directory.Exists(CommonCode.currentProject.ImagePath.FullName) Then
                             System.IO.Directory.CreateDirectory(CommonCode.currentProject.ImagePath.FullName)

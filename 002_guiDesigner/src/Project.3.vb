@@ -166,7 +166,7 @@ Partial Public Class Project
             ' C:\Proj\images under C:\Proj gives "\images", and Substring(1) gives "images". The
             ' same folder gives "". A path that does not contain that folder also gives "", so
             ' imagefolder is written empty.
-            If ImagePath.FullName.Contains(FileInfo.DirectoryName) Then
+            If CommonCode.IsInFolder(ImagePath.FullName, FileInfo.DirectoryName) Then
                 saveImagePath = ImagePath.FullName.Remove(0, FileInfo.DirectoryName.Length)
                 If saveImagePath <> "" Then
                     saveImagePath = saveImagePath.Substring(1)

@@ -305,7 +305,7 @@ Partial Public Class Project
     ''' </summary>
     Public Function ImagePathRelative() As String
         Dim relPath As String = ""
-        If ImagePath.FullName.Contains(FileInfo.DirectoryName) Then
+        If CommonCode.IsInFolder(ImagePath.FullName, FileInfo.DirectoryName) Then
             relPath = ImagePath.FullName.Remove(0, FileInfo.DirectoryName.Length)
             If relPath <> "" Then relPath = relPath.Substring(1)
         End If

@@ -81,9 +81,9 @@ Public Class ProjectProperties
         End If
 
         If dlgImageDir.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Asks again until the chosen path contains the project's folder. Cancelling leaves
+            ' Asks again until the chosen path lies in the project's folder. Cancelling leaves
             ' the project unchanged.
-            Do Until (dlgImageDir.SelectedPath.Contains(theProject.FileInfo.DirectoryName))
+            Do Until IsInFolder(dlgImageDir.SelectedPath, theProject.FileInfo.DirectoryName)
                 MsgBox("The asset folder must exist in the same location as the project GUI file.")
 
                 If dlgImageDir.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub

@@ -115,7 +115,7 @@ Public Class ThemeBackgroundForm
         If dlgFile.ShowDialog = DialogResult.OK Then
             curFile = New System.IO.FileInfo(dlgFile.FileName)
             'If we're not in the project folder...
-            If curFile.DirectoryName.Contains(currentProj.ImagePath.FullName) = False Then
+            If IsInFolder(curFile.DirectoryName, currentProj.ImagePath.FullName) = False Then
                 'Make sure we have a place to save the file
                 If System.IO.Directory.Exists(currentProj.ImagePath.FullName) = False Then
                     System.IO.Directory.CreateDirectory(currentProj.ImagePath.FullName)
