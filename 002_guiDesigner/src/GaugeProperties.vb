@@ -151,6 +151,7 @@ Public Class GaugeProperties
             If e.KeyChar <> vbBack AndAlso e.KeyChar <> "-" AndAlso e.KeyChar <> "DEL" Then e.Handled = True
             ' A minus is only accepted at the start of the text.
             If e.KeyChar = "-" And sender.SelectionStart <> 0 Then e.Handled = True
+            If e.KeyChar = "-" AndAlso sender.SelectionLength = 0 AndAlso sender.Text.StartsWith("-") Then e.Handled = True
         End If
     End Sub
 

@@ -297,6 +297,7 @@ Public Class ListProperties
             If CStr(e.KeyChar) = "-" And sender.SelectionStart <> 0 Then
                 e.Handled = True
             End If
+            If e.KeyChar = "-" AndAlso sender.SelectionLength = 0 AndAlso sender.Text.StartsWith("-") Then e.Handled = True
         End If
     End Sub
 

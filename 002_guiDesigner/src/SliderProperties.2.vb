@@ -258,6 +258,7 @@ Partial Public Class SliderProperties
         If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
             If e.KeyChar <> ChrW(&H8) AndAlso e.KeyChar <> "-" AndAlso e.KeyChar <> "DEL" Then e.Handled = True
             If e.KeyChar = "-" And sender.SelectionStart <> 0 Then e.Handled = True
+            If e.KeyChar = "-" AndAlso sender.SelectionLength = 0 AndAlso sender.Text.StartsWith("-") Then e.Handled = True
         End If
     End Sub
 
