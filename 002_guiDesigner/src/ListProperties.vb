@@ -153,8 +153,7 @@ Public Class ListProperties
         If cboScrollCmd.SelectedIndex = 0 Then List.ScrollCommand = Nothing
         If cboEndCmd.SelectedIndex = 0 Then List.EndCommand = Nothing
 
-        Dim mlist As List(Of SystemMacro) = currentProject.MacroList
-        ' This sorts currentProject.MacroList itself, not a copy.
+        Dim mlist As List(Of SystemMacro) = currentProject.MacroList.GetRange(0, currentProject.MacroList.Count)
         mlist.Sort()
         For Each mac As SystemMacro In mlist
             cboScrollMacro.Items.Add(mac.Name)
