@@ -98,7 +98,7 @@ Public Class PageProperties
         ' This runs after the transition handler, so the page's subtype replaces the "None" set
         ' for fade.
         cboSubType.SelectedItem = Page.TransitionSubtype
-        txtTime.Text = Page.TransitionTime
+        txtTime.Text = Convert.ToString(Page.TransitionTime, Globalization.CultureInfo.InvariantCulture)
         chkEaseIn.Checked = Page.TransitionEaseIn
         chkEaseOut.Checked = Page.TransitionEaseOut
 
