@@ -156,6 +156,7 @@ Partial Public Class Project
     End Function
     Public Function AddSubpage(ByVal pageName As String, ByVal theWidth As Integer, ByVal theHeight As Integer, Optional doSave As Boolean = True, Optional ThemeLibrary As Boolean = False) As Subpage
         Dim i As Integer = 1
+        pageName = CommonCode.MakeAlphaNumeric(pageName)
         While GetPage(pageName, "portrait") IsNot Nothing
             If pageName.Contains("_copy") Then
                 pageName = pageName.Substring(0, pageName.LastIndexOf("_copy")) & "_copy" & i
@@ -175,7 +176,6 @@ Partial Public Class Project
 
 
         Dim thePage As Subpage
-        pageName = CommonCode.MakeAlphaNumeric(pageName)
 
 		thePage = New Subpage(pageName, Me, theWidth, theHeight)
 
