@@ -111,17 +111,14 @@ Partial Public Class Project
                     Dim destFilePath As String = IO.Path.GetDirectoryName(Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, ""))
 
                     If Not Directory.Exists(destFilePath) Then
-                        Try
-                            System.IO.Directory.CreateDirectory(destFilePath)
-                        Catch ex As Exception
-                        End Try
+                        System.IO.Directory.CreateDirectory(destFilePath)
                     End If
 
                     Try
                         ' File.Copy without overwrite throws when the target exists, so an image
                         ' already present is left as it is.
                         File.Copy(imageFile.FullName, Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, ""))
-                    Catch ex As Exception
+                    Catch ex As IOException When File.Exists(Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, ""))
                     End Try
 
                     Try
@@ -131,8 +128,8 @@ Partial Public Class Project
                     Catch ex As Exception
                     End Try
                 Catch ex As Exception
-                    ' Only errors outside the inner Try blocks reach here, such as a failure while
-                    ' building the destination path; the loop then goes on with the next image.
+                    ' A folder that can't be made or an image that can't be copied is logged here;
+                    ' the loop then goes on with the next image.
                     WriteToLog("ERROR PASTING THEME: " & ex.ToString, True)
                 End Try
             Next
