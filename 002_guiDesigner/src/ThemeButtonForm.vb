@@ -458,7 +458,7 @@ Public Class ThemeButtonForm
                     m_ButtonState.FontStyle = m_ButtonState.FontStyle And Not FontStyle.Underline
                 End If
 
-                m_ButtonState.FontStyleName = dlgFont.Font.Style.ToString.Replace(",", "")
+                m_ButtonState.FontStyleName = m_ButtonState.FontStyle.ToString.Replace(",", "")
 
                 LoadTheme()
             End If
