@@ -146,7 +146,7 @@ Public Class frmFeedbackProperties
                     .Item.Add("On value", IIf(element.OnValue <> Nothing, element.OnValue, ""), False, "Digital Properties", "The value of the capture to represent a digital on. If left blank, the raw captured value will be converted to boolean to determine the digital join state.", True)
                     ' The List index row is offered only while the list join box holds a value
                     ' above 0.
-                    If txtListJoin.Text > 0 Then
+                    If Val(txtListJoin.Text) > 0 Then
                         .Item.Add("List index", IIf(element.ListIndex <> Nothing, element.ListIndex, ""), False, " List Item", "The value of the list index to assign the captured value/token to. Math expressions can be used here.", True)
                     End If
                     .Refresh()
