@@ -15,6 +15,7 @@ Partial Public Class frmMain
         Dim frmClear As New frmClearJoins
         If frmClear.ShowDialog(Me) = DialogResult.OK Then
             If frmClear.radPage.Checked Then
+                If Me.ActiveMdiChild Is Nothing Then Exit Sub
                 With CType(Me.ActiveMdiChild, PageForm)
                     For Each l As Object In .OwnerPage.Order
                         ClearAllAnalogJoins(l)
@@ -45,6 +46,7 @@ Partial Public Class frmMain
         Dim frmClear As New frmClearJoins
         If frmClear.ShowDialog(Me) = DialogResult.OK Then
             If frmClear.radPage.Checked Then
+                If Me.ActiveMdiChild Is Nothing Then Exit Sub
                 With CType(Me.ActiveMdiChild, PageForm)
                     For Each l As Object In .OwnerPage.Order
                         ClearAllSerialJoins(l)
@@ -73,6 +75,7 @@ Partial Public Class frmMain
         Dim frmClear As New frmClearJoins
         If frmClear.ShowDialog(Me) = DialogResult.OK Then
             If frmClear.radPage.Checked Then
+                If Me.ActiveMdiChild Is Nothing Then Exit Sub
                 With CType(Me.ActiveMdiChild, PageForm)
                     For Each l As Object In .OwnerPage.Order
                         ClearAllListJoins(l)
@@ -109,6 +112,7 @@ Partial Public Class frmMain
         frmClear.Text = "Clear Commands"
         If frmClear.ShowDialog(Me) = DialogResult.OK Then
             If frmClear.radPage.Checked Then
+                If Me.ActiveMdiChild Is Nothing Then Exit Sub
                 ClearAllCommandsMacros(CType(Me.ActiveMdiChild, PageForm).OwnerPage, True, False)
             Else
                 For Each s As Subpage In currentProject.SubpageList
@@ -126,6 +130,7 @@ Partial Public Class frmMain
         frmClear.Text = "Clear Macros"
         If frmClear.ShowDialog(Me) = DialogResult.OK Then
             If frmClear.radPage.Checked Then
+                If Me.ActiveMdiChild Is Nothing Then Exit Sub
                 ClearAllCommandsMacros(CType(Me.ActiveMdiChild, PageForm).OwnerPage, False, True)
             Else
                 For Each s As Subpage In currentProject.SubpageList
@@ -143,6 +148,7 @@ Partial Public Class frmMain
         frmClear.Text = "Clear All Commands & Macros"
         If frmClear.ShowDialog(Me) = DialogResult.OK Then
             If frmClear.radPage.Checked Then
+                If Me.ActiveMdiChild Is Nothing Then Exit Sub
                 ClearAllCommandsMacros(CType(Me.ActiveMdiChild, PageForm).OwnerPage, True, True)
             Else
                 For Each s As Subpage In currentProject.SubpageList
