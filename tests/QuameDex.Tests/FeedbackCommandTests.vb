@@ -2,6 +2,9 @@ Imports Xunit
 
 ''' <summary>Feedback definitions, their capture/match elements, and commands.</summary>
 Public Class FeedbackCommandTests
+    Private Class NotSerializable
+    End Class
+
     Private Shared Function NewFeedback(sysLib As SystemLibrary) As SystemFeedback
         Dim fb As New SystemFeedback With {.Name = "Volume", .Value = "^VOL(\d+)$", .FolderName = "Audio", .SystemLibrary = sysLib}
         fb.DataElements.Add(New SystemFeedbackElement With {.Name = "vol", .DataType = "a"c, .TargetType = "a"c, .Join = "12"})
@@ -22,6 +25,11 @@ Public Class FeedbackCommandTests
         Assert.Same(sysLib, copy.SystemLibrary)
         Assert.Same(sysLib, original.SystemLibrary)
         Assert.Equal("Audio", copy.FolderName)
+        Assert.Equal("Audio", original.FolderName)
+        ' A clone that fails leaves the original as it was.
+        original.DataElements.Add(New NotSerializable)
+        Assert.ThrowsAny(Of Exception)(Function() original.Clone())
+        Assert.Same(sysLib, original.SystemLibrary)
         Assert.Equal("Audio", original.FolderName)
     End Sub
 

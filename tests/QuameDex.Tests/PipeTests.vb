@@ -39,7 +39,7 @@ Public Class PipeTests
     End Sub
 
     <Fact>
-    Public Sub Pipe_RaisesMessageReceived_ForDatagram()
+    Public Sub Pipe_RaisesMessageReceived_ForDatagram_AndWriterGoesOnAfterAFailedSend()
         Dim pipe As New Pipe("test")
         Dim got As PipeMessage = Nothing
         Dim arrived As New ManualResetEvent(False)
@@ -57,11 +57,22 @@ Public Class PipeTests
                     If arrived.WaitOne(100) Then Exit For
                 Next
             End Using
+            Assert.NotNull(got)
+            Assert.Equal(msg.MessageId, got.MessageId)
+            Assert.Equal("ping", got.GetPayload())
+            ' A datagram over UDP's size limit can't be sent; the message after it still leaves the queue.
+            Dim queue = DirectCast(GetType(Pipe).GetField("writeQueue", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(pipe), List(Of Byte()))
+            pipe.Write(NewMessage(New String("x"c, 70000)))
+            pipe.Write("after")
+            For i As Integer = 1 To 100
+                SyncLock queue
+                    If queue.Count = 0 Then Exit For
+                End SyncLock
+                Thread.Sleep(50)
+            Next
+            Assert.Empty(queue)
         Finally
             pipe.Shutdown()
         End Try
-        Assert.NotNull(got)
-        Assert.Equal(msg.MessageId, got.MessageId)
-        Assert.Equal("ping", got.GetPayload())
     End Sub
 End Class

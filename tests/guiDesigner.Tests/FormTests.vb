@@ -45,6 +45,7 @@ Public Class FormTests
                 Assert.Equal(1, ModalsClosed(Sub() dlg.btnGenerate.PerformClick()))
                 Assert.Equal("", dlg.txtMagicPacket.Text)
             Next
+            dlg.btnCopy.PerformClick()
         End Using
     End Sub
 
@@ -55,6 +56,10 @@ Public Class FormTests
             dlg.txtTestData.Text = "range 12-34"
             Assert.Equal("2 capture group(s) found.", dlg.lblStatus.Text)
             Assert.Equal({"1 12", "2 34"}, Rows(dlg))
+            dlg.cboRegex.Text = "\d+"
+            dlg.txtTestData.Text = "range 56"
+            Assert.Equal("Match found.", dlg.lblStatus.Text)
+            Assert.Equal({"0 56"}, Rows(dlg))
         End Using
     End Sub
 
@@ -73,12 +78,29 @@ Public Class FormTests
             dlg.txtTestData.Text = ""
             Assert.Equal("Start by entering both regex and test data...", dlg.lblStatus.Text)
             Assert.Empty(Rows(dlg))
+            dlg.cboRegex.Text = ""
+            dlg.txtTestData.Text = "12"
+            Assert.Equal("Start by entering both regex and test data...", dlg.lblStatus.Text)
+            Assert.Empty(Rows(dlg))
         End Using
     End Sub
 
     Private Shared Function Rows(dlg As frmRegexTester) As String()
         Return dlg.gridMatches.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value & " " & r.Cells(1).Value)).ToArray()
     End Function
+
+    <Fact>
+    Public Sub ProjectProperties_RefusesSizesUnder50_AnEmptyBoxToo()
+        Using dlg As New ProjectProperties
+            dlg.Show()
+            dlg.txtPortraitW.Text = "768" : dlg.txtPortraitH.Text = "1024" : dlg.txtLandscapeW.Text = "" : dlg.txtLandscapeH.Text = "768"
+            Assert.Equal(1, ModalsClosed(Sub() dlg.OK_Button.PerformClick()))
+            Assert.Equal(DialogResult.None, dlg.DialogResult)
+            dlg.txtLandscapeW.Text = "1024"
+            Assert.Equal(0, ModalsClosed(Sub() dlg.OK_Button.PerformClick()))
+            Assert.Equal(DialogResult.OK, dlg.DialogResult)
+        End Using
+    End Sub
 
     <Fact>
     Public Sub ClearDialogs_ReturnOkWithTheChosenScope_OrCancel()
