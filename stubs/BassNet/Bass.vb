@@ -1,5 +1,5 @@
 ' Stand-in for the Bass.Net sound library (namespace Un4seen.Bass). Written from the program's callers
-' alone: SoundManager.vb and frmMain.3.vb.
+' alone: SoundManager.vb and frmMain.Startup.vb.
 ' There is no sound device here: no sound is produced. A stream opens its file and plays silently,
 ' its position in bytes advancing with the time it plays until it reaches the length.
 ' A WAV file's length is the size of its "data" chunk, played at the byte rate of its "fmt " chunk.

@@ -1,5 +1,5 @@
 ' Stand-in for the command bars of Syncfusion's Windows Forms tools, written from the program's callers
-' alone: frmMain (its designer files and frmMain.6).
+' alone: frmMain (its designer files and frmMain.MenuHandlers).
 ' The controller lays its bars out in rows in a strip at the top of the host form: a bar's RowIndex is
 ' its row, its RowOffset how far from the left it starts, pushed right past the bar before it. Each bar
 ' holds a tool strip, right of a grip by which the bar can be dragged to another place or row. With
