@@ -318,8 +318,8 @@ Public Class PortItem
         Dim BinStream As New MemoryStream()
         BinFormatter = New BinaryFormatter()
         Dim returnObj As SystemLibrary
-        Dim RememberCDs As List(Of SystemCommand) = Commands
-        Dim RememberFBs As List(Of SystemFeedback) = Feedback
+        Dim savedCommands As List(Of SystemCommand) = Commands
+        Dim savedFeedback As List(Of SystemFeedback) = Feedback
 
         ' Detaching the lists keeps SystemCommand and SystemFeedback out of the serialized graph.
         ' Until they are restored below, this instance has Nothing for both.
@@ -330,8 +330,8 @@ Public Class PortItem
         returnObj = DirectCast(BinFormatter.Deserialize(BinStream), SystemLibrary)
         BinStream.Close()
         BinStream.Dispose()
-        Commands = RememberCDs
-        Feedback = RememberFBs
+        Commands = savedCommands
+        Feedback = savedFeedback
         ' Fresh lists, so the copy never carries the Nothing values it was serialized with.
         returnObj.Commands = New List(Of SystemCommand)
         returnObj.Feedback = New List(Of SystemFeedback)
@@ -348,8 +348,8 @@ Public Class PortItem
         Dim BinStream As New MemoryStream()
         BinFormatter = New BinaryFormatter()
         Dim returnObj As SystemLibrary
-        Dim RememberCDs As List(Of SystemCommand) = Commands
-        Dim RememberFBs As List(Of SystemFeedback) = Feedback
+        Dim savedCommands As List(Of SystemCommand) = Commands
+        Dim savedFeedback As List(Of SystemFeedback) = Feedback
 
         Commands = Nothing
         Feedback = Nothing
@@ -358,16 +358,16 @@ Public Class PortItem
         returnObj = DirectCast(BinFormatter.Deserialize(BinStream), SystemLibrary)
         BinStream.Close()
         BinStream.Dispose()
-        Commands = RememberCDs
-        Feedback = RememberFBs
+        Commands = savedCommands
+        Feedback = savedFeedback
         returnObj.Commands = New List(Of SystemCommand)
         returnObj.Feedback = New List(Of SystemFeedback)
 
-        For Each Command As SystemCommand In RememberCDs
+        For Each Command As SystemCommand In savedCommands
             returnObj.Commands.Add(Command.Clone())
         Next
 
-        For Each fb As SystemFeedback In RememberFBs
+        For Each fb As SystemFeedback In savedFeedback
             returnObj.Feedback.Add(fb.Clone())
         Next
 

@@ -59,9 +59,9 @@ Public Class AssignTextAdorner
             End If
 
             'Make the background of the textbox slightly transparent
-            Dim bckgrndBrush As New SolidColorBrush(Colors.White)
-            bckgrndBrush.Opacity = 0.7
-            m_TextBox.Background = bckgrndBrush
+            Dim backgroundBrush As New SolidColorBrush(Colors.White)
+            backgroundBrush.Opacity = 0.7
+            m_TextBox.Background = backgroundBrush
 
             ' If anything above throws, the box is never added and the adorner shows nothing.
             visualChildren.Add(m_TextBox)

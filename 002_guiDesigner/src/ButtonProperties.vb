@@ -527,7 +527,7 @@ Public Class ButtonProperties
     ''' Turning sync on makes the current state win. Its text, serial join and overlay path and
     ''' rectangle are copied over the other state.
     ''' </summary>
-    Private Sub btnSyncState_Click(sender As Object, e As EventArgs) Handles chkSyncStates.CheckedChanged
+    Private Sub chkSyncStates_CheckedChanged(sender As Object, e As EventArgs) Handles chkSyncStates.CheckedChanged
         If chkSyncStates.Checked Then
             Button.Text(Not m_ButtonState) = Button.Text(m_ButtonState)
             Button.SerialJoin(Not m_ButtonState) = Button.SerialJoin(m_ButtonState)

@@ -66,16 +66,16 @@ Friend Class CommandAdd
 			' Tree path is project, then page name, then orientation; the subpage node is added
 			' under the orientation node, the same place Undo removes it from.
 			Dim tNode As TreeNodeAdv = frmMain.FindNode(page.Orientation, frmMain.FindNode(page.Name, frmMain.FindNodeByName(currentProject.FullName, Nothing)))
-			Dim NewStText As String = sgo.Subpage.Name & " (join:" & sgo.Join & ", left:" & sgo.X & ", top:" & sgo.Y & ")"
+			Dim nodeText As String = sgo.Subpage.Name & " (join:" & sgo.Join & ", left:" & sgo.X & ", top:" & sgo.Y & ")"
 
-			Dim ssStorageNode As New TreeNodeAdv(NewStText)
-			ssStorageNode.Tag = sgo.Subpage.Name
-			ssStorageNode.OpenImgIndex = 5
-			ssStorageNode.ClosedImgIndex = 5
-			ssStorageNode.NoChildrenImgIndex = 5
-			tNode.Nodes.Add(ssStorageNode)
+			Dim subpageNode As New TreeNodeAdv(nodeText)
+			subpageNode.Tag = sgo.Subpage.Name
+			subpageNode.OpenImgIndex = 5
+			subpageNode.ClosedImgIndex = 5
+			subpageNode.NoChildrenImgIndex = 5
+			tNode.Nodes.Add(subpageNode)
 			frmMain.treeProjects.EnsureVisibleSelectedNode = True
-			frmMain.treeProjects.SelectedNode = ssStorageNode
+			frmMain.treeProjects.SelectedNode = subpageNode
 			page.SubpageList.Add(sgo)
 		End If
 

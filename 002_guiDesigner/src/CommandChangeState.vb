@@ -39,9 +39,9 @@ Friend Class CommandChangeState
 		' index, keeping z-order.
 		For n As Integer = 0 To graphicsList.Count - 1
 			Dim target As GUIObject = Nothing
-			For Each selletedGo As GUIObject In list
-				If selletedGo.ID = CType(graphicsList.Item(n), GUIObject).ID Then
-					target = selletedGo
+			For Each selectedGo As GUIObject In list
+				If selectedGo.ID = CType(graphicsList.Item(n), GUIObject).ID Then
+					target = selectedGo
 					Exit For
 				End If
 			Next

@@ -829,13 +829,13 @@ Module CommonCode
         ' The path is made relative to the image folder. With ImagePath C:\Proj\images and file
         ' C:\Proj\images\icons\a.png this gives "\icons", then "icons/a.png". A file copied in
         ' from elsewhere lands at the top and gives "a.png".
-        Dim fullpath As String = theImage.Directory.FullName.Remove(0, currentProject.ImagePath.FullName.Length)
-        If fullpath = "" Then
-            fullpath = theImage.Name
+        Dim relativePath As String = theImage.Directory.FullName.Remove(0, currentProject.ImagePath.FullName.Length)
+        If relativePath = "" Then
+            relativePath = theImage.Name
         Else
-            fullpath = fullpath.Substring(1) & "\" & theImage.Name
+            relativePath = relativePath.Substring(1) & "\" & theImage.Name
         End If
-        Return fullpath.Replace("\", "/") 'make path universal
+        Return relativePath.Replace("\", "/") 'make path universal
     End Function
     Public Function IsIPAddressValid(ByVal addrString As String) As Boolean
         Dim Address As IPAddress = Nothing

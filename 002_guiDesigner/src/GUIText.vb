@@ -173,10 +173,10 @@ Public Class GUIText
 
         Dim cloned As GUIText
 
-        Dim cloneTheme = Theme
+        Dim savedTheme = Theme
         Theme = Nothing
 
-        Dim ownerCloned = OwnerPage
+        Dim savedOwnerPage = OwnerPage
         OwnerPage = Nothing
 
         ' Theme and OwnerPage are cleared first so that GetObjectData does not write them into the
@@ -188,12 +188,12 @@ Public Class GUIText
         MS.Close()
         MS.Dispose()
 
-        cloned.Theme = cloneTheme
-        Theme = cloneTheme
+        cloned.Theme = savedTheme
+        Theme = savedTheme
         cloned.RedrawText()
 
-        OwnerPage = ownerCloned
-        cloned.OwnerPage = ownerCloned
+        OwnerPage = savedOwnerPage
+        cloned.OwnerPage = savedOwnerPage
 
         Return cloned
 

@@ -297,15 +297,15 @@ Imports System.Windows.Media
 
         bf.Serialize(ms, Me)
         ms.Position = 0
-        Dim GUIObject As GUIVideoWindow = bf.Deserialize(ms)
+        Dim cloned As GUIVideoWindow = bf.Deserialize(ms)
 
         ms.Close()
         ms.Dispose()
 
         OwnerPage = p
-        GUIObject.OwnerPage = p
+        cloned.OwnerPage = p
 
-        Return GUIObject
+        Return cloned
     End Function
     'Rotine that resizes
     Public Overrides Sub UpdateUI()

@@ -197,15 +197,15 @@ Imports System.Windows.Media
 
         bf.Serialize(ms, Me)
         ms.Position = 0
-        Dim textbox As GUIWebpage = bf.Deserialize(ms)
+        Dim cloned As GUIWebpage = bf.Deserialize(ms)
 
         ms.Close()
         ms.Dispose()
 
         OwnerPage = p
-        textbox.OwnerPage = p
+        cloned.OwnerPage = p
 
-        Return textbox
+        Return cloned
 
 
     End Function

@@ -128,7 +128,7 @@ Public Class GaugeProperties
         End If
     End Sub
 
-    Private Sub ButtonProperties_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub GaugeProperties_Resize(sender As System.Object, e As System.EventArgs) Handles Me.Resize
         ' Resize can fire before Gauge is set.
         If Me.Gauge IsNot Nothing Then LoadTheme()
     End Sub

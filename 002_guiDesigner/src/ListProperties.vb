@@ -33,7 +33,7 @@ Public Class ListProperties
         Me.Close()
     End Sub
 
-    Private Sub ThemeListForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ListProperties_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadTheme()
     End Sub
 
