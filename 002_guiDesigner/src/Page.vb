@@ -584,20 +584,20 @@ Public Class Page
     ''' Keeps the project tree and SubpageList in step when a subpage reference comes onto or
     ''' leaves this page. The tree path is project, page name, orientation.
     ''' </summary>
-    Friend Sub SubpageReferenceChanged(ByVal sgo As GUISubpage, ByVal added As Boolean)
+    Friend Sub SubpageReferenceChanged(ByVal subpageRef As GUISubpage, ByVal added As Boolean)
         Dim projNode As TreeNodeAdv = frmMain.FindNodeByName(m_Project.FullName, Nothing)
         If added Then
-            If Not m_SubpageList.Contains(sgo) Then m_SubpageList.Add(sgo)
+            If Not m_SubpageList.Contains(subpageRef) Then m_SubpageList.Add(subpageRef)
             Dim pgNode As TreeNodeAdv = frmMain.FindNode(m_Name, projNode)
             If pgNode Is Nothing Then Exit Sub
             Dim tNode As TreeNodeAdv = frmMain.FindNode(m_Orientation, pgNode)
             If tNode Is Nothing Then Exit Sub
             Dim newNode As New TreeNodeAdv
-            frmMain.ShowReference(newNode, sgo)
+            frmMain.ShowReference(newNode, subpageRef)
             tNode.Nodes.Add(newNode)
         Else
-            m_SubpageList.Remove(sgo)
-            For Each fNode As TreeNodeAdv In frmMain.FindNodesByName(sgo.Subpage.Name, projNode)
+            m_SubpageList.Remove(subpageRef)
+            For Each fNode As TreeNodeAdv In frmMain.FindNodesByName(subpageRef.Subpage.Name, projNode)
                 If fNode.Parent.Text = m_Orientation AndAlso fNode.Parent.Parent.Text = m_Name Then
                     fNode.Remove()
                 End If

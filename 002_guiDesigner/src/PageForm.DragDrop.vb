@@ -291,8 +291,8 @@ Partial Public Class PageForm
                 ' The group comes from the node selected in the local theme library tree, not from
                 ' the dragged data. Its subpage is looked up as "group_" plus the node text, so a
                 ' node "Nav" reads subpage "group_Nav".
-                Dim tlp As Project = CommonCode.FormThemeLibrary.treeLocalThemes.SelectedNode.Tag
-                Dim sp As Subpage = tlp.GetSubpage("group_" & CommonCode.FormThemeLibrary.treeLocalThemes.SelectedNode.Text)
+                Dim libraryProject As Project = CommonCode.FormThemeLibrary.treeLocalThemes.SelectedNode.Tag
+                Dim sp As Subpage = libraryProject.GetSubpage("group_" & CommonCode.FormThemeLibrary.treeLocalThemes.SelectedNode.Text)
                 CType(OwnerPage, Page).SelectAll(False)
 
                 'Add all of the group's objects to the page
@@ -300,7 +300,7 @@ Partial Public Class PageForm
                     If TypeOf (go) Is GUIObject Then
                         Try
                             ' A failed image copy is logged and the object is still added.
-                            CopyImages(CType(go, GUIObject), tlp)
+                            CopyImages(CType(go, GUIObject), libraryProject)
                         Catch ex As Exception
                             CommonCode.WriteToLog("ERROR PLACING OBJECTS FROM THEME LIBRARY: " & ex.ToString, True)
                         End Try

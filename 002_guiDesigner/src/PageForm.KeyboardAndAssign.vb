@@ -20,14 +20,14 @@ Partial Public Class PageForm
     Private m_Command As CommandChangeState
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
-        Dim hasSelected As Integer = CInt(OwnerPage.GetSelectedCount())
+        Dim selectedCount As Integer = CInt(OwnerPage.GetSelectedCount())
 
         ' Set for every key, including ones that end up changing nothing.
         CType(OwnerPage, Page).PageNeedsRedrawing = True
 
         Select Case keyData
             Case Keys.Left
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -48,7 +48,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Right
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -64,7 +64,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Up
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -80,7 +80,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Down
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -96,7 +96,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Control + Keys.Left
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -112,7 +112,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Control + Keys.Right
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -128,7 +128,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Control + Keys.Up
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -144,7 +144,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Control + Keys.Down
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -160,7 +160,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Left
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -179,7 +179,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Right
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -195,7 +195,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Up
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -211,7 +211,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Down
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -227,7 +227,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Control + Keys.Left
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -243,7 +243,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Control + Keys.Right
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -259,7 +259,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Control + Keys.Up
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -275,7 +275,7 @@ Partial Public Class PageForm
                 Return False
 
             Case Keys.Shift + Keys.Control + Keys.Down
-                If hasSelected = 0 Then
+                If selectedCount = 0 Then
                     GoTo processDK
                 End If
 
@@ -487,7 +487,7 @@ processDK:
         Return False
     End Function
 
-    Private Sub CustomJoinPreviewKeyDown(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles m_TextBox.KeyPress
+    Private Sub CustomJoinPreview_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles m_TextBox.KeyPress
         ' Text assignment accepts any characters, so the digit filter and Enter handling below
         ' apply only to joins.
         If (Me.AssigningText = True) Then

@@ -16,7 +16,7 @@ Partial Public Class PageForm
     ''' Batch match for every selected GUIObject. One command wraps the whole loop, so a single undo
     ''' reverts all resized objects.
     ''' </summary>
-    Private Sub mnuMatchSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMatchTheme.Click
+    Private Sub mnuMatchTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMatchTheme.Click
 
         m_MultipleMatch = True
         m_Command = New CommandChangeState(OwnerPage)
@@ -319,9 +319,9 @@ Partial Public Class PageForm
         mnuMultipleMomentaryMode.Checked = Not mnuMultipleMomentaryMode.Checked
 
         m_Command = New CommandChangeState(OwnerPage)
-        Dim botObj As GUIButton
-        For Each botObj In OwnerPage.GetSelectedArray()
-            If mnuMultipleMomentaryMode.Checked Then botObj.Sim = 1 Else botObj.Sim = 0
+        Dim buttonObj As GUIButton
+        For Each buttonObj In OwnerPage.GetSelectedArray()
+            If mnuMultipleMomentaryMode.Checked Then buttonObj.Sim = 1 Else buttonObj.Sim = 0
         Next
         m_Command.NewState(OwnerPage)
         CType(OwnerPage, Page).AddCommandToHistory(m_Command, "Change Multiple Button Feedback State")
@@ -334,9 +334,9 @@ Partial Public Class PageForm
         mnuMultipleToggleMode.Checked = Not mnuMultipleToggleMode.Checked
 
         m_Command = New CommandChangeState(OwnerPage)
-        Dim botObj As GUIButton
-        For Each botObj In OwnerPage.GetSelectedArray()
-            If mnuMultipleToggleMode.Checked Then botObj.Sim = 2 Else botObj.Sim = 0
+        Dim buttonObj As GUIButton
+        For Each buttonObj In OwnerPage.GetSelectedArray()
+            If mnuMultipleToggleMode.Checked Then buttonObj.Sim = 2 Else buttonObj.Sim = 0
         Next
         m_Command.NewState(OwnerPage)
         CType(OwnerPage, Page).AddCommandToHistory(m_Command, "Change Multiple Button Feedback State")
@@ -410,9 +410,9 @@ Partial Public Class PageForm
             If Equals(node.Tag, "subpage") Then
                 If Not OwnerPage.PageType Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
                 Dim parentPage As Page = CType(OwnerPage, Page)
-                Dim vdPage As Subpage = CommonCode.currentProject.GetSubpage(node.Text)
-                If vdPage Is Nothing Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
-                If Not parentPage.GetSubpage(vdPage.Name) Is Nothing Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
+                Dim draggedSubpage As Subpage = CommonCode.currentProject.GetSubpage(node.Text)
+                If draggedSubpage Is Nothing Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
+                If Not parentPage.GetSubpage(draggedSubpage.Name) Is Nothing Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
                 If Not parentPage.GetProject() Is CommonCode.currentProject Then e.Effects = System.Windows.DragDropEffects.None : Exit Sub
                 e.Effects = System.Windows.DragDropEffects.Link
             ElseIf Equals(node.Tag, "treeLocalThemes") Or TypeOf node.Tag Is Project Then

@@ -111,7 +111,7 @@ Partial Class PageForm
                         Input.Mouse.Capture(newGauge)
                     ElseIf frmMain.CurrentTool = "slider" Then
                         Dim t As Theme = Nothing
-                        Dim t2 As Theme = Nothing
+                        Dim textTheme As Theme = Nothing
                         For Each menuItem As ToolStripMenuItem In frmMain.btnSliderToolThemes.DropDownItems
                             If menuItem.Checked Then
                                 t = CType(OwnerPage.GetProject.Theme(menuItem.Text), Theme)
@@ -126,10 +126,10 @@ Partial Class PageForm
 
                         ' The slider's label always uses the default text theme, whatever theme is
                         ' checked in the slider menu.
-                        t2 = OwnerPage.GetProject.DefaultTheme("text")
+                        textTheme = OwnerPage.GetProject.DefaultTheme("text")
 
-                        Dim t3 As New GUIText(0, 0, 0, 0, "XX", 0, t2)
-                        Dim newSlider As New GUISlider(New Point(m_SelectionStart.X, m_SelectionStart.Y), New Point(m_SelectionEnd.X, m_SelectionEnd.Y), 0, 0, t, t3, Nothing)
+                        Dim inactiveText As New GUIText(0, 0, 0, 0, "XX", 0, textTheme)
+                        Dim newSlider As New GUISlider(New Point(m_SelectionStart.X, m_SelectionStart.Y), New Point(m_SelectionEnd.X, m_SelectionEnd.Y), 0, 0, t, inactiveText, Nothing)
                         OwnerPage.AddSlider(newSlider, False)
                         newSlider.ObjSelected = True
                         ObjectLastClicked = newSlider
@@ -263,10 +263,10 @@ Partial Class PageForm
 
             End If
         ElseIf e.ChangedButton = MouseButton.Right And Not m_MouseDown Then
-            ' The hit test uses loc in page coordinates, and the menu is shown at loc3 in form
+            ' The hit test uses loc in page coordinates, and the menu is shown at menuLocation in form
             ' client coordinates.
             Dim loc As New System.Drawing.Point(CInt(e.GetPosition(OwnerPage.WPF).X), CInt(e.GetPosition(OwnerPage.WPF).Y))
-            Dim loc3 As System.Drawing.Point = PointToClient(System.Windows.Forms.Control.MousePosition)
+            Dim menuLocation As System.Drawing.Point = PointToClient(System.Windows.Forms.Control.MousePosition)
 
             ' When the window-relative X is exactly 0, the hit point becomes ObjectLastClicked's
             ' position, so this path relies on ObjectLastClicked being set.
@@ -344,7 +344,7 @@ Partial Class PageForm
                     ' the menu closes, and removing it then stops "Object Below" items piling up
                     ' across clicks.
                     If hitmenu.MenuItems.Count <> 0 Then cmnuMultipleObjects.MenuItems.Add(hitmenu)
-                    cmnuMultipleObjects.Show(Me, loc3)
+                    cmnuMultipleObjects.Show(Me, menuLocation)
                     cmnuMultipleObjects.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIButton Then
                     mnuButtonLock.Checked = ObjectLastClicked.Locked
@@ -356,14 +356,14 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuButton.MenuItems.Add(hitmenu)
                     End If
-                    cmnuButton.Show(Me, loc3)
+                    cmnuButton.Show(Me, menuLocation)
                     cmnuButton.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUISlider Then
                     mnuSliderLock.Checked = ObjectLastClicked.Locked
                     mnuSliderSim.Checked = ObjectLastClicked.Sim
 
                     If hitmenu.MenuItems.Count <> 0 Then cmnuSlider.MenuItems.Add(hitmenu)
-                    cmnuSlider.Show(Me, loc3)
+                    cmnuSlider.Show(Me, menuLocation)
                     cmnuSlider.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIGauge Then
                     mnuGaugeLock.Checked = ObjectLastClicked.Locked
@@ -371,7 +371,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuGauge.MenuItems.Add(hitmenu)
                     End If
-                    cmnuGauge.Show(Me, loc3)
+                    cmnuGauge.Show(Me, menuLocation)
                     cmnuGauge.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIImage Then
                     mnuImageLock.Checked = ObjectLastClicked.Locked
@@ -379,7 +379,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuImage.MenuItems.Add(hitmenu)
                     End If
-                    cmnuImage.Show(Me, loc3)
+                    cmnuImage.Show(Me, menuLocation)
                     cmnuImage.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIText Then
                     mnuTextLock.Checked = ObjectLastClicked.Locked
@@ -387,7 +387,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuText.MenuItems.Add(hitmenu)
                     End If
-                    cmnuText.Show(Me, loc3)
+                    cmnuText.Show(Me, menuLocation)
                     cmnuText.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIInput Then
                     mnuInputLock.Checked = ObjectLastClicked.Locked
@@ -395,7 +395,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuInput.MenuItems.Add(hitmenu)
                     End If
-                    cmnuInput.Show(Me, loc3)
+                    cmnuInput.Show(Me, menuLocation)
                     cmnuInput.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIList Then
                     m_SelectionEnd = e.GetPosition(sender)
@@ -405,7 +405,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuList.MenuItems.Add(hitmenu)
                     End If
-                    cmnuList.Show(Me, loc3)
+                    cmnuList.Show(Me, menuLocation)
                     cmnuList.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIWebpage Then
                     m_SelectionEnd = e.GetPosition(sender)
@@ -415,7 +415,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuWebpage.MenuItems.Add(hitmenu)
                     End If
-                    cmnuWebpage.Show(Me, loc3)
+                    cmnuWebpage.Show(Me, menuLocation)
                     cmnuWebpage.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIVideoWindow Then
                     m_SelectionEnd = e.GetPosition(sender)
@@ -425,7 +425,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuVideoWindow.MenuItems.Add(hitmenu)
                     End If
-                    cmnuVideoWindow.Show(Me, loc3)
+                    cmnuVideoWindow.Show(Me, menuLocation)
                     cmnuVideoWindow.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUISubpage Then
                     mnuSubpageLock.Checked = ObjectLastClicked.Locked
@@ -436,7 +436,7 @@ Partial Class PageForm
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuSubpage.MenuItems.Add(hitmenu)
                     End If
-                    cmnuSubpage.Show(Me, loc3)
+                    cmnuSubpage.Show(Me, menuLocation)
                     cmnuSubpage.MenuItems.Remove(hitmenu)
                 End If
             Else
@@ -452,7 +452,7 @@ Partial Class PageForm
 
                 mnuPageObjectsNum.Text = "Objects on this page: " & OwnerPage.Order.Count
 
-                cmnuPage.Show(Me, loc3)
+                cmnuPage.Show(Me, menuLocation)
             End If
         End If
 

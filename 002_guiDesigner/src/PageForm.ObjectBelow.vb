@@ -12,8 +12,8 @@ Partial Public Class PageForm
         ' right press.
         args.RoutedEvent = System.Windows.Input.Mouse.MouseDownEvent
         ' Tag must hold a GUIObject, else CType throws.
-        Dim text As GUIObject = CType(item.Tag, GUIObject)
-        args.Source = text
-        text.[RaiseEvent](args)
+        Dim targetObject As GUIObject = CType(item.Tag, GUIObject)
+        args.Source = targetObject
+        targetObject.[RaiseEvent](args)
     End Sub
 End Class

@@ -202,16 +202,16 @@ Partial Public Class PageForm
 
     Private Sub mnuSubpageVisible_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSubpageVisible.Click
         If Not TypeOf ObjectLastClicked Is GUISubpage Then Exit Sub
-        Dim sgo As GUISubpage = ObjectLastClicked
-        Dim cmd As New CommandChangeObject(sgo)
-        sgo.Visible = Not sgo.Visible
-        mnuSubpageVisible.Checked = sgo.Visible
-        sgo.UpdateUI()
+        Dim subpageRef As GUISubpage = ObjectLastClicked
+        Dim cmd As New CommandChangeObject(subpageRef)
+        subpageRef.Visible = Not subpageRef.Visible
+        mnuSubpageVisible.Checked = subpageRef.Visible
+        subpageRef.UpdateUI()
         ' The reference's tree node shows whether it is visible.
-        CType(OwnerPage, Page).SubpageReferenceChanged(sgo, False)
-        CType(OwnerPage, Page).SubpageReferenceChanged(sgo, True)
-        cmd.NewState(sgo)
-        CType(OwnerPage, Page).AddCommandToHistory(cmd, If(sgo.Visible, "Show Subpage", "Hide Subpage"))
+        CType(OwnerPage, Page).SubpageReferenceChanged(subpageRef, False)
+        CType(OwnerPage, Page).SubpageReferenceChanged(subpageRef, True)
+        cmd.NewState(subpageRef)
+        CType(OwnerPage, Page).AddCommandToHistory(cmd, If(subpageRef.Visible, "Show Subpage", "Hide Subpage"))
         UpdateAll()
     End Sub
 

@@ -69,7 +69,7 @@ Public Class PageProperties
         End Select
     End Sub
 
-    Private Sub ThemeName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPageName.KeyPress
+    Private Sub PageName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPageName.KeyPress
         If MakeAlphaNumeric(e.KeyChar) = "" AndAlso e.KeyChar <> ChrW(8) AndAlso e.KeyChar <> "DEL" Then
             ' Keep the event from being handled by the TextBox and  
             ' prevent the key from being added to the TextBox  

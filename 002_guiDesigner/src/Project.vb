@@ -773,17 +773,17 @@ Partial Public Class Project
                 ' reads objects, and the t attribute for the theme, from the matching child
                 ' element. A subpage runs once and reads its direct children.
                 For i As Integer = 0 To p.Length - 1
-                    Dim landscape_prefix As String = "portrait"
+                    Dim orientationName As String = "portrait"
                     Dim xpath_prefix As String = "portrait/"
                     If Not ThisIsASubpage Then
-                        If i > 0 Then landscape_prefix = "landscape" : xpath_prefix = "landscape/"
+                        If i > 0 Then orientationName = "landscape" : xpath_prefix = "landscape/"
                         'Get the theme defined for this page in this layout (landscape, portrait)
-                        Dim themeNode As Xml.XmlElement = e.SelectSingleNode("./" & landscape_prefix)
+                        Dim themeNode As Xml.XmlElement = e.SelectSingleNode("./" & orientationName)
                         If Not themeNode Is Nothing Then
                             If themeNode.HasAttribute("t") Then p(i).Theme = GetTheme(themeNode.Attributes("t").Value)
                         End If
                     Else
-                        landscape_prefix = ""
+                        orientationName = ""
                         xpath_prefix = ""
                         If e.HasAttribute("t") Then p(i).Theme = GetTheme(e.Attributes("t").Value)
                     End If

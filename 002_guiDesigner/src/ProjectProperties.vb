@@ -69,10 +69,10 @@ Public Class ProjectProperties
     Private Sub NumericTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPortraitW.KeyPress, txtPortraitH.KeyPress, _
                                                                                                                               txtLandscapeW.KeyPress, txtLandscapeH.KeyPress
         ' 0 means a digit and 1 anything else, so a non-zero value means "not a digit" below.
-        Dim IsNum As Integer = IIf(e.KeyChar >= "0" And e.KeyChar <= "9", 0, 1)
+        Dim nonDigit As Integer = IIf(e.KeyChar >= "0" And e.KeyChar <= "9", 0, 1)
 
         ' Only digits, "." and backspace reach the box.
-        If IsNum And e.KeyChar <> "." And e.KeyChar <> ControlChars.Back And e.KeyChar <> "DEL" Then e.Handled = True
+        If nonDigit And e.KeyChar <> "." And e.KeyChar <> ControlChars.Back And e.KeyChar <> "DEL" Then e.Handled = True
     End Sub
 
     Private Sub btnImageDir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImageDir.Click

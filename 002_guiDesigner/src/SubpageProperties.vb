@@ -25,7 +25,7 @@ Public Class SubpageProperties
         Me.Close()
     End Sub
 
-    Private Sub SubpageForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub SubpageProperties_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         currentProj = CommonCode.currentProject
         ' The starting name is kept so the clash check still accepts the subpage's own name.
         m_OriginalName = SubpageObject.Name

@@ -34,11 +34,11 @@ Public Class SubpageReferenceProperties
         
     End Sub
 
-    Private Sub ThemeButtonForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SubpageReferenceProperties_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         currentProj = CommonCode.currentProject
 
-        LoadTheme()
+        LoadFields()
         
     End Sub
 
@@ -46,7 +46,7 @@ Public Class SubpageReferenceProperties
 
 #Region "Methods"
 
-    Private Sub LoadTheme()
+    Private Sub LoadFields()
 
         m_Initialized = False
 
@@ -92,9 +92,9 @@ Public Class SubpageReferenceProperties
                                     txtY.TextChanged, txtSubpageJoin.TextChanged, _
                                     txtTime.TextChanged, txtTimeOut.TextChanged
 
-        ' LoadTheme fills the text boxes, which raises TextChanged; this guard keeps those loads
+        ' LoadFields fills the text boxes, which raises TextChanged; this guard keeps those loads
         ' from being written back. The check box and combo handlers have no such guard and do run
-        ' during LoadTheme.
+        ' during LoadFields.
         If Not m_Initialized Then Exit Sub
 
         Select Case sender.name
@@ -214,7 +214,7 @@ Public Class SubpageReferenceProperties
         End If
     End Sub
 
-    Private Sub cboSubTypeIOut_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSubTypeOut.SelectedIndexChanged
+    Private Sub cboSubTypeOut_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSubTypeOut.SelectedIndexChanged
         SubpageObject.TransitionOutSubtype = cboSubTypeOut.SelectedItem
     End Sub
 

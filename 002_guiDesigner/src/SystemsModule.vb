@@ -67,12 +67,12 @@ Module SystemsModule
                 If ps.ID IsNot Nothing Then
                     ' A child's own copy of a parent setting is keyed as parentID.settingID.
                     ' For example, parent "base" with setting "color" gives "base.color".
-                    Dim oldSetting As JSONSetting = system.GetSetting(parent.ID & "." & ps.ID)
+                    Dim childSetting As JSONSetting = system.GetSetting(parent.ID & "." & ps.ID)
                     ' Only settings the child already declares take the parent's values.
                     ' Parent settings the child lacks are not added.
-                    If oldSetting.ID <> "" Then ' Found in new system
+                    If childSetting.ID <> "" Then ' Found in new system
                         ' Copy values
-                        oldSetting.Inherit(ps)
+                        childSetting.Inherit(ps)
                     End If
                 End If
             Next

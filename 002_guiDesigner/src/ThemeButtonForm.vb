@@ -395,7 +395,7 @@ Public Class ThemeButtonForm
     ''' Keeps the preview element the same size as its host. The Theme check guards against a Resize
     ''' raised before a Theme exists.
     ''' </summary>
-    Private Sub ButtonThemeProperties_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub ThemeButtonForm_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         CommonCode.PreviewWPF.Width = PreviewHost.Width
         CommonCode.PreviewWPF.Height = PreviewHost.Height
         If Me.Theme IsNot Nothing Then LoadTheme()

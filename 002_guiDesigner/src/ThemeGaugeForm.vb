@@ -197,7 +197,7 @@ Public Class ThemeGaugeForm
         LoadTheme()
     End Sub
 
-    Private Sub GaugeThemeProperties_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ThemeGaugeForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Resize fires during InitializeComponent, before Load has set a theme.
         If Me.Theme IsNot Nothing Then LoadTheme()
     End Sub

@@ -279,15 +279,15 @@ Public Class ThemeTextForm
     ''' swallowed.
     ''' </summary>
     Private Sub NumericTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtHeight.KeyPress, txtOpacity.KeyPress, txtSize.KeyPress, txtBlur.KeyPress, txtOffsetX.KeyPress, txtOffsetY.KeyPress, txtWidth.KeyPress
-        Dim intCheck As Integer
+        Dim nonNumberEntered As Integer
 
         If e.KeyChar >= "0" AndAlso e.KeyChar <= "9" Then
-            intCheck = 0
+            nonNumberEntered = 0
         Else
-            intCheck = 1
+            nonNumberEntered = 1
         End If
 
-        If intCheck <> 0 AndAlso e.KeyChar <> "." Then
+        If nonNumberEntered <> 0 AndAlso e.KeyChar <> "." Then
             If sender.name <> "txtOffsetX" AndAlso sender.name <> "txtOffsetY" Then
                 If e.KeyChar <> Chr(8) AndAlso e.KeyChar <> "DEL" Then
                     e.Handled = True

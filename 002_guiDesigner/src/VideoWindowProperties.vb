@@ -25,12 +25,12 @@ Public Class VideoWindowProperties
     End Sub
 
     Private Sub VideoWindowProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        LoadTheme()
+        LoadFields()
     End Sub
 
-    Private Sub LoadTheme()
+    Private Sub LoadFields()
         ' Filling the controls raises their change events. Every handler returns while this is
-        ' False, so loading never writes back into VideoWindow and never re-enters LoadTheme from
+        ' False, so loading never writes back into VideoWindow and never re-enters LoadFields from
         ' Obj_TextChanged.
         m_Initialized = False
 
@@ -141,9 +141,9 @@ Public Class VideoWindowProperties
             Case "txtJoinStop"
                 VideoWindow.JoinStop = sender.Text
         End Select
-        ' Reloads every control from VideoWindow. LoadTheme clears m_Initialized first, so its own
+        ' Reloads every control from VideoWindow. LoadFields clears m_Initialized first, so its own
         ' updates do not loop back here.
-        LoadTheme()
+        LoadFields()
     End Sub
 
     Private Sub NumericTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtW.KeyPress, txtJoin.KeyPress, txtH.KeyPress, txtJoinStop.KeyPress, txtJoinPlayPause.KeyPress
@@ -249,14 +249,14 @@ Public Class VideoWindowProperties
             picBGColor.BackColor = Color.FromArgb(dlgColor.Color.R, dlgColor.Color.G, dlgColor.Color.B)
             VideoWindow.BackgroundColor = Color.FromArgb(255, picBGColor.BackColor.R, picBGColor.BackColor.G, picBGColor.BackColor.B)
             CommonCode.SaveCustomColors(dlgColor.CustomColors)
-            LoadTheme()
+            LoadFields()
         End If
     End Sub
 
     Private Sub btnClearColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearColor.Click
         If m_Initialized = False Then Return
-        ' Clearing stores Nothing, and LoadTheme then shows the form background in the swatch.
+        ' Clearing stores Nothing, and LoadFields then shows the form background in the swatch.
         VideoWindow.BackgroundColor = Nothing
-        LoadTheme()
+        LoadFields()
     End Sub
 End Class
