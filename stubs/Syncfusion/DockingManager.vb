@@ -1,6 +1,6 @@
 ' Stand-in for the docking manager of Syncfusion's Windows Forms tools and the context menu it shows,
-' written from the program's callers alone: frmMain (its designer files, .3, .4, .6, .7, .8),
-' frmGestureProperties and ButtonProperties.
+' written from the program's callers alone: frmMain (its designer files, Startup, AlignAndSelect,
+' MenuHandlers, UpdateExportPlugins, PluginEventsFolders), frmGestureProperties and ButtonProperties.
 ' Each control given to the manager sits in a host panel under a caption with its label and icon. The
 ' host is docked to a side of the host form, or of another control's host, with a splitter beside it
 ' to resize it, or it floats in a tool window of its own. Right-clicking the caption, or its menu
