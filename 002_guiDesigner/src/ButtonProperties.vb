@@ -297,7 +297,7 @@ Public Class ButtonProperties
 
         ' The preview surface holds exactly this one button.
         CommonCode.PreviewWPF.GraphicsList.Clear()
-        CommonCode.PreviewWPF.GraphicsList.Add(CType(m_PreviewButton, System.Windows.Media.Visual))
+        CommonCode.PreviewWPF.GraphicsList.Add(m_PreviewButton)
         m_PreviewButton.RedrawButton()
         CommonCode.PreviewWPF.InvalidateArrange()
 

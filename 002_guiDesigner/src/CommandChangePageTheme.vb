@@ -27,12 +27,12 @@ Friend Class CommandChangePageTheme
 
 
     Public Overrides Sub Undo(ByVal page As Page)
-		ChangeTheme(page, IIf(themeBefore Is Nothing, Nothing, themeBefore))
+		ChangeTheme(page, themeBefore)
 		page.UpdateUI()
 	End Sub
 
 	Public Overrides Sub Redo(ByVal page As Page)
-		ChangeTheme(page, IIf(themeAfter Is Nothing, Nothing, themeAfter))
+		ChangeTheme(page, themeAfter)
 		page.UpdateUI()
 	End Sub
 

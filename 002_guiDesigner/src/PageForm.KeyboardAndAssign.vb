@@ -495,7 +495,7 @@ processDK:
         End If
 
         ' Enter commits the join, and Handled keeps it from being inserted into the text box.
-        If e.KeyChar = CChar(ChrW(Keys.Return)) Then
+        If e.KeyChar = ChrW(Keys.Return) Then
             Me.AssignCustomJoin()
             e.Handled = True
         End If

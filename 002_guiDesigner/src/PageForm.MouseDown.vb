@@ -348,11 +348,11 @@ Partial Class PageForm
                     cmnuMultipleObjects.MenuItems.Remove(hitmenu)
                 ElseIf TypeOf (ObjectLastClicked) Is GUIButton Then
                     mnuButtonLock.Checked = ObjectLastClicked.Locked
-                    mnuMomentaryMode.Checked = CBool(IIf(ObjectLastClicked.Sim = 1, True, False))
+                    mnuMomentaryMode.Checked = (ObjectLastClicked.Sim = 1)
 
-                    mnuToggleMode.Checked = CBool(IIf(ObjectLastClicked.Sim = 2, True, False))
+                    mnuToggleMode.Checked = (ObjectLastClicked.Sim = 2)
                     ' Toggle mode can be chosen only when Join is nonzero.
-                    mnuToggleMode.Enabled = CBool(IIf(ObjectLastClicked.Join = 0, False, True))
+                    mnuToggleMode.Enabled = (ObjectLastClicked.Join <> 0)
                     If hitmenu.MenuItems.Count <> 0 Then
                         cmnuButton.MenuItems.Add(hitmenu)
                     End If

@@ -705,7 +705,7 @@ Partial Public Class Project
                     ' its name.
                     themeData.InnerText &= " color: " & ColorTranslator.ToHtml(themeItem.Input.FontColor) & ";"
                     themeData.InnerText &= " font-size: " & themeItem.Input.FontSize & "px;"
-                    If Not themeItem.Input.FontName = "" Then themeData.InnerText &= " font-name: '" & themeItem.Input.FontName.ToString & "';"
+                    If Not themeItem.Input.FontName = "" Then themeData.InnerText &= " font-name: '" & themeItem.Input.FontName & "';"
                     themeData.InnerText &= " font-family: '" & themeItem.Input.FontFamily.ToString & "';"
                     ' The enum name is lowercased, for example Left becomes "left".
                     themeData.InnerText &= " text-align: " & themeItem.Input.TextAlignH.ToString.ToLower & ";"

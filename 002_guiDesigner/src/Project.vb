@@ -688,7 +688,7 @@ Partial Public Class Project
                 FormOpenProject.UpdateProgress(15, "Loading pages...")
             End If
             ' Sort and iterate over pages
-            Dim nav As XPath.XPathNavigator = CType(Me.m_XML, XPath.IXPathNavigable).CreateNavigator
+            Dim nav As XPath.XPathNavigator = Me.m_XML.CreateNavigator
             ' Pages and subpages come back from one query so they can be loaded in a chosen order
             ' rather than in document order.
             Dim expr As XPath.XPathExpression = nav.Compile("//gui/page | //gui/subpage")
@@ -1185,7 +1185,7 @@ Partial Public Class Project
                             'Images
                             If o.Name = "img" And Not o.ParentNode.Name = "inactive" And Not o.ParentNode.Name = "active" Then
                                 Try
-                                    Dim img As New GUIImage(o.Attributes("x").Value, o.Attributes("y").Value, o.Attributes("w").Value, o.Attributes("h").Value, o.InnerText.ToString, Me, 0)
+                                    Dim img As New GUIImage(o.Attributes("x").Value, o.Attributes("y").Value, o.Attributes("w").Value, o.Attributes("h").Value, o.InnerText, Me, 0)
                                     If o.HasAttribute("j") Then img.Join = o.Attributes("j").Value
                                     If o.HasAttribute("clickthrough") Then img.ClickThrough = o.Attributes("clickthrough").Value
                                     If o.HasAttribute("refresh") Then img.RefreshRate = o.Attributes("refresh").Value
@@ -1219,7 +1219,7 @@ Partial Public Class Project
                             If o.Name = "txt" Then
                                 Try
                                     ' Text objects need j and t attributes.
-                                    Dim t As New GUIText(o.Attributes("x").Value, o.Attributes("y").Value, o.Attributes("w").Value, o.Attributes("h").Value, o.InnerText.ToString, o.Attributes("j").Value, Theme(o.Attributes("t").Value))
+                                    Dim t As New GUIText(o.Attributes("x").Value, o.Attributes("y").Value, o.Attributes("w").Value, o.Attributes("h").Value, o.InnerText, o.Attributes("j").Value, Theme(o.Attributes("t").Value))
                                     If o.HasAttribute("wrap") Then t.Wrap = o.Attributes("wrap").Value
 
                                     If o.HasAttribute("adjustFontSize") AndAlso o.Attributes("adjustFontSize").Value <> "" Then
@@ -1268,7 +1268,7 @@ Partial Public Class Project
                             If o.Name = "input" Then
                                 Try
                                     ' Inputs need j, s and t attributes.
-                                    Dim t As New GUIInput(o.Attributes("x").Value, o.Attributes("y").Value, o.Attributes("w").Value, o.Attributes("h").Value, o.InnerText.ToString, o.Attributes("j").Value, o.Attributes("s").Value, Theme(o.Attributes("t").Value))
+                                    Dim t As New GUIInput(o.Attributes("x").Value, o.Attributes("y").Value, o.Attributes("w").Value, o.Attributes("h").Value, o.InnerText, o.Attributes("j").Value, o.Attributes("s").Value, Theme(o.Attributes("t").Value))
                                     t.Locked = locked
                                     If o.HasAttribute("pass") Then t.Password = o.Attributes("pass").Value
                                     If o.HasAttribute("autoFocus") Then t.AutoFocus = o.Attributes("autoFocus").Value

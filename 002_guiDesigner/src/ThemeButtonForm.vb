@@ -442,7 +442,7 @@ Public Class ThemeButtonForm
             Try
                 ' If the current settings cannot form a Font, the error is logged and the dialog
                 ' opens with its previous font.
-                dlgFont.Font = New Font(m_ButtonState.FontFamily, m_ButtonState.FontSize, CType(m_ButtonState.FontStyle, Drawing.FontStyle))
+                dlgFont.Font = New Font(m_ButtonState.FontFamily, m_ButtonState.FontSize, m_ButtonState.FontStyle)
             Catch ex As Exception
                 CommonCode.WriteToLog("ERROR SYSTEM FONT CHOOSER: " & ex.ToString, True)
             End Try

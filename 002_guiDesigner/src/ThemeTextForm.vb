@@ -40,7 +40,7 @@ Public Class ThemeTextForm
         dlgColor.Color = Me.picTextShadowColor.BackColor
         dlgColor.CustomColors = CommonCode.GetCustomColors()
         If dlgColor.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.picTextShadowColor.BackColor = Color.FromArgb(txtOpacity.Text, CType(Me.dlgColor.Color.R, Integer), CType(Me.dlgColor.Color.G, Integer), CType(Me.dlgColor.Color.B, Integer))
+            Me.picTextShadowColor.BackColor = Color.FromArgb(txtOpacity.Text, Me.dlgColor.Color.R, Me.dlgColor.Color.G, Me.dlgColor.Color.B)
             Me.Theme.Text.TextShadowColor = Me.picTextShadowColor.BackColor
             LoadTheme()
         End If

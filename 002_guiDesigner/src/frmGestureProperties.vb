@@ -529,7 +529,7 @@ Public Class frmGestureProperties
                 propsGesture.Tag = Nothing
                 propsGesture.Enabled = False
             Else
-                If CType(ClickedNode, TreeNodeAdv).Level = 1 Then
+                If ClickedNode.Level = 1 Then
                     ' The menu is attached only for the Show call and detached again, so only
                     ' gesture nodes at level 1 get it on right-click.
                     treeGestures.ContextMenuStrip = cmnuGesture

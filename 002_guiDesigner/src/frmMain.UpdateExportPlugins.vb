@@ -474,8 +474,7 @@ Partial Public Class frmMain
                             If Not plg_interface Is Nothing Then
                                 ' Needs a public parameterless constructor. Without one, the error
                                 ' is logged and the next type is tried.
-                                Dim plg_object As Object = assembly.CreateInstance(plg_type.FullName)
-                                Dim plg As QuameDex.CFPlugin = plg_object
+                                Dim plg As QuameDex.CFPlugin = assembly.CreateInstance(plg_type.FullName)
                                 'initialise dock window
                                 dockMan.SetDockLabel(plg.Form, plg.Form.Text)
                                 dockMan.SetEnableDocking(plg.Form, True)

@@ -144,7 +144,7 @@ Public Class frmSystemPropertiesNew
 
     Private Sub AddProperty(theSetting As JSONSetting, Optional groupName As String = "")
         With propSystem
-            .Item.Add(theSetting.Name, IIf(theSetting.DefaultValue <> Nothing, theSetting.DefaultValue, ""), False, groupName, theSetting.Description, Boolean.Parse(Not theSetting.Hidden))
+            .Item.Add(theSetting.Name, IIf(theSetting.DefaultValue <> Nothing, theSetting.DefaultValue, ""), False, groupName, theSetting.Description, Not theSetting.Hidden)
             If theSetting.Options IsNot Nothing Then
                 .Item(.Item.Count - 1).DefaultValue = theSetting.DefaultValue
                 .Item(.Item.Count - 1).ValueMember = "Value"
@@ -163,7 +163,7 @@ Public Class frmSystemPropertiesNew
             ElseIf theSetting.DataType = "boolean" Then
                 .Item(.Item.Count - 1).DefaultType = GetType(Boolean)
                 .Item(.Item.Count - 1).DefaultValue = CBool(theSetting.DefaultValue)
-                .Item(.Item.Count - 1).Value = IIf(CBool(theSetting.DefaultValue), True, False)
+                .Item(.Item.Count - 1).Value = CBool(theSetting.DefaultValue)
             ElseIf theSetting.DataType = "number" Then
                 .Item(.Item.Count - 1).DefaultType = GetType(Integer)
                 ' Number settings need a default that parses as an integer, and boolean settings
