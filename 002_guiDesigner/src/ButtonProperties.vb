@@ -498,7 +498,7 @@ Public Class ButtonProperties
     Private Sub NumericTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtJoin.KeyPress, txtW.KeyPress, txtH.KeyPress, txtImgW.KeyPress, txtImgH.KeyPress, txtSerialJoin.KeyPress, txtRepeatDelay.KeyPress
         ' Only digits and backspace are accepted. These fields cannot be negative.
         If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
-            If e.KeyChar <> ChrW(&H8) AndAlso e.KeyChar <> "DEL" Then
+            If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then
                 ' Add additional characters supported by this control here
                 e.Handled = True
             End If
@@ -511,7 +511,7 @@ Public Class ButtonProperties
     ''' </summary>
     Private Sub NegativeNumericTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtX.KeyPress, txtY.KeyPress, txtImgX.KeyPress, txtImgY.KeyPress, txtOverrideFontSize.KeyPress
         If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
-            If e.KeyChar <> ChrW(&H8) AndAlso e.KeyChar <> "-" AndAlso e.KeyChar <> "DEL" Then
+            If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "-" AndAlso e.KeyChar <> "DEL" Then
                 ' Add additional characters supported by this control here
                 e.Handled = True
             End If

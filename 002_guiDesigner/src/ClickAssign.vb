@@ -12,7 +12,7 @@ Public Class ClickAssign
 	Private Sub NumericTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtJoin.KeyPress
 		'only allows us to enter numbers (no letters)
 		If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
-			If e.KeyChar <> System.Convert.ToChar(8) AndAlso e.KeyChar <> "DEL" Then
+			If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then
 				e.Handled = True 'no other characters allowed
 			End If
 		End If

@@ -34,7 +34,7 @@ Public Class PageProperties
 
     Private Sub NumericTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPageJoin.KeyPress, txtTime.KeyPress
 
-        If Not (e.KeyChar >= "0" AndAlso e.KeyChar <= "9") And e.KeyChar <> "."c AndAlso e.KeyChar <> ChrW(8) AndAlso e.KeyChar <> "DEL" Then
+        If Not (e.KeyChar >= "0" AndAlso e.KeyChar <= "9") And e.KeyChar <> "."c AndAlso e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then
 
             ' Keep the event from being handled by the TextBox and  
             ' prevent the key from being added to the TextBox  
@@ -70,7 +70,7 @@ Public Class PageProperties
     End Sub
 
     Private Sub PageName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPageName.KeyPress
-        If MakeAlphaNumeric(e.KeyChar) = "" AndAlso e.KeyChar <> ChrW(8) AndAlso e.KeyChar <> "DEL" Then
+        If MakeAlphaNumeric(e.KeyChar) = "" AndAlso e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then
             ' Keep the event from being handled by the TextBox and  
             ' prevent the key from being added to the TextBox  
             e.Handled = True

@@ -106,19 +106,19 @@ Partial Public Class Project
                 If e.HasAttribute("autoposition") Then
                     Select Case e.Attributes("autoposition").Value
                         Case "top-left"
-                            m_ScreenPositioning = 1
+                            m_ScreenPositioning = Page.autoPosition.TopLeft
                         Case "top-center"
-                            m_ScreenPositioning = 2
+                            m_ScreenPositioning = Page.autoPosition.TopCentre
                         Case "top-right"
-                            m_ScreenPositioning = 3
+                            m_ScreenPositioning = Page.autoPosition.TopRight
                         Case "center"
-                            m_ScreenPositioning = 4
+                            m_ScreenPositioning = Page.autoPosition.Center
                         Case "bottom-left"
-                            m_ScreenPositioning = 5
+                            m_ScreenPositioning = Page.autoPosition.BottomLeft
                         Case "bottom-center"
-                            m_ScreenPositioning = 6
+                            m_ScreenPositioning = Page.autoPosition.BottomCenter
                         Case "bottom-right"
-                            m_ScreenPositioning = 7
+                            m_ScreenPositioning = Page.autoPosition.BottomRight
                     End Select
                 End If
                 ' The "//portrait" and "//landscape" paths start at the document root even though

@@ -244,7 +244,7 @@ Partial Public Class SliderProperties
         txtIndicatorWOff.KeyPress, txtIndicatorHOff.KeyPress, txtIndicatorWOn.KeyPress, txtIndicatorHOn.KeyPress
         ' Only digits and backspace are accepted. These fields cannot be negative.
         If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
-            If e.KeyChar <> ChrW(&H8) AndAlso e.KeyChar <> "DEL" Then e.Handled = True
+            If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then e.Handled = True
         End If
     End Sub
 
@@ -256,7 +256,7 @@ Partial Public Class SliderProperties
         txtOffsetXOff.KeyPress, txtOffsetYOff.KeyPress, txtOffsetXOn.KeyPress, txtOffsetYOn.KeyPress,
         txtIndicatorXOff.KeyPress, txtIndicatorYOff.KeyPress, txtIndicatorXOn.KeyPress, txtIndicatorYOn.KeyPress
         If e.KeyChar < "0" OrElse e.KeyChar > "9" Then
-            If e.KeyChar <> ChrW(&H8) AndAlso e.KeyChar <> "-" AndAlso e.KeyChar <> "DEL" Then e.Handled = True
+            If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "-" AndAlso e.KeyChar <> "DEL" Then e.Handled = True
             If e.KeyChar = "-" And sender.SelectionStart <> 0 Then e.Handled = True
             If e.KeyChar = "-" AndAlso sender.SelectionLength = 0 AndAlso sender.Text.StartsWith("-") Then e.Handled = True
         End If

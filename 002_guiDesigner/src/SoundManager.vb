@@ -223,9 +223,9 @@ Public Class SoundManager
     ''' use the same mode, so they compare directly.
     ''' </summary>
     Private Sub Playback()
-        intLength = Bass.BASS_ChannelGetLength(strm, 0)
+        intLength = Bass.BASS_ChannelGetLength(strm, BASSMode.BASS_POS_BYTES)
         Bass.BASS_ChannelPlay(strm, False)
-        While Bass.BASS_ChannelGetPosition(strm, 0) <> intLength
+        While Bass.BASS_ChannelGetPosition(strm, BASSMode.BASS_POS_BYTES) <> intLength
             Thread.Sleep(100)
         End While
         RetVal = Bass.BASS_ChannelStop(strm)

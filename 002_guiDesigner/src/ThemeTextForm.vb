@@ -252,7 +252,7 @@ Public Class ThemeTextForm
     End Sub
 
     Private Sub ThemeName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtName.KeyPress
-        If CommonCode.MakeAlphaNumeric(e.KeyChar) = "" AndAlso e.KeyChar <> Chr(8) AndAlso e.KeyChar <> "DEL" Then
+        If CommonCode.MakeAlphaNumeric(e.KeyChar) = "" AndAlso e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then
             e.Handled = True
         End If
     End Sub
@@ -289,11 +289,11 @@ Public Class ThemeTextForm
 
         If nonNumberEntered <> 0 AndAlso e.KeyChar <> "." Then
             If sender.name <> "txtOffsetX" AndAlso sender.name <> "txtOffsetY" Then
-                If e.KeyChar <> Chr(8) AndAlso e.KeyChar <> "DEL" Then
+                If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" Then
                     e.Handled = True
                 End If
             Else
-                If e.KeyChar <> Chr(8) AndAlso e.KeyChar <> "DEL" AndAlso e.KeyChar <> "-" Then
+                If e.KeyChar <> ControlChars.Back AndAlso e.KeyChar <> "DEL" AndAlso e.KeyChar <> "-" Then
                     e.Handled = True
                 End If
             End If

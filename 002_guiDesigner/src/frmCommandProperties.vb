@@ -147,7 +147,7 @@ Public Class frmCommandProperties
     Private Sub Numeric_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtJoinNumber.KeyPress
         ' Keys that MakeAlphaNumeric strips are rejected, except backspace.
         If (MakeAlphaNumeric(e.KeyChar) = "") Then
-            If Not e.KeyChar = Chr(8) And Not e.KeyChar = "DEL" Then
+            If Not e.KeyChar = ControlChars.Back And Not e.KeyChar = "DEL" Then
                 e.Handled = True
             End If
         End If

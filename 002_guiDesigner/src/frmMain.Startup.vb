@@ -123,9 +123,9 @@ Partial Public Class frmMain
                         My.Settings.DrawWindowsLoadState = iCanDrag
                     End If
 
-                    ' The third argument of 2 broadcasts the change to other windows. Dragging is
+                    ' SPIF_SENDWININICHANGE broadcasts the change to other windows. Dragging is
                     ' only turned off when it was on at load.
-                    If My.Settings.HideContentsDragging = True And My.Settings.DrawWindowsLoadState = 1 Then SystemParametersInfo(SPI_SETDRAGFULLWINDOWS, 0, Nothing, 2)
+                    If My.Settings.HideContentsDragging = True And My.Settings.DrawWindowsLoadState = 1 Then SystemParametersInfo(SPI_SETDRAGFULLWINDOWS, 0, Nothing, SPIF_SENDWININICHANGE)
                 End If
             Catch ex As Exception
                 WriteToLog("Error ocurred trying to setup window dragging contents", True)

@@ -13,7 +13,7 @@ Public Class frmWOLGenerator
 
             ' Exactly six dash-separated groups are required, and each must parse as one hex byte,
             ' so a group above FF is rejected.
-            If Splitted.Length <> 6 Then
+            If Splitted.Length <> lenMAC Then
                 MsgBox("Please enter the MAC Address in the following format:" + Environment.NewLine + "00-00-00-00-00-00")
                 Exit Sub
             End If
