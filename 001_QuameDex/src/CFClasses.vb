@@ -472,8 +472,7 @@ Public Class SystemClass
             Throw New Exception("Object is not SystemClass")
         End If
         Dim system As SystemClass = CType(obj, SystemClass)
-        Dim compVal As Integer = Me.Name.CompareTo(system.Name)
-        Return compVal
+        Return Me.Name.CompareTo(system.Name)
     End Function
 
     Public Overrides Function ToString() As String
@@ -559,8 +558,7 @@ Public Class SystemClass
         ms.Close()
         ms.Dispose()
 
-        Dim cpy As SystemClass = CType(obj, SystemClass)
-        Return cpy
+        Return CType(obj, SystemClass)
     End Function
 
 
@@ -581,7 +579,6 @@ Public Class SystemCommandCustom
             Return m_Name
         End Get
         Set(ByVal value As String)
-            Dim OldName As String = Me.m_Name
             m_Name = value
         End Set
     End Property

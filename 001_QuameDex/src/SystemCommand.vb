@@ -369,8 +369,7 @@
         ' Orders by Name alone with a culture-sensitive comparison, so commands of different
         ' systems with equal names compare as 0. This instance's Name must not be Nothing, while a
         ' Nothing name on the other side sorts first.
-        Dim Result As Integer = Me.Name.CompareTo(theCmd.Name)
-        Return Result
+        Return Me.Name.CompareTo(theCmd.Name)
     End Function
 
     ''' <summary>

@@ -250,8 +250,7 @@
         Dim theFB As SystemFeedback = DirectCast(obj, SystemFeedback)
         ' Orders by Name alone with a culture-sensitive comparison. This instance's Name must not
         ' be Nothing, while a Nothing name on the other side sorts first.
-        Dim Result As Integer = Me.Name.CompareTo(theFB.Name)
-        Return Result
+        Return Me.Name.CompareTo(theFB.Name)
     End Function
     ''' <summary>
     ''' Copy an instance of a feedback and return it as a new feedback.

@@ -360,7 +360,6 @@ Public Class SystemFeedbackElement
     ''' Strings are immutable.
     ''' </summary>
     Public Function Clone() As SystemFeedbackElement
-        Dim clonedElement As SystemFeedbackElement = DirectCast(Me.MemberwiseClone(), SystemFeedbackElement)
-        Return clonedElement
+        Return DirectCast(Me.MemberwiseClone(), SystemFeedbackElement)
     End Function
 End Class

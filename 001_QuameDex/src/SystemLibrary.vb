@@ -264,8 +264,7 @@ Public Class PortItem
         Else
             Dim comp As SystemLibrary = CType(obj, SystemLibrary)
 
-            Dim result As Integer = Model.CompareTo(comp.Model)
-            Return result
+            Return Model.CompareTo(comp.Model)
         End If
     End Function
 

@@ -51,8 +51,7 @@ Public Class SystemMacro
         Else
             Dim comp As SystemMacro = CType(obj, SystemMacro)
 
-            Dim result As Integer = Name.CompareTo(comp.Name)
-            Return result
+            Return Name.CompareTo(comp.Name)
         End If
     End Function
 

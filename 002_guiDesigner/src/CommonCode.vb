@@ -136,8 +136,7 @@ Module CommonCode
     Function CreatePointArray(ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer) As Point()
         ' The points are upper-left, upper-right and lower-left, the order Graphics.DrawImage
         ' takes for a destination parallelogram.
-        Dim ptArr As Point() = New Point(2) {New Point(x, y), New Point((x + w), y), New Point(x, y + h)}
-        Return ptArr
+        Return New Point(2) {New Point(x, y), New Point((x + w), y), New Point(x, y + h)}
     End Function
     Function GetPatternedFiles(ByVal path As String, ByVal ParamArray patterns() As String) As List(Of String)
         Dim list As New List(Of String)()

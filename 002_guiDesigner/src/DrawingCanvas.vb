@@ -83,8 +83,7 @@ Public Class DrawingCanvas
     'Number of visual graphic objects
     Protected Overrides ReadOnly Property VisualChildrenCount As Integer
         Get
-            Dim visualCount = GraphicsList.Count
-            Return visualCount
+            Return GraphicsList.Count
         End Get
     End Property
 

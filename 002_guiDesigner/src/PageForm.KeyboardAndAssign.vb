@@ -431,8 +431,6 @@ processDK:
 
     Public Sub AssignCustomJoin()
         If (Me.AssigningCustomJoin = True) Then
-            Dim CustomJoin As String
-
             OwnerPage.SelectAll(False)
 
             ObjectLastClicked.ObjSelected = True
@@ -442,9 +440,8 @@ processDK:
             ' The current tool name and the object type together decide which join property
             ' receives the typed number.
             If (frmMain.CurrentTool = "assigndigital") And ((TypeOf ObjectLastClicked Is GUIButton) Or (TypeOf ObjectLastClicked Is GUISubpage) Or (TypeOf ObjectLastClicked Is GUIInput)) Then ' assign custom Digital Join to button
-                CustomJoin = Me.m_TextBox.Text
                 ' TryParse gives 0 for text that does not fit an Integer, such as 3000000000.
-                Integer.TryParse(CustomJoin, ObjectLastClicked.Join)
+                Integer.TryParse(Me.m_TextBox.Text, ObjectLastClicked.Join)
             ElseIf (frmMain.CurrentTool = "assigndigital") And (TypeOf ObjectLastClicked Is GUISlider) Then 'assign custom Digital PressJoin to slider
                 ObjectLastClicked.PressJoin = Me.m_TextBox.Text
             ElseIf (frmMain.CurrentTool = "assignanalog") And ((TypeOf ObjectLastClicked Is GUISlider) Or (TypeOf ObjectLastClicked Is GUIGauge) Or (TypeOf ObjectLastClicked Is GUIList)) Then

@@ -78,9 +78,8 @@ Public Class PageProperties
     End Sub
 
     Private Sub cboTransitions_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTransitions.SelectedIndexChanged
-        Dim text As Object = cboTransitions.SelectedItem
         ' Fade takes no direction, so the subtype is forced to "None" and locked.
-        If text = "fade" Then
+        If cboTransitions.SelectedItem = "fade" Then
             cboSubType.Enabled = False
             cboSubType.SelectedItem = "None"
         Else

@@ -346,8 +346,7 @@ Partial Public Class Project
 
     Public Function CreatePageForm(ByVal pageName As String, Optional ByVal Orientation As String = "portrait", Optional ByRef thePage As Page = Nothing) As PageForm
         If thePage Is Nothing Then thePage = GetPage(pageName, Orientation)
-        Dim theform As PageForm = thePage.CreateForm(Me.Width(Orientation), Me.Height(Orientation))
-        Return theform
+        Return thePage.CreateForm(Me.Width(Orientation), Me.Height(Orientation))
     End Function
 
     Public Function CreateSubpageForm(ByVal pageName As String, Optional ByRef thePage As Subpage = Nothing) As PageForm

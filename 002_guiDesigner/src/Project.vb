@@ -1197,8 +1197,7 @@ Partial Public Class Project
 
                                     ' Define gestures
                                     For Each gp As Xml.XmlElement In o.SelectNodes("./gesture")
-                                        Dim imgGesture As Gesture = LoadGesture(gp)
-                                        img.Gestures.Add(imgGesture)
+                                        img.Gestures.Add(LoadGesture(gp))
                                     Next
 
                                     img.Locked = locked
@@ -1445,8 +1444,7 @@ Partial Public Class Project
                             ' Gesture objects
                             If o.Name = "gesture" Then
                                 Try
-                                    Dim gp As Gesture = LoadGesture(o)
-                                    p(i).Gestures.Add(gp)
+                                    p(i).Gestures.Add(LoadGesture(o))
                                 Catch ex As Exception
                                     MsgBox("The GUI file could not be loaded. A 'gesture' object is incorrectly formatted on the '" & p(i).Name & "' page.")
                                     WriteToLog(ex.ToString, True)

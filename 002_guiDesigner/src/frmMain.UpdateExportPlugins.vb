@@ -514,9 +514,8 @@ Partial Public Class frmMain
                     MsgBox("The plugin file '" & pluginFile & "' could not be loaded. See the log for details.")
                     Dim refEx = TryCast(ex, System.Reflection.ReflectionTypeLoadException)
                     If refEx IsNot Nothing Then
-                        Dim loaderExceptions As Exception() = refEx.LoaderExceptions
                         CommonCode.WriteToLog("Error loading plugin: " & pluginFile & ":", True)
-                        For Each loaderEx As Exception In loaderExceptions
+                        For Each loaderEx As Exception In refEx.LoaderExceptions
                             CommonCode.WriteToLog(loaderEx.ToString, True)
                         Next
                     Else

@@ -28,8 +28,7 @@ Public Class frmScriptManager
         ' Adding a row opens the file browser at once by raising the Browse click for it. If the
         ' user cancels, the row keeps "script.js".
         Dim index = gridScripts.Rows.Add("script.js", "Browse", "Edit")
-        Dim ex As New DataGridViewCellEventArgs(1, index)
-        gridScripts_CellContentClick(gridScripts, ex)
+        gridScripts_CellContentClick(gridScripts, New DataGridViewCellEventArgs(1, index))
     End Sub
 
     Sub UpdateGrid()

@@ -132,8 +132,7 @@ Public Class frmSystemPropertiesNew
                             Next
                         Else
                             ' Otherwise just use the default value
-                            Dim defaultValue As Object = theSystem.GetSetting(prototypeProperty.ID).Value
-                            subItem.Value = defaultValue
+                            subItem.Value = theSystem.GetSetting(prototypeProperty.ID).Value
                         End If
                     End If
                 Next
