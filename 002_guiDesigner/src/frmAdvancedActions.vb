@@ -244,7 +244,7 @@ Public Class frmAdvancedActions
     ''' Changes are dispatched on the row label, which must match the labels added in AfterSelect.
     ''' Every case reads propsAction.Tag, set when a node was selected.
     ''' </summary>
-    Private Sub propsFB_PropertyValueChanged(sender As Object, e As PropertyValueChangedEventArgs) Handles propsAction.PropertyValueChanged
+    Private Sub propsAction_PropertyValueChanged(sender As Object, e As PropertyValueChangedEventArgs) Handles propsAction.PropertyValueChanged
         Select Case e.ChangedItem.Label
             Case "Action"
                 If TypeOf propsAction.Tag Is ActionPress Then

@@ -26,8 +26,8 @@ Public Class frmCommandProperties
         If Not theCommand Is Nothing Then
             cboSystem.Items.Clear()
 
-            For Each proj As QuameDex.JSONSystem In currentProject.SystemList
-                cboSystem.Items.Add(proj)
+            For Each sys As QuameDex.JSONSystem In currentProject.SystemList
+                cboSystem.Items.Add(sys)
             Next
             If Not theCommand Is Nothing Then
                 cboSystem.SelectedItem = currentProject.GetSystem(theCommand.System)

@@ -376,19 +376,19 @@ Public Class frmGestureProperties
         ' edited object for the value-changed handler.
         If TypeOf treeGestures.SelectedNode.Tag Is GestureAction Then
             ' An gesture action is being edited
-            Dim theObject As GestureAction = treeGestures.SelectedNode.Tag
+            Dim action As GestureAction = treeGestures.SelectedNode.Tag
             With propsGesture
 
                 .Item.Clear()
 
                 ' Category strings must match those passed to ToggleCategory exactly. The leading
                 ' space in " Action" keeps these rows out of every toggle.
-                .Item.Add("Phase", theObject.Phase, False, " Action", "Select the phase for when the action will trigger. The change phase is only triggered on continuous gestures such as PinchZoom and Rotate.", True)
-                .Item.Add("Delay", theObject.Delay, False, " Action", "Enter the start delay in milliseconds (1000 = 1 second). This delays the action from triggering.", True)
+                .Item.Add("Phase", action.Phase, False, " Action", "Select the phase for when the action will trigger. The change phase is only triggered on continuous gestures such as PinchZoom and Rotate.", True)
+                .Item.Add("Delay", action.Delay, False, " Action", "Enter the start delay in milliseconds (1000 = 1 second). This delays the action from triggering.", True)
 
                 ' "selection of page to flip to"
-                If theObject.PageFlip <> "" Then
-                    .Item.Add("Page flip", theObject.PageFlip, False, " Action", "Select the page to flip to when the action is triggered.", True)
+                If action.PageFlip <> "" Then
+                    .Item.Add("Page flip", action.PageFlip, False, " Action", "Select the page to flip to when the action is triggered.", True)
                 Else
                     .Item.Add("Page flip", "None", False, " Action", "Select the page to flip to when the action is triggered.", True)
                 End If
@@ -397,56 +397,56 @@ Public Class frmGestureProperties
                 .Item(.Item.Count - 1).Choices = New CustomChoices(pageList.ToArray, False)
 
 
-                If theObject.Command IsNot Nothing Then
-                    .Item.Add("Command", theObject.Command.System & ": " & theObject.Command.Name, False, " Action", "Select the command to send when the action is triggered.", True)
+                If action.Command IsNot Nothing Then
+                    .Item.Add("Command", action.Command.System & ": " & action.Command.Name, False, " Action", "Select the command to send when the action is triggered.", True)
                 Else
                     .Item.Add("Command", "None", False, " Action", "Select the command to send when the action is triggered.", True)
                 End If
                 .Item(.Item.Count - 1).Choices = New CustomChoices(cmdList.ToArray, False)
 
 
-                If theObject.Macro IsNot Nothing Then
-                    .Item.Add("Macro", theObject.Macro.Name, False, " Action", "Select the macro to send when the action is triggered.", True)
+                If action.Macro IsNot Nothing Then
+                    .Item.Add("Macro", action.Macro.Name, False, " Action", "Select the macro to send when the action is triggered.", True)
                 Else
                     .Item.Add("Macro", "None", False, " Action", "Select the macro to send when the action is triggered.", True)
                 End If
                 .Item(.Item.Count - 1).Choices = New CustomChoices(macroList.ToArray, False)
 
-                .Item.Add("Script", IIf(theObject.Script <> Nothing, theObject.Script, ""), False, " Action", "Enter the JavaScript code to execute.", True)
+                .Item.Add("Script", IIf(action.Script <> Nothing, action.Script, ""), False, " Action", "Enter the JavaScript code to execute.", True)
 
 
                 ' Comparing a number with Nothing compares it with 0, so the box is ticked only
                 ' for a nonzero join.
-                .Item.Add("Assign join value?", IIf(theObject.Join <> Nothing, True, False), False, " Action", "If you want to set a join value when this action triggers, check this box.", True)
-                .Item.Add("Join type", theObject.JoinType, False, "Join", "Select the join type to set the value of.", True)
-                .Item.Add("Join number", theObject.Join, False, "Join", "Enter the join number to set the value of. The join will be given the value as defined in the value property.", True)
+                .Item.Add("Assign join value?", IIf(action.Join <> Nothing, True, False), False, " Action", "If you want to set a join value when this action triggers, check this box.", True)
+                .Item.Add("Join type", action.JoinType, False, "Join", "Select the join type to set the value of.", True)
+                .Item.Add("Join number", action.Join, False, "Join", "Enter the join number to set the value of. The join will be given the value as defined in the value property.", True)
 
-                .Item.Add("Assign Token?", IIf(theObject.Token <> Nothing, True, False), False, " Action", "If you want to set a token value when this action triggers, check this box.", True)
-                .Item.Add("Token name", IIf(theObject.Token <> Nothing, theObject.Token, ""), False, "Token", "Enter the token name to set the value of. The token will be given the value as defined in the value property.", True)
-                .Item.Add("Token target type", theObject.TokenTarget, False, "Token", "Select the target type to set the token on.", True)
-                .Item.Add("Token target join", theObject.TokenTargetJoin, False, "Token", "Enter the target join number to set the token on.", True)
+                .Item.Add("Assign Token?", IIf(action.Token <> Nothing, True, False), False, " Action", "If you want to set a token value when this action triggers, check this box.", True)
+                .Item.Add("Token name", IIf(action.Token <> Nothing, action.Token, ""), False, "Token", "Enter the token name to set the value of. The token will be given the value as defined in the value property.", True)
+                .Item.Add("Token target type", action.TokenTarget, False, "Token", "Select the target type to set the token on.", True)
+                .Item.Add("Token target join", action.TokenTargetJoin, False, "Token", "Enter the target join number to set the token on.", True)
                 ' Token target join is hidden when the target is All. The "Token target type" case
                 ' keeps this in step.
-                If theObject.TokenTarget = GestureAction.TargetTypesEnum.All Then .Item(.Item.Count - 1).Visible = False
+                If action.TokenTarget = GestureAction.TargetTypesEnum.All Then .Item(.Item.Count - 1).Visible = False
 
 
-                .Item.Add("Value", IIf(theObject.Value <> Nothing, theObject.Value, ""), False, " Action", "Enter the value to assign to the join and/or token. You can enter math expressions within double curly braces {{ }}.", True)
+                .Item.Add("Value", IIf(action.Value <> Nothing, action.Value, ""), False, " Action", "Enter the value to assign to the join and/or token. You can enter math expressions within double curly braces {{ }}.", True)
 
                 ' VB's <> treats Nothing and "" as equal, so an unset transition reads as
                 ' unchecked whether it is Nothing or empty.
-                .Item.Add("Assign transition?", IIf(theObject.Transition <> "", True, False), False, " Action", "If you want to assign a transition to any page flip or subpage visibility change when this action triggers, check this box.", True)
-                .Item.Add("Transition type", IIf(theObject.Transition <> Nothing, theObject.Transition, ""), False, "Transition", "Select the transition type to assign to the page flip and/or subpage change.", True)
+                .Item.Add("Assign transition?", IIf(action.Transition <> "", True, False), False, " Action", "If you want to assign a transition to any page flip or subpage visibility change when this action triggers, check this box.", True)
+                .Item.Add("Transition type", IIf(action.Transition <> Nothing, action.Transition, ""), False, "Transition", "Select the transition type to assign to the page flip and/or subpage change.", True)
                 .Item(.Item.Count - 1).Choices = New CustomChoices(TransitionTypes, False)
-                .Item.Add("Transition subtype", IIf(theObject.TransitionSubtype <> Nothing, theObject.TransitionSubtype, ""), False, "Transition", "Select the transition type to assign to the page flip and/or subpage change.", True)
+                .Item.Add("Transition subtype", IIf(action.TransitionSubtype <> Nothing, action.TransitionSubtype, ""), False, "Transition", "Select the transition type to assign to the page flip and/or subpage change.", True)
                 .Item(.Item.Count - 1).Choices = New CustomChoices(TransitionSubtypes, False)
-                .Item.Add("Transition time", theObject.TransitionTime, False, "Transition", "Enter the transition time in seconds (0.5 = half a second).", True)
+                .Item.Add("Transition time", action.TransitionTime, False, "Transition", "Enter the transition time in seconds (0.5 = half a second).", True)
                 ' These four strings must match the ones decoded in the "Transition easing" case
                 ' of the value-changed handler.
-                If theObject.TransitionEaseIn = True And theObject.TransitionEaseOut = True Then
+                If action.TransitionEaseIn = True And action.TransitionEaseOut = True Then
                     .Item.Add("Transition easing", "Ease Both", False, "Transition", "Apply any easing to the transition.", True)
-                ElseIf theObject.TransitionEaseIn Then
+                ElseIf action.TransitionEaseIn Then
                     .Item.Add("Transition easing", "Ease In", False, "Transition", "Apply any easing to the transition.", True)
-                ElseIf theObject.TransitionEaseOut Then
+                ElseIf action.TransitionEaseOut Then
                     .Item.Add("Transition easing", "Ease Out", False, "Transition", "Apply any easing to the transition.", True)
                 Else
                     .Item.Add("Transition easing", "None", False, "Transition", "Apply any easing to the transition.", True)
@@ -457,48 +457,48 @@ Public Class frmGestureProperties
                 ' Categories are hidden only after every row has been added, because
                 ' ToggleCategory changes just the rows present at the time. Join number 0 is read
                 ' as no join, matching the checkbox above.
-                If theObject.Join = 0 Then ToggleCategory("Join", False)
+                If action.Join = 0 Then ToggleCategory("Join", False)
 
-                If theObject.Token = "" Then
+                If action.Token = "" Then
                     ToggleCategory("Token", False)
                 End If
 
-                If theObject.Transition = "" Then
+                If action.Transition = "" Then
                     ToggleCategory("Transition", False)
                 End If
 
                 .Refresh()
             End With
 
-            propsGesture.Tag = theObject
+            propsGesture.Tag = action
 
         ElseIf TypeOf treeGestures.SelectedNode.Tag Is Gesture Then
             ' An gesture is being edited
-            Dim theObject As Gesture = treeGestures.SelectedNode.Tag
+            Dim selectedGesture As Gesture = treeGestures.SelectedNode.Tag
             With propsGesture
 
                 .Item.Clear()
 
-                .Item.Add("Name", IIf(theObject.Name <> Nothing, theObject.Name, ""), False, " Gesture", "Give the gesture a name for your reference.", True)
-                .Item.Add("Gesture type", theObject.GestureType, False, " Gesture", "Select the type of gesture to create.", True)
-                .Item.Add("Swipe direction", theObject.GestureDirection, False, " Gesture", "Select the direction for the swipe gesture.", True)
+                .Item.Add("Name", IIf(selectedGesture.Name <> Nothing, selectedGesture.Name, ""), False, " Gesture", "Give the gesture a name for your reference.", True)
+                .Item.Add("Gesture type", selectedGesture.GestureType, False, " Gesture", "Select the type of gesture to create.", True)
+                .Item.Add("Swipe direction", selectedGesture.GestureDirection, False, " Gesture", "Select the direction for the swipe gesture.", True)
                 ' At this point Count - 1 is Swipe direction, which is shown only for Swipe
                 ' gestures.
-                If theObject.GestureType <> Gesture.GestureTypeEnum.Swipe Then .Item(.Item.Count - 1).Visible = False
-                .Item.Add("Finger touches", theObject.Touches, False, " Gesture", "Enter the number of finger touches required to trigger this gesture. Used for multi-touch gestures. Minimum is 1", True)
-                .Item.Add("Screen taps", theObject.Taps, False, " Gesture", "Enter the number of screen taps required to trigger this gesture. Used for double-tap and triple-tap gestures. Minimum is 1", True)
+                If selectedGesture.GestureType <> Gesture.GestureTypeEnum.Swipe Then .Item(.Item.Count - 1).Visible = False
+                .Item.Add("Finger touches", selectedGesture.Touches, False, " Gesture", "Enter the number of finger touches required to trigger this gesture. Used for multi-touch gestures. Minimum is 1", True)
+                .Item.Add("Screen taps", selectedGesture.Taps, False, " Gesture", "Enter the number of screen taps required to trigger this gesture. Used for double-tap and triple-tap gestures. Minimum is 1", True)
                 ' These positional indexes depend on add order. After the two lines above, Count -
                 ' 2 is Finger touches and Count - 1 is Screen taps.
-                If theObject.GestureType = Gesture.GestureTypeEnum.PinchZoomIn Or theObject.GestureType = Gesture.GestureTypeEnum.PinchZoomOut Or theObject.GestureType = Gesture.GestureTypeEnum.Rotate Then
+                If selectedGesture.GestureType = Gesture.GestureTypeEnum.PinchZoomIn Or selectedGesture.GestureType = Gesture.GestureTypeEnum.PinchZoomOut Or selectedGesture.GestureType = Gesture.GestureTypeEnum.Rotate Then
                     .Item(.Item.Count - 2).Visible = False
                     .Item(.Item.Count - 1).Visible = False
                 End If
-                If theObject.GestureType = Gesture.GestureTypeEnum.Swipe Then .Item(.Item.Count - 1).Visible = False
+                If selectedGesture.GestureType = Gesture.GestureTypeEnum.Swipe Then .Item(.Item.Count - 1).Visible = False
 
                 .Refresh()
             End With
 
-            propsGesture.Tag = theObject
+            propsGesture.Tag = selectedGesture
 
         Else
             ' Nothing is selected-> clear data in the the property grid
@@ -544,7 +544,7 @@ Public Class frmGestureProperties
     ''' Cases are matched on row labels, so each label must be spelled exactly as in the Item.Add
     ''' calls of treeGestures_AfterSelect.
     ''' </summary>
-    Private Sub propsFB_PropertyValueChanged(ByVal sender As Object, ByVal e As PropertyValueChangedEventArgs) Handles propsGesture.PropertyValueChanged
+    Private Sub propsGesture_PropertyValueChanged(ByVal sender As Object, ByVal e As PropertyValueChangedEventArgs) Handles propsGesture.PropertyValueChanged
         'Note: data type does not change between these properties and the code will work for all the standard variable types.
 
         If TypeOf propsGesture.Tag Is Gesture Then

@@ -37,18 +37,18 @@ Public Class frmMacroProperties
                 ' Delays and Commands are read by the same index, so Delays needs at least as many
                 ' entries as Commands.
                 myrow.Cells(0).Value = Macro.Delays(i)
-                Dim cmdName As DataGridViewComboBoxCell = currentProject.GetCommandsData()
+                Dim commandCell As DataGridViewComboBoxCell = currentProject.GetCommandsData()
                 ' A combo value that is not among the cell's items makes the grid raise DataError
                 ' when drawn.
-                cmdName.Value = Macro.Commands(i).System & ": " & Macro.Commands(i).Name
-                myrow.Cells(1) = cmdName
+                commandCell.Value = Macro.Commands(i).System & ": " & Macro.Commands(i).Name
+                myrow.Cells(1) = commandCell
 
             Next
         End If
 
     End Sub
 
-    Private Sub mnuDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDelete.Click
 
         If gridCommands.SelectedCells.Count = 0 Then Exit Sub
         Dim cIndex As Integer = gridCommands.SelectedCells(0).RowIndex
@@ -59,7 +59,7 @@ Public Class frmMacroProperties
 
     End Sub
 
-    Private Sub mnuMoveUp_Click(sender As System.Object, e As System.EventArgs) Handles btnMoveUp.Click
+    Private Sub btnMoveUp_Click(sender As System.Object, e As System.EventArgs) Handles btnMoveUp.Click
         If gridCommands.SelectedCells.Count = 0 Then Exit Sub
         Dim cIndex As Integer = gridCommands.SelectedCells(0).RowIndex
         If gridCommands.Rows(cIndex).IsNewRow Then Exit Sub
@@ -71,7 +71,7 @@ Public Class frmMacroProperties
         End If
     End Sub
 
-    Private Sub mnuMoveDown_Click(sender As System.Object, e As System.EventArgs) Handles btnMoveDown.Click
+    Private Sub btnMoveDown_Click(sender As System.Object, e As System.EventArgs) Handles btnMoveDown.Click
         If gridCommands.SelectedCells.Count = 0 Then Exit Sub
         Dim cIndex As Integer = gridCommands.SelectedCells(0).RowIndex
         If gridCommands.Rows(cIndex).IsNewRow Then Exit Sub

@@ -219,17 +219,17 @@ Partial Public Class frmMain
     Private Sub mnuSelectAll_Click(sender As Object, e As EventArgs) Handles mnuSelectAll.Click
         If Not MdiChildren.Length = 0 Then
             If Not ActiveMdiChild Is Nothing Then
-                Dim tmp As Page = DirectCast((DirectCast(ActiveMdiChild, PageForm)).OwnerPage, Page)
-                tmp.SelectAll(True)
+                Dim activePage As Page = DirectCast((DirectCast(ActiveMdiChild, PageForm)).OwnerPage, Page)
+                activePage.SelectAll(True)
                 ' Several selected objects turn on both the multi-select and single-select states.
                 ' An empty page changes neither.
-                If tmp.GetSelectedCount > 1 Then
+                If activePage.GetSelectedCount > 1 Then
                     MultipleObjectsSelected(True)
                     ObjectSelected(True)
-                ElseIf tmp.GetSelectedCount <> 0 Then
+                ElseIf activePage.GetSelectedCount <> 0 Then
                     ObjectSelected(True)
                 End If
-                tmp.Form.Refresh()
+                activePage.Form.Refresh()
             End If
         End If
     End Sub
@@ -237,11 +237,11 @@ Partial Public Class frmMain
     Private Sub mnuDeselectAll_Click(sender As Object, e As EventArgs) Handles mnuDeselectAll.Click
         If Not MdiChildren.Length = 0 Then
             If Not ActiveMdiChild Is Nothing Then
-                Dim tmp As Page = DirectCast((DirectCast(ActiveMdiChild, PageForm)).OwnerPage, Page)
-                tmp.SelectAll(False)
+                Dim activePage As Page = DirectCast((DirectCast(ActiveMdiChild, PageForm)).OwnerPage, Page)
+                activePage.SelectAll(False)
                 ' Deselecting always clears the selection state, even on an empty page.
                 ObjectSelected(False)
-                tmp.Form.Refresh()
+                activePage.Form.Refresh()
             End If
         End If
     End Sub

@@ -313,7 +313,7 @@ Partial Public Class frmMain
     ''' allowed and DragDrop opens only the project files. When no file list is present, Effect is
     ''' left unchanged.
     ''' </summary>
-    Private Sub pb_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
+    Private Sub frmMain_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
             Dim state As Boolean = False
             For Each fName In CType(e.Data.GetData(DataFormats.FileDrop), String())

@@ -204,13 +204,13 @@ Partial Public Class frmMain
         ' The folder is added to the project first. The tree node is then placed under the
         ' project's node, which is found by the project's FullName.
         Dim fld = currentProject.AddFolder("New Folder", False)
-        Dim fldNode = FindNodeByName(currentProject.FullName, Nothing)
+        Dim projectNode = FindNodeByName(currentProject.FullName, Nothing)
         Dim fldNodeNew As New TreeNodeAdv(fld.Name)
         fldNodeNew.Tag = "folder"
         fldNodeNew.OpenImgIndex = 9
         fldNodeNew.ClosedImgIndex = 8
         fldNodeNew.NoChildrenImgIndex = 8
-        fldNode.Nodes.Add(fldNodeNew)
+        projectNode.Nodes.Add(fldNodeNew)
         ' The root is re-sorted after insertion, and only then is the new node selected. BeginEdit
         ' lets the user rename the "New Folder" placeholder straight away.
         treeProjects.Root.SortType = TreeNodeAdvSortType.Text

@@ -44,13 +44,13 @@ Partial Public Class frmMain
         End Select
 
         If newSubpage IsNot Nothing Then
-            Dim projrect As TreeNodeAdv = FindNodeByName(currentProject.FullName, Nothing)
+            Dim projectNode As TreeNodeAdv = FindNodeByName(currentProject.FullName, Nothing)
             Dim tn As New TreeNodeAdv(newSubpage.Name)
             tn.Tag = "subpage"
             tn.OpenImgIndex = 5
             tn.ClosedImgIndex = 5
             tn.NoChildrenImgIndex = 5
-            projrect.Nodes.Add(tn)
+            projectNode.Nodes.Add(tn)
             treeProjects.Root.SortType = TreeNodeAdvSortType.Text
             ' Set before selecting so the new node is scrolled into view.
             treeProjects.EnsureVisibleSelectedNode = True
@@ -218,7 +218,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMoveToBack_Click(sender As Object, e As EventArgs) Handles mnuMoveToBack.Click, mnuDepthBack.Click
-        Dim blRetVal As Boolean
+        Dim anySelected As Boolean
 
         ' The command captures the order before any move and NewState records it after, so one
         ' undo step covers the whole selection.
@@ -226,14 +226,14 @@ Partial Public Class frmMain
         ' Back and Backward walk Order in reverse, while Front and Forward walk it forward. When
         ' several selected objects are moved one after another, the result depends on the visiting
         ' order, so keep each pair matched to how the Move methods shift positions.
-        For Each GUIObject In New ReverseIterator(currentProject.ActivePage.Order)
-            If GUIObject.ObjSelected Then
-                blRetVal = True
-                currentProject.ActivePage.MoveToBack(GUIObject, False)
+        For Each obj In New ReverseIterator(currentProject.ActivePage.Order)
+            If obj.ObjSelected Then
+                anySelected = True
+                currentProject.ActivePage.MoveToBack(obj, False)
             End If
         Next
         ' With nothing selected no command is added, so no empty step goes into the history.
-        If blRetVal Then
+        If anySelected Then
             cmd.NewState(currentProject.ActivePage)
             currentProject.ActivePage.AddCommandToHistory(cmd, "Move To Back")
             Refresh()
@@ -241,16 +241,16 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMoveToFront_Click(sender As Object, e As EventArgs) Handles mnuMoveToFront.Click, mnuDepthFront.Click
-        Dim blRetVal As Boolean
+        Dim anySelected As Boolean
 
         Dim cmd As New CommandChangeOrder(currentProject.ActivePage)
-        For Each GUIObject In New ForwardIterator(currentProject.ActivePage.Order)
-            If GUIObject.ObjSelected Then
-                blRetVal = True
-                currentProject.ActivePage.MoveToFront(GUIObject, False)
+        For Each obj In New ForwardIterator(currentProject.ActivePage.Order)
+            If obj.ObjSelected Then
+                anySelected = True
+                currentProject.ActivePage.MoveToFront(obj, False)
             End If
         Next
-        If blRetVal Then
+        If anySelected Then
             cmd.NewState(currentProject.ActivePage)
             currentProject.ActivePage.AddCommandToHistory(cmd, "Move To Front")
             Refresh()
@@ -258,16 +258,16 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMoveBackward_Click(sender As Object, e As EventArgs) Handles mnuMoveBackward.Click, mnuDepthBackward.Click
-        Dim blRetVal As Boolean
+        Dim anySelected As Boolean
 
         Dim cmd As New CommandChangeOrder(currentProject.ActivePage)
-        For Each GUIObject In New ReverseIterator(currentProject.ActivePage.Order)
-            If GUIObject.ObjSelected Then
-                blRetVal = True
-                currentProject.ActivePage.MoveBack(GUIObject, False)
+        For Each obj In New ReverseIterator(currentProject.ActivePage.Order)
+            If obj.ObjSelected Then
+                anySelected = True
+                currentProject.ActivePage.MoveBack(obj, False)
             End If
         Next
-        If blRetVal Then
+        If anySelected Then
             cmd.NewState(currentProject.ActivePage)
             currentProject.ActivePage.AddCommandToHistory(cmd, "Move Backward")
             Refresh()
@@ -275,16 +275,16 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMoveForward_Click(sender As Object, e As EventArgs) Handles mnuMoveForward.Click, mnuDepthForward.Click
-        Dim blRetVal As Boolean
+        Dim anySelected As Boolean
 
         Dim cmd As New CommandChangeOrder(currentProject.ActivePage)
-        For Each GUIObject In New ForwardIterator(currentProject.ActivePage.Order)
-            If GUIObject.ObjSelected Then
-                blRetVal = True
-                currentProject.ActivePage.MoveForward(GUIObject, False)
+        For Each obj In New ForwardIterator(currentProject.ActivePage.Order)
+            If obj.ObjSelected Then
+                anySelected = True
+                currentProject.ActivePage.MoveForward(obj, False)
             End If
         Next
-        If blRetVal Then
+        If anySelected Then
             cmd.NewState(currentProject.ActivePage)
             currentProject.ActivePage.AddCommandToHistory(cmd, "Move Forward")
             Refresh()
@@ -390,8 +390,8 @@ Partial Public Class frmMain
                 ' cleared.
                 Dim theFrm As PageForm = ActiveMdiChild
                 If theFrm Is Nothing Then Exit Sub
-                For Each GUIObject In theFrm.OwnerPage.Order
-                    ClearAllJoins(GUIObject)
+                For Each obj In theFrm.OwnerPage.Order
+                    ClearAllJoins(obj)
                 Next
                 theFrm.OwnerPage.UpdateUI(True)
                 ' Undo for join clearing goes through a project snapshot, not through the page
@@ -399,16 +399,16 @@ Partial Public Class frmMain
                 currentProject.SaveSnapshot("Clear All Page Joins")
             Else
                 For Each sp As Subpage In currentProject.SubpageList
-                    For Each GUIObject In sp.Order
-                        ClearAllJoins(GUIObject)
+                    For Each obj In sp.Order
+                        ClearAllJoins(obj)
                     Next
                     ' Only open subpages and pages have their UI refreshed.
                     If sp.IsOpen Then sp.UpdateUI()
                 Next
 
                 For Each pg As Page In currentProject.PageList
-                    For Each GUIObject In pg.Order
-                        ClearAllJoins(GUIObject)
+                    For Each obj In pg.Order
+                        ClearAllJoins(obj)
                     Next
                     If pg.IsOpen Then pg.UpdateUI()
                 Next
@@ -424,21 +424,21 @@ Partial Public Class frmMain
             If frmClearJoinsDlg.radPage.Checked Then
                 Dim theFrm As PageForm = ActiveMdiChild
                 If theFrm Is Nothing Then Exit Sub
-                For Each GUIObject In theFrm.OwnerPage.Order
-                    ClearAllDigitalJoins(GUIObject)
+                For Each obj In theFrm.OwnerPage.Order
+                    ClearAllDigitalJoins(obj)
                 Next
                 theFrm.OwnerPage.UpdateUI(True)
             Else
                 For Each sp As Subpage In currentProject.SubpageList
-                    For Each GUIObject In sp.Order
-                        ClearAllDigitalJoins(GUIObject)
+                    For Each obj In sp.Order
+                        ClearAllDigitalJoins(obj)
                     Next
                     If sp.IsOpen Then sp.UpdateUI()
                 Next
 
                 For Each pg As Page In currentProject.PageList
-                    For Each GUIObject In pg.Order
-                        ClearAllDigitalJoins(GUIObject)
+                    For Each obj In pg.Order
+                        ClearAllDigitalJoins(obj)
                     Next
                     If pg.IsOpen Then pg.UpdateUI()
                 Next

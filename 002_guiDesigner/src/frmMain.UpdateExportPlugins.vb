@@ -185,7 +185,7 @@ Partial Public Class frmMain
     ''' beside the project file as &lt;project&gt;.zip or &lt;project&gt;.enc.zip.
     ''' </summary>
     Private Sub mnuExportProjectArchive_Click(sender As Object, e As EventArgs) Handles mnuExportProjectArchive.Click, mnuExportEncryptedArchive.Click
-        Dim filesToObfuscate As New List(Of String)
+        Dim filesToArchive As New List(Of String)
 
         'Ask the user to save the project if the project has unsaved changes
         If (Not CommonCode.currentProject.Saved) Then
@@ -198,7 +198,7 @@ Partial Public Class frmMain
         'SOUNDS
         For Each s As Sound In CommonCode.currentProject.SoundList
             If s.FileName <> "" Then
-                filesToObfuscate.Add("sound|" & s(CommonCode.currentProject.ImagePath.FullName & "\"))
+                filesToArchive.Add("sound|" & s(CommonCode.currentProject.ImagePath.FullName & "\"))
             End If
         Next s
 
@@ -206,7 +206,7 @@ Partial Public Class frmMain
         For Each s As String In CommonCode.currentProject.Scripts
             ' Scripts given as URLs, or not present under ImagePath, are left out.
             If Not s.Contains("://") AndAlso IO.File.Exists(CommonCode.currentProject.ImagePath.FullName & "\" & s) Then
-                filesToObfuscate.Add(s)
+                filesToArchive.Add(s)
             End If
         Next s
 
@@ -216,21 +216,21 @@ Partial Public Class frmMain
             Select Case thm.Type
                 Case "background"
                     If thm.Background.Filename <> "" Then
-                        filesToObfuscate.Add(thm.Background.Filename)
+                        filesToArchive.Add(thm.Background.Filename)
                     End If
                 Case "button"
                     If thm.ButtonInactive.BGImagePath <> "" Then
-                        filesToObfuscate.Add(thm.ButtonInactive.BGImagePath)
+                        filesToArchive.Add(thm.ButtonInactive.BGImagePath)
                     End If
                     If thm.ButtonActive.BGImagePath <> "" Then
-                        filesToObfuscate.Add(thm.ButtonActive.BGImagePath)
+                        filesToArchive.Add(thm.ButtonActive.BGImagePath)
                     End If
                 Case "gauge"
                     If thm.Gauge(False) <> "" Then
-                        filesToObfuscate.Add(thm.Gauge(False)) 'Indicator (non-zoom)
+                        filesToArchive.Add(thm.Gauge(False)) 'Indicator (non-zoom)
                     End If
                     If thm.Gauge(True) <> "" Then
-                        filesToObfuscate.Add(thm.Gauge(True)) 'Indicator (zoom)
+                        filesToArchive.Add(thm.Gauge(True)) 'Indicator (zoom)
                     End If
             End Select
         Next thm
@@ -242,15 +242,15 @@ Partial Public Class frmMain
                 If TypeOf obj Is GUIButton Then
                     Dim button As GUIButton = obj
                     If button.OverlayImagePath(False) <> "" Then
-                        filesToObfuscate.Add(button.OverlayImagePath(False))
+                        filesToArchive.Add(button.OverlayImagePath(False))
                     End If
                     If button.OverlayImagePath(True) <> "" Then
-                        filesToObfuscate.Add(button.OverlayImagePath(True))
+                        filesToArchive.Add(button.OverlayImagePath(True))
                     End If
                 ElseIf TypeOf obj Is GUISlider Then
                     Dim slider As GUISlider = obj
                     If (Not slider.Hide(False)) And (slider.IndicatorImagePath(False) <> "" Or slider.IndicatorTextObj(False).Theme IsNot Nothing) Then
-                        filesToObfuscate.Add(slider.IndicatorImagePath(False))
+                        filesToArchive.Add(slider.IndicatorImagePath(False))
                     End If
                     ' For a zoomed slider only the non-zoom indicator is collected. The zoom
                     ' indicator is checked only when Zoom is False.
@@ -258,7 +258,7 @@ Partial Public Class frmMain
                         Continue For
                     End If
                     If (Not slider.Hide(True)) And (slider.IndicatorImagePath(True) <> "" Or slider.IndicatorTextObj(True).Theme IsNot Nothing) Then
-                        filesToObfuscate.Add(slider.IndicatorImagePath(True))
+                        filesToArchive.Add(slider.IndicatorImagePath(True))
                     End If
                 ElseIf TypeOf obj Is GUIGauge Then
                     Continue For
@@ -266,7 +266,7 @@ Partial Public Class frmMain
                     Dim image As GUIImage = obj
                     ' Images given as URLs stay out of the archive.
                     If image.ImageFile <> "" AndAlso Not image.ImageFile.Contains("://") Then
-                        filesToObfuscate.Add(image.ImageFile)
+                        filesToArchive.Add(image.ImageFile)
                     End If
                 ElseIf TypeOf obj Is GUIText Then
                     Continue For
@@ -281,7 +281,7 @@ Partial Public Class frmMain
                     ' The prefix keeps local videos out of encryption. Addresses containing "://"
                     ' are left out.
                     If vid.URL <> "" AndAlso Not vid.URL.Contains("://") Then
-                        filesToObfuscate.Add("video|" & vid.URL)
+                        filesToArchive.Add("video|" & vid.URL)
                     End If
                 End If
             Next obj
@@ -294,28 +294,28 @@ Partial Public Class frmMain
                 If TypeOf obj Is GUIButton Then
                     Dim button As GUIButton = obj
                     If button.OverlayImagePath(False) <> "" Then
-                        filesToObfuscate.Add(button.OverlayImagePath(False))
+                        filesToArchive.Add(button.OverlayImagePath(False))
                     End If
                     If button.OverlayImagePath(True) <> "" Then
-                        filesToObfuscate.Add(button.OverlayImagePath(True))
+                        filesToArchive.Add(button.OverlayImagePath(True))
                     End If
                 ElseIf TypeOf obj Is GUISlider Then
                     Dim slider As GUISlider = obj
                     If (Not slider.Hide(False)) And (slider.IndicatorImagePath(False) <> "" Or slider.IndicatorTextObj(False).Theme IsNot Nothing) Then
-                        filesToObfuscate.Add(slider.IndicatorImagePath(False))
+                        filesToArchive.Add(slider.IndicatorImagePath(False))
                     End If
                     If slider.Zoom Then
                         Continue For
                     End If
                     If (Not slider.Hide(True)) And (slider.IndicatorImagePath(True) <> "" Or slider.IndicatorTextObj(True).Theme IsNot Nothing) Then
-                        filesToObfuscate.Add(slider.IndicatorImagePath(True))
+                        filesToArchive.Add(slider.IndicatorImagePath(True))
                     End If
                 ElseIf TypeOf obj Is GUIGauge Then
                     Continue For
                 ElseIf TypeOf obj Is GUIImage Then
                     Dim image As GUIImage = obj
                     If image.ImageFile <> "" Then
-                        filesToObfuscate.Add(image.ImageFile)
+                        filesToArchive.Add(image.ImageFile)
                     End If
                 ElseIf TypeOf obj Is GUIText Then
                     Continue For
@@ -328,7 +328,7 @@ Partial Public Class frmMain
                 ElseIf TypeOf obj Is GUIVideoWindow Then
                     Dim vid As GUIVideoWindow = obj
                     If vid.URL <> "" AndAlso Not vid.URL.Contains("://") Then
-                        filesToObfuscate.Add("video|" & vid.URL)
+                        filesToArchive.Add("video|" & vid.URL)
                     End If
                 End If
             Next obj
@@ -337,7 +337,7 @@ Partial Public Class frmMain
         'Add files to zip
         Using zip As New ZipFile
             Dim imageIsLocal As Boolean
-            For Each imageName As String In filesToObfuscate
+            For Each imageName As String In filesToArchive
                 'Determine whether file is sound or video (these must be handled differently)
                 imageIsLocal = True
                 ' The prefix is stripped before use, so "video|clips/intro.mp4" becomes

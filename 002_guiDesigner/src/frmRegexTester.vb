@@ -14,8 +14,8 @@ Public Class frmRegexTester
 
             cboRegex.Items.Clear()
             For Each sys As QuameDex.JSONSystem In currentProject.SystemList
-                For Each fblist As QuameDex.SystemFeedback In sys.Feedback
-                    cboRegex.Items.Add(fblist.Value)
+                For Each fb As QuameDex.SystemFeedback In sys.Feedback
+                    cboRegex.Items.Add(fb.Value)
                 Next
             Next
 

@@ -24,7 +24,7 @@ Public Class frmScriptManager
         Me.Close()
     End Sub
 
-    Private Sub btnAddToken_Click(sender As Object, e As EventArgs) Handles btnAddScript.Click
+    Private Sub btnAddScript_Click(sender As Object, e As EventArgs) Handles btnAddScript.Click
         ' Adding a row opens the file browser at once by raising the Browse click for it. If the
         ' user cancels, the row keeps "script.js".
         Dim index = gridScripts.Rows.Add("script.js", "Browse", "Edit")

@@ -61,11 +61,11 @@ Public Class frmThemeLibrary
                     Exit For
                 Next
                 If oFileName <> "" Then
-                    Dim IOX As New System.Xml.XmlDocument()
+                    Dim projectXml As New System.Xml.XmlDocument()
                     '// load the gui design XML
-                    IOX.Load(oFileName)
+                    projectXml.Load(oFileName)
                     '// add this project to the list
-                    aProject = New Project(IOX, New System.IO.FileInfo(oFileName), True)
+                    aProject = New Project(projectXml, New System.IO.FileInfo(oFileName), True)
                     LocalLibraries.Add(aProject)
 
                     '// and add a node in the treeview for it

@@ -96,8 +96,8 @@ Public Class frmTokenManager
                     If aGestureAction.Token <> "" Then
                         ' Gesture targets are turned into a type character plus the join, the same
                         ' key shape feedback uses.
-                        Dim gAT As String = GestureAction.GetTargetTypeChar(aGestureAction.TokenTarget) & aGestureAction.TokenTargetJoin
-                        Dim aTokenObj = GetTokenObj(aGestureAction.Token, gAT)
+                        Dim targetKey As String = GestureAction.GetTargetTypeChar(aGestureAction.TokenTarget) & aGestureAction.TokenTargetJoin
+                        Dim aTokenObj = GetTokenObj(aGestureAction.Token, targetKey)
                         If aTokenObj IsNot Nothing Then
                             ' The page, gesture and action are all attached; CheckThenAdd skips
                             ' repeats, so a page reached through several actions counts once.
@@ -109,7 +109,7 @@ Public Class frmTokenManager
                             Dim theToken As New Token(aGestureAction.Token, aGestureAction.Value, False)
                             Dim newTokenObj As New TokenObject
                             newTokenObj.Token = theToken
-                            newTokenObj.Target = gAT
+                            newTokenObj.Target = targetKey
                             newTokenObj.CheckThenAdd(aPage)
                             newTokenObj.CheckThenAdd(aGesture)
                             newTokenObj.CheckThenAdd(aGestureAction)
@@ -126,8 +126,8 @@ Public Class frmTokenManager
                     For Each aGesture As Gesture In aGUIObj.Gestures
                         For Each aGestureAction As GestureAction In aGesture.ActionList
                             If aGestureAction.Token <> "" Then
-                                Dim gAT As String = GestureAction.GetTargetTypeChar(aGestureAction.TokenTarget) & aGestureAction.TokenTargetJoin
-                                Dim aTokenObj = GetTokenObj(aGestureAction.Token, gAT)
+                                Dim targetKey As String = GestureAction.GetTargetTypeChar(aGestureAction.TokenTarget) & aGestureAction.TokenTargetJoin
+                                Dim aTokenObj = GetTokenObj(aGestureAction.Token, targetKey)
                                 If aTokenObj IsNot Nothing Then
                                     aTokenObj.CheckThenAdd(aPage)
                                     aTokenObj.CheckThenAdd(aGUIObj)
@@ -138,7 +138,7 @@ Public Class frmTokenManager
                                     Dim theToken As New Token(aGestureAction.Token, aGestureAction.Value, False)
                                     Dim newTokenObj As New TokenObject
                                     newTokenObj.Token = theToken
-                                    newTokenObj.Target = gAT
+                                    newTokenObj.Target = targetKey
                                     newTokenObj.CheckThenAdd(aPage)
                                     newTokenObj.CheckThenAdd(aGUIObj)
                                     newTokenObj.CheckThenAdd(aGesture)
@@ -210,7 +210,7 @@ Public Class frmTokenManager
         theRow.Cells(0).Selected = True
     End Sub
 
-    Private Sub frmTokenProperties_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTokenManager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RefreshTokenList()
     End Sub
 
