@@ -37,7 +37,7 @@ Friend Class CommandAddMultiple
 				go.ObjSelected = True
 			Else
 				page.Order.Add(go)
-				Trace.WriteLine("CommandDelete.Undo - incorrect index")
+				Trace.WriteLine("CommandAddMultiple.Redo - incorrect index")
 			End If
 			count += 1
 		Next

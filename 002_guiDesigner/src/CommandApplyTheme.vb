@@ -59,7 +59,7 @@ Friend Class CommandApplyTheme
 			'now we are ready to select the object
 			wantedObject.ObjSelected = True
 		Else
-			Trace.WriteLine("Swap Object failed in CommandDrop Undo/Redo")
+			Trace.WriteLine("Swap Object failed in CommandApplyTheme Undo/Redo")
 		End If
 	End Sub
 

@@ -62,7 +62,7 @@ Friend Class CommandChangeObject
 			wantedObject.ObjSelected = False
 			wantedObject.ObjSelected = True
 		Else
-			Trace.WriteLine("Swap Object failed in CommandDrop Undo/Redo")
+			Trace.WriteLine("Swap Object failed in CommandChangeObject Undo/Redo")
 		End If
 	End Sub
 End Class

@@ -1,7 +1,6 @@
 Public Class filter
     Public Shared Function GaussianBlur(b1 As Bitmap, s As Integer) As Bitmap
         Dim bmp As Bitmap = DirectCast(b1.Clone(), Bitmap)
-        ' again we lock everything
         Dim srcData As Drawing.Imaging.BitmapData, destData As Drawing.Imaging.BitmapData
         Dim tmp As Bitmap
 
@@ -44,17 +43,17 @@ Public Class filter
 
         ' This is the pixel count, one Integer per 32bpp pixel. Rows of 32bpp data carry no
         ' padding, so the buffer maps straight to pixel (x, y).
-        Dim stride As Integer = bmp.Width * bmp.Height
+        Dim pixelCount As Integer = bmp.Width * bmp.Height
         ' allocate buffers
-        Dim srcBuffer As Integer() = New Integer(stride) {}
-        Dim destBuffer As Integer() = New Integer(stride) {}
+        Dim srcBuffer As Integer() = New Integer(pixelCount) {}
+        Dim destBuffer As Integer() = New Integer(pixelCount) {}
 
         ' copy image data to buffers
-        System.Runtime.InteropServices.Marshal.Copy(src, srcBuffer, 0, stride)
+        System.Runtime.InteropServices.Marshal.Copy(src, srcBuffer, 0, pixelCount)
 
         ' destBuffer keeps the unblurred pixels, so the horizontal pass reads originals while it
         ' writes into srcBuffer.
-        System.Runtime.InteropServices.Marshal.Copy(dst, destBuffer, 0, stride)
+        System.Runtime.InteropServices.Marshal.Copy(dst, destBuffer, 0, pixelCount)
 
         tmp.UnlockBits(destData)
         tmp.Dispose()
@@ -132,7 +131,7 @@ Public Class filter
         Next
 
         ' The result is written into bmp's locked memory before unlocking, and b1 stays unchanged.
-        System.Runtime.InteropServices.Marshal.Copy(destBuffer, 0, src, stride)
+        System.Runtime.InteropServices.Marshal.Copy(destBuffer, 0, src, pixelCount)
         ' unlock image
         bmp.UnlockBits(srcData)
 

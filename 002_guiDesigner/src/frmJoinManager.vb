@@ -380,7 +380,7 @@ Public Class frmJoinManager
                     iHighest = ListJoinList(ListJoinList.Count - 1).Join
                 End If
 
-                'Analog type for now
+                'List
                 For i As Integer = 1 To iHighest
                     'Set grid cell value
                     col = (i Mod columnCount) - 1

@@ -181,9 +181,9 @@ Public Class frmSystemPropertiesNew
         cboProtocol.Items.Clear()
 
         ' List of alias IP systems
-        For Each theSystem As JSONSystem In Systems
+        For Each prototype As JSONSystem In Systems
             ' Only instantiable prototypes can be chosen as a protocol.
-            If theSystem.Instantiable Then cboProtocol.Items.Add(theSystem)
+            If prototype.Instantiable Then cboProtocol.Items.Add(prototype)
         Next
 
         ' Build a list of commands from all systems
@@ -192,12 +192,12 @@ Public Class frmSystemPropertiesNew
         ' GetRange makes a copy, so sorting does not reorder the project's own list.
         Dim systemsByName As List(Of JSONSystem) = currentProject.SystemList.GetRange(0, currentProject.SystemList.Count)
         systemsByName.Sort()
-        For Each theSystem As JSONSystem In systemsByName
-            Dim commandsByName As List(Of SystemCommand) = theSystem.Commands.GetRange(0, theSystem.Commands.Count)
+        For Each sys As JSONSystem In systemsByName
+            Dim commandsByName As List(Of SystemCommand) = sys.Commands.GetRange(0, sys.Commands.Count)
             commandsByName.Sort()
             For Each theCommand As SystemCommand In commandsByName
                 ' Entries read "System: Command", e.g. "Projector: Power On".
-                cmdList.Add(theSystem.Name & ": " & theCommand.Name)
+                cmdList.Add(sys.Name & ": " & theCommand.Name)
             Next
         Next
 
@@ -210,9 +210,8 @@ Public Class frmSystemPropertiesNew
             macroList.Add(theMacro.Name)
         Next
 
-        ' This is the form's field, not the loop variable above. Setting SelectedItem raises
-        ' SelectedIndexChanged, which rebuilds the grid. An unrecognised protocol leaves nothing
-        ' selected.
+        ' Setting SelectedItem raises SelectedIndexChanged, which rebuilds the grid. An
+        ' unrecognised protocol leaves nothing selected.
         If theSystem IsNot Nothing Then
             Dim theProtocol As String = theSystem.GetSetting("protocol").Value
             If theProtocol = "tcp" Then

@@ -3,12 +3,13 @@ Imports System.Threading
 Imports QuameDex.CFPipeMessaging
 Imports Xunit
 
-''' <summary>Messages between the designer and its plug-ins over UDP port 10206.</summary>
+''' <summary>A payload type from outside QuameDex, which the binder refuses.</summary>
 <Serializable()>
 Public Class ForeignPayload
     Public Text As String = "x"
 End Class
 
+''' <summary>Messages between the designer and its plug-ins over UDP port 10206.</summary>
 Public Class PipeTests
     Private Shared Function NewMessage(payload As Object) As PipeMessage
         Dim msg As New PipeMessage(Guid.NewGuid, "tester", "guiDesigner", New Date(2024, 5, 6, 7, 8, 9), GetType(String), Nothing)
