@@ -170,7 +170,7 @@ Partial Public Class PageForm
                         m_TextBox.Size = New System.Drawing.Size(BtnObjectLastClicked.Width * OwnerPage.ZoomLevel, BtnObjectLastClicked.Height * OwnerPage.ZoomLevel)
                         m_TextBox.Location = New System.Drawing.Point(BtnObjectLastClicked.X * OwnerPage.ZoomLevel + ElementHost1.Left, BtnObjectLastClicked.Y * OwnerPage.ZoomLevel + ElementHost1.Top)
                         ' The editor starts with the text of the state currently shown.
-                        m_TextBox.Text = BtnObjectLastClicked(BtnObjectLastClicked.State)
+                        m_TextBox.Text = BtnObjectLastClicked.Text(BtnObjectLastClicked.State)
                         Me.Controls.Add(m_TextBox)
                         m_TextBox.BringToFront()
                         ResumeLayout(False)

@@ -476,7 +476,7 @@ Partial Public Class Project
                 For Each state As Boolean In {False, True}
                     Dim stateNode As XmlElement = xmlDoc.CreateElement(If(state, "active", "inactive"))
                     stateNode.SetAttribute("s", b.SerialJoin(state))
-                    stateNode.AppendChild(xmlDoc.CreateCDataSection(b(state)))
+                    stateNode.AppendChild(xmlDoc.CreateCDataSection(b.Text(state)))
                     If b.OverlayImagePath(state) <> "" Then
                         Dim imgNode As XmlElement = xmlDoc.CreateElement("img")
                         imgNode.SetAttribute("x", b.OverlayImageX(state))

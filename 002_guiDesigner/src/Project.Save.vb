@@ -222,11 +222,11 @@ Partial Public Class Project
                     soundNode.SetAttribute("j", soundObject.Join)
                     soundNode.SetAttribute("loop", CommonCode.BooleanToInt(soundObject.Loop))
                     soundNode.SetAttribute("releasestop", CommonCode.BooleanToInt(soundObject.StopRelease))
-                    soundNode.InnerText = soundObject(ImagePath.FullName & "\")
+                    soundNode.InnerText = soundObject.FileNameRelative(ImagePath.FullName & "\")
                     xmlProj.SelectSingleNode("//sounds").AppendChild(soundNode)
                     ' The same value becomes both the node text and the asset path that Save As
                     ' copies.
-                    imageFiles.Add(soundObject(ImagePath.FullName & "\"))
+                    imageFiles.Add(soundObject.FileNameRelative(ImagePath.FullName & "\"))
                 End If
             Next
         End If

@@ -212,9 +212,9 @@ Partial Public Class Project
                     aTheme.Project = Me
                 Next
 
-                Me("portrait") = deserializedProject("portrait")
+                Me.Width("portrait") = deserializedProject.Width("portrait")
                 Me.Height("portrait") = deserializedProject.Height("portrait")
-                Me("landscape") = deserializedProject("landscape")
+                Me.Width("landscape") = deserializedProject.Width("landscape")
                 Me.Height("landscape") = deserializedProject.Height("landscape")
             End With
             EnableUndoMenuItems()

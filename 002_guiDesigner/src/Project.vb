@@ -124,9 +124,9 @@ Partial Public Class Project
                 ' The "//portrait" and "//landscape" paths start at the document root even though
                 ' they are called on the size element, so each one takes the first such element in
                 ' the whole file.
-                Me("portrait") = e.SelectSingleNode("//portrait").Attributes("width").Value
+                Me.Width("portrait") = e.SelectSingleNode("//portrait").Attributes("width").Value
                 Me.Height("portrait") = e.SelectSingleNode("//portrait").Attributes("height").Value
-                Me("landscape") = e.SelectSingleNode("//landscape").Attributes("width").Value
+                Me.Width("landscape") = e.SelectSingleNode("//landscape").Attributes("width").Value
                 Me.Height("landscape") = e.SelectSingleNode("//landscape").Attributes("height").Value
             End If
 
@@ -945,12 +945,12 @@ Partial Public Class Project
                                     If o.HasAttribute("s") Then
                                         btn.SyncStates = o.Attributes("s").Value
                                         ' With synced states, the active state takes the inactive
-                                        ' state's serial join, default property value and overlay
+                                        ' state's serial join, text and overlay
                                         ' image settings. This has to run after both states are
                                         ' read, or those reads would overwrite the copy.
                                         If btn.SyncStates = True Then
                                             btn.SerialJoin(True) = btn.SerialJoin(False)
-                                            btn(True) = btn(False)
+                                            btn.Text(True) = btn.Text(False)
                                             btn.OverlayImagePath(True) = btn.OverlayImagePath(False)
                                             btn.OverlayImageX(True) = btn.OverlayImageX(False)
                                             btn.OverlayImageY(True) = btn.OverlayImageY(False)

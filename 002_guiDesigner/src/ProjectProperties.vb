@@ -59,10 +59,10 @@ Public Class ProjectProperties
         End Try
 
         ' Also reached when matching throws, e.g. with no item selected.
-        txtPortraitW.Text = theProject("portrait")
+        txtPortraitW.Text = theProject.Width("portrait")
         txtPortraitH.Text = theProject.Height("portrait")
 
-        txtLandscapeW.Text = theProject("landscape")
+        txtLandscapeW.Text = theProject.Width("landscape")
         txtLandscapeH.Text = theProject.Height("landscape")
     End Sub
 

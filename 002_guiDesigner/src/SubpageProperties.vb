@@ -155,7 +155,7 @@ Public Class SubpageProperties
     End Sub
 
     Private Sub btnFullscreen_Click(sender As Object, e As EventArgs) Handles btnFullscreen.Click
-        txtW.Text = currentProj("portrait")
+        txtW.Text = currentProj.Width("portrait")
         txtH.Text = currentProj.Height("portrait")
     End Sub
 End Class

@@ -200,9 +200,9 @@ Partial Public Class frmMain
         dlg.theProject = proj
         dlg.txtName.Text = proj.Name
         dlg.txtDesigner.Text = proj.Designer
-        dlg.txtPortraitW.Text = proj("portrait")
+        dlg.txtPortraitW.Text = proj.Width("portrait")
         dlg.txtPortraitH.Text = proj.Height("portrait")
-        dlg.txtLandscapeW.Text = proj("landscape")
+        dlg.txtLandscapeW.Text = proj.Width("landscape")
         dlg.txtLandscapeH.Text = proj.Height("landscape")
         dlg.txtImageDir.Text = proj.ImagePathRelative()
         If dlg.txtImageDir.Text = "" Then
@@ -217,9 +217,9 @@ Partial Public Class frmMain
             MsgBox("A project with the same name is already open.")
         End If
         proj.Designer = dlg.txtDesigner.Text
-        proj("portrait") = dlg.txtPortraitW.Text
+        proj.Width("portrait") = dlg.txtPortraitW.Text
         proj.Height("portrait") = dlg.txtPortraitH.Text
-        proj("landscape") = dlg.txtLandscapeW.Text
+        proj.Width("landscape") = dlg.txtLandscapeW.Text
         proj.Height("landscape") = dlg.txtLandscapeH.Text
         For Each pg As Page In proj.PageList
             pg.Width = proj(pg.Orientation)
