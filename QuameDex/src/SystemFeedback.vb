@@ -282,9 +282,7 @@
         MemStream.Close()
         MemStream.Dispose()
         newFeedback.SystemLibrary = currentSystemLibrary
-        Me.SystemLibrary = currentSystemLibrary
         newFeedback.FolderName = currentFolder
-        Me.FolderName = currentFolder
         Return newFeedback
     End Function
 End Class

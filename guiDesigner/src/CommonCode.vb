@@ -235,6 +235,7 @@ Module CommonCode
     End Function
     Public Function ListIPAddresses(ByVal port As Integer) As String
         Dim ipList As String = ""
+        Dim separator As String = Environment.NewLine & " or " & Environment.NewLine
         Try
             Dim hostName As String = Dns.GetHostName()
             Dim hostEntry As IPHostEntry = Dns.GetHostEntry(hostName)
@@ -245,10 +246,10 @@ Module CommonCode
                     If port <> 80 Then
                         ipList &= ":" & port
                     End If
-                    ipList &= Environment.NewLine & " or " & Environment.NewLine
+                    ipList &= separator
                 End If
             Next
-            ipList = ipList.Substring(0, ipList.Length - (Environment.NewLine & " or " & Environment.NewLine).Length)
+            ipList = ipList.Substring(0, ipList.Length - separator.Length)
             Return ipList
         Catch ex As Exception
             ' This also covers the case where no address passed the filter, because Substring on

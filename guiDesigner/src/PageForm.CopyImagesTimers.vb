@@ -9,7 +9,8 @@ Partial Public Class PageForm
 			Try
 				' Keeps the path relative to the source image folder: C:\Old\Images\btn\a.png
 				' becomes <current image folder>\btn\a.png.
-				Dim imgDir As String = Path.GetDirectoryName(CommonCode.currentProject.ImagePath.FullName & img.FullName.Replace(fromProject.ImagePath.FullName, ""))
+				Dim imgTarget As String = CommonCode.currentProject.ImagePath.FullName & img.FullName.Replace(fromProject.ImagePath.FullName, "")
+				Dim imgDir As String = Path.GetDirectoryName(imgTarget)
 
 				'Check to make sure the directory exists, if not, create it
 				If Not (Directory.Exists(imgDir)) Then
@@ -19,8 +20,8 @@ Partial Public Class PageForm
 				Try
 					' Without the overwrite flag, File.Copy throws when the target exists, so an
 					' existing image is kept.
-					File.Copy(img.FullName, CommonCode.currentProject.ImagePath.FullName & img.FullName.Replace(fromProject.ImagePath.FullName, ""))
-				Catch ex As IOException When File.Exists(CommonCode.currentProject.ImagePath.FullName & img.FullName.Replace(fromProject.ImagePath.FullName, ""))
+					File.Copy(img.FullName, imgTarget)
+				Catch ex As IOException When File.Exists(imgTarget)
 
 				End Try
 

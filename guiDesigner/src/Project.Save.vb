@@ -956,7 +956,7 @@ Partial Public Class Project
                                 Dim fi As New FileInfo(fileName)
                                 Dim imageOutput As String = fi.DirectoryName & "\" & imageFile
                                 ' No @2x files are copied in this branch.
-                                If Not Directory.Exists(Path.GetDirectoryName(imageOutput)) Then Directory.CreateDirectory(Path.GetDirectoryName(imageOutput))
+                                Directory.CreateDirectory(Path.GetDirectoryName(imageOutput))
                                 File.Copy(FileInfo.DirectoryName & "\" & imageFile, imageOutput, True)
                             Else
                                 WriteToLog("Not Found: " & FileInfo.DirectoryName & "\" & imageFile, True)

@@ -108,7 +108,8 @@ Partial Public Class Project
                     ' The file's path relative to the source project's ImagePath is added to this
                     ' project's ImagePath, so subfolders are mirrored; for example, a source file
                     ' at "btn\x.png" under the source image folder lands at "btn\x.png" here.
-                    Dim destFilePath As String = IO.Path.GetDirectoryName(Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, ""))
+                    Dim destFile As String = Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, "")
+                    Dim destFilePath As String = IO.Path.GetDirectoryName(destFile)
 
                     If Not Directory.Exists(destFilePath) Then
                         System.IO.Directory.CreateDirectory(destFilePath)
@@ -117,8 +118,8 @@ Partial Public Class Project
                     Try
                         ' File.Copy without overwrite throws when the target exists, so an image
                         ' already present is left as it is.
-                        File.Copy(imageFile.FullName, Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, ""))
-                    Catch ex As IOException When File.Exists(Me.ImagePath.FullName & imageFile.FullName.Replace(aTheme.Project.ImagePath.FullName, ""))
+                        File.Copy(imageFile.FullName, destFile)
+                    Catch ex As IOException When File.Exists(destFile)
                     End Try
 
                     Try

@@ -1493,8 +1493,8 @@ Partial Public Class Project
         End Try
 
         ' Opened is set and undo is set up again only after a full load. The source XML is then
-        ' released, so nothing after loading can read it. In theme-library mode the XML stays and
-        ' the previous project is restored instead.
+        ' released, so nothing after loading can read it. In theme-library mode the XML stays, and
+        ' the Finally above has already put the previous project back.
         If Not ThemeLibrary Then
             Me.Opened = True
             Me.SetupUndo()
@@ -1502,8 +1502,6 @@ Partial Public Class Project
             'Reduce memory usage a bit
             m_XML = Nothing
             FormOpenProject.Close()
-        Else
-            currentProject = previousProject
         End If
 
     End Sub
