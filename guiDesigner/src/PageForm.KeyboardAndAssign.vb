@@ -36,7 +36,7 @@ Partial Public Class PageForm
                 ' The first key of a run snapshots the page before any change. The flag stays set,
                 ' so later presses extend the same command, and the whole run becomes one history
                 ' entry when it is committed.
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -54,7 +54,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -70,7 +70,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -86,7 +86,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -102,7 +102,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -118,7 +118,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -134,7 +134,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -150,7 +150,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterMove Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterMove = True
                 End If
@@ -166,9 +166,9 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                ' Resizing uses its own flag but shares m_Command with moving. The tick commits a
-                ' pending move before a pending resize.
-                If Not m_SaveAfterResize Then
+                ' Resizing uses its own flag but shares m_Command with moving. A resize that
+                ' follows a pending move, or a move after a resize, joins that run's entry.
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -185,7 +185,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -201,7 +201,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -217,7 +217,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -233,7 +233,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -249,7 +249,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -265,7 +265,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
@@ -281,7 +281,7 @@ Partial Public Class PageForm
 
                 ResetTimer()
 
-                If Not m_SaveAfterResize Then
+                If Not (m_SaveAfterMove Or m_SaveAfterResize) Then
                     m_Command = New CommandChangeState(CType(OwnerPage, Page))
                     m_SaveAfterResize = True
                 End If
