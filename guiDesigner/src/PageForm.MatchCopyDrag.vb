@@ -97,9 +97,9 @@ Partial Public Class PageForm
             If Not sliderImage Is Nothing Then
                 ' Retina images count at half size. A 200x40 "@2x." image gives a 100x20 slider.
                 If sliderObj.Theme.IsRetina Then
-                    If sliderObj.Width = sliderImage.Width / 2 And sliderObj.Height = sliderImage.Height / 2 Then Exit Sub
+                    If sliderObj.Width = sliderImage.Width / 2 And sliderObj.Height = sliderImage.Height / 2 Then sliderImage.Dispose() : Exit Sub
                 Else
-                    If sliderObj.Width = sliderImage.Width And sliderObj.Height = sliderImage.Height Then Exit Sub
+                    If sliderObj.Width = sliderImage.Width And sliderObj.Height = sliderImage.Height Then sliderImage.Dispose() : Exit Sub
                 End If
 
                 If Not m_MultipleMatch Then m_Command = New CommandChangeState(OwnerPage)
@@ -137,9 +137,9 @@ Partial Public Class PageForm
                 ' The retina flag is read from the theme as it stands; here it is not derived from
                 ' the file name.
                 If gaugeObj.Theme.IsRetina Then
-                    If gaugeObj.Width = gaugeImage.Width / 2 And gaugeObj.Height = gaugeImage.Height / 2 Then Exit Sub
+                    If gaugeObj.Width = gaugeImage.Width / 2 And gaugeObj.Height = gaugeImage.Height / 2 Then gaugeImage.Dispose() : Exit Sub
                 Else
-                    If gaugeObj.Width = gaugeImage.Width And gaugeObj.Height = gaugeImage.Height Then Exit Sub
+                    If gaugeObj.Width = gaugeImage.Width And gaugeObj.Height = gaugeImage.Height Then gaugeImage.Dispose() : Exit Sub
                 End If
 
                 If Not m_MultipleMatch Then m_Command = New CommandChangeState(OwnerPage)
@@ -175,9 +175,9 @@ Partial Public Class PageForm
 
             If Not imageImage Is Nothing Then
                 If retina Then
-                    If imageObj.Width = imageImage.Width / 2 And imageObj.Height = imageImage.Height / 2 Then Exit Sub
+                    If imageObj.Width = imageImage.Width / 2 And imageObj.Height = imageImage.Height / 2 Then imageImage.Dispose() : Exit Sub
                 Else
-                    If imageObj.Width = imageImage.Width And imageObj.Height = imageImage.Height Then Exit Sub
+                    If imageObj.Width = imageImage.Width And imageObj.Height = imageImage.Height Then imageImage.Dispose() : Exit Sub
                 End If
 
                 If Not m_MultipleMatch Then m_Command = New CommandChangeState(OwnerPage)
