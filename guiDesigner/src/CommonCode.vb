@@ -465,11 +465,11 @@ Module CommonCode
             Return 0
         End If
 
-        ' if Dy = 0 then answer is either 0 or PI ... whether or not x2 > x1
+        ' if Dy = 0 then answer is either 0 or 180 degrees ... whether or not x2 > x1
         If Dy = 0 And X1 < X2 Then
             Return 0
         ElseIf Dy = 0 And X1 > X2 Then
-            Return PI
+            Return 180
         End If
 
         ' otherwise, do the work to get the angle (returned in degrees)
